@@ -1,0 +1,8 @@
+using System.Windows;
+
+namespace App.Updater
+{
+    public class App : Application
+    {
+    }
+}

@@ -1,0 +1,27 @@
+using System;
+using System.Xml.Serialization;
+
+namespace Planfix.Api.Entities.Contacts
+{
+	[Serializable]
+    [XmlRoot(ElementName="request")]
+    public class RequestContactAdd : IRequest
+    {
+        [XmlAttribute]
+        public string method { get; set; } = "contact.add";
+        public string account { get; set; } = ConfigManager.Config.AccountName;
+        [XmlElement("contact")]
+        public Contact contact { get; set; }
+        [XmlIgnore]
+        public Type responseType { get; set; } = typeof(ContactAddResponse);
+
+
+        [XmlRoot(ElementName = "response")]
+		public class ContactAddResponse : PlanfixResponse
+        {
+			public Contact contact { get; set; }
+
+			public int actionId { get; set; }
+        }
+	}
+}

@@ -1,0 +1,74 @@
+Namespace RenviZo.SplashScreenThreaded
+
+    ' Класс, реализующий заставку.
+    Public NotInheritable Class SplashScreen
+
+        ' Приватный конструктор, предотвращающий 
+        ' создание объекта этого класса
+        Private Sub New()
+        End Sub
+
+        ' Закрытое поле класса заставки
+        Private Shared sf As wait = Nothing
+
+        ' Открытый метод (интерфейс) класса заставки, использующийся
+        ' для запуска заставки.
+        Public Shared Sub ShowSplashScreen()
+
+            ' Проверка, не запущена ли заставка
+            If sf Is Nothing Then
+                ' Создаем заставку и запускаем ее
+                sf = New wait()
+                ' Only the first call creates a wait; later calls do nothing until
+                ' CloseSplashScreen clears sf, so all callers share one screen. While sf is
+                ' Nothing, status updates are dropped without error, so callers need not check
+                ' whether the screen is showing.
+                sf.ShowSplashScreen()
+            End If
+
+        End Sub
+
+        ' Открытый метод (интерфейс) класса заставки, предназначенный
+        ' для остановки заставки.
+        Public Shared Sub CloseSplashScreen()
+
+            ' Проверка, запущена ли заставка
+            If sf IsNot Nothing Then
+
+                ' Вызываем метод заставки, предназначенный для скрытия заставки 
+                sf.CloseSplashScreen()
+
+                ' Очищаем поле нашего класса заставки,
+                ' для того, чтобы была возможность
+                ' ее опять запустить
+                sf = Nothing
+            End If
+        End Sub
+
+        ' Открытый метод (интерфейс) класса заставки, предназначенный
+        ' для изменения текста статуса.
+        Public Shared Sub UdpateStatusText(ByVal Text As String)
+
+            ' Проверка, запущена ли заставка
+            If sf IsNot Nothing Then
+                ' Обращаемся к методу, предназначенному
+                ' для изменения текста статуса
+                sf.UdpateStatusText(Text)
+            End If
+        End Sub
+
+        ' Открытый метод (интерфейс) класса заставки, предназначенный
+        ' для изменения текста статуса с указанием типа иконки.
+        Public Shared Sub UdpateStatusTextWithStatus(ByVal Text As String, ByVal tom As TypeOfMessage)
+
+            ' Проверка, запущена ли заставка
+            If sf IsNot Nothing Then
+                ' Обращаемся к методу, предназначенному
+                ' для изменения текста статуса с указанием
+                ' типа иконки
+                sf.UdpateStatusTextWithStatus(Text, tom)
+            End If
+        End Sub
+    End Class
+
+End Namespace

@@ -1,0 +1,74 @@
+Namespace RenviZo
+Partial Class frm_goodCard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txt_priceC As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents p_price3 As System.Windows.Forms.Panel
+    Friend WithEvents p_price2 As System.Windows.Forms.Panel
+    Friend WithEvents p_set As System.Windows.Forms.Panel
+    Friend WithEvents cmd_discountInSet As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_names As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_goods As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_summ As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents page_history As System.Windows.Forms.TabPage
+    Friend WithEvents dg_history As System.Windows.Forms.DataGridView
+    Friend WithEvents txt_minimumStock As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents panel_lastInPrice As System.Windows.Forms.Panel
+    Friend WithEvents txt_lastInPrice As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_inPrice As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents ФайлToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ПечатьToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents page_alcohol As System.Windows.Forms.TabPage
+    Friend WithEvents group_alcohol As System.Windows.Forms.GroupBox
+    Friend WithEvents num_alcoholSize As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cmo_alcoholType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents barcode_menu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents miRandomBarcode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miWeightBarcode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusStrip2 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel8 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_writeOffCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel7 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_invCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip3 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_incomeCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel6 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_saleCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_returnCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel9 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_moveCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStripStatusLabel10 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lbl_handsCount As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cGoodId As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cIdInList As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGoodName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGoodPrice As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGoodDiscount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGoodCount As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cGoodSumm As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cDigits As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cmo_historyAction As System.Windows.Forms.ComboBox
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents txt_alcCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txt_reserved As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents table_prices As System.Windows.Forms.TableLayoutPanel
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace RenviZo
+Partial Class frm_settings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl_generateLangFile As System.Windows.Forms.LinkLabel
+    Friend WithEvents chk_TouchScreen As System.Windows.Forms.CheckBox
+    Friend WithEvents group_controlUploadDB As System.Windows.Forms.GroupBox
+    Friend WithEvents panel_baseUpload As System.Windows.Forms.Panel
+    Friend WithEvents r_baseUploadByTime As System.Windows.Forms.RadioButton
+    Friend WithEvents r_baseUploadAuto As System.Windows.Forms.RadioButton
+    Friend WithEvents txt_uploadBaseTime As System.Windows.Forms.TextBox
+    Friend WithEvents chk_remoteUpdates As System.Windows.Forms.CheckBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents num_searchResultsLimit As System.Windows.Forms.NumericUpDown
+    Friend WithEvents chk_searchResultsLimit As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox16 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_useGramsForWeight As System.Windows.Forms.CheckBox
+    Friend WithEvents group_salesExt As System.Windows.Forms.GroupBox
+    Friend WithEvents group_salesBasket As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_requestCountForAllGoods As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_showPhotosOnMenu As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_autoNumerateWaybills As System.Windows.Forms.CheckBox
+    Friend WithEvents group_salesExt2 As System.Windows.Forms.GroupBox
+    Friend WithEvents group_usersExt As System.Windows.Forms.GroupBox
+    Friend WithEvents group_extExt As System.Windows.Forms.GroupBox
+    Friend WithEvents num_roundTotalTo As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbl_clearNotSendedEmails As System.Windows.Forms.LinkLabel
+    Friend WithEvents chk_egais As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_fsRarId As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txt_utmUrl As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents panel_usualPrinterParametrs As System.Windows.Forms.Panel
+    Friend WithEvents cmo_templateForCashMemo As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_template As System.Windows.Forms.Label
+    Friend WithEvents panel_printersConfigs As System.Windows.Forms.Panel
+    Friend WithEvents chk_needAuthOnSale As System.Windows.Forms.CheckBox
+    Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents chk_noAskCountInWaybill As System.Windows.Forms.CheckBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents group_localNetWork As System.Windows.Forms.GroupBox
+    Friend WithEvents panel_netWork2 As System.Windows.Forms.Panel
+    Friend WithEvents panel_netWorkServerIP As System.Windows.Forms.Panel
+    Friend WithEvents txt_netWorkServerIP As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents r_netWorkClient As System.Windows.Forms.RadioButton
+    Friend WithEvents r_netWorkServer As System.Windows.Forms.RadioButton
+    Friend WithEvents r_netWorkOff As System.Windows.Forms.RadioButton
+    Friend WithEvents clients_p As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_clientExt3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_clientExt2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_clientExt1 As System.Windows.Forms.CheckBox
+    Friend WithEvents txt_clientExt3 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_clientExt2 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_clientExt1 As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents chk_autoResumeToHomeOnSelectGood As System.Windows.Forms.CheckBox
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents chk_alertWhenDiscountIsBig As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents chk_showStockInCafe As System.Windows.Forms.CheckBox
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents waybills_p As System.Windows.Forms.TabPage
+End Class
+End Namespace

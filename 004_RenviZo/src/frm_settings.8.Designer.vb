@@ -1,0 +1,72 @@
+Namespace RenviZo
+Partial Class frm_settings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents num_slideShowInterval As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents txt_slideShowPath As System.Windows.Forms.TextBox
+    Friend WithEvents cmd_slideShowPath As System.Windows.Forms.Button
+    Friend WithEvents GroupBox14 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents cmd_labelScaleSetup As System.Windows.Forms.Button
+    Friend WithEvents cmo_labelScale As System.Windows.Forms.ComboBox
+    Friend WithEvents cmd_restoreDB As System.Windows.Forms.Button
+    Friend WithEvents chk_printOnServer As System.Windows.Forms.CheckBox
+    Friend WithEvents panel_printerLogo As System.Windows.Forms.Panel
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents num_logoHeight As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents txt_xmlSyncTime As System.Windows.Forms.TextBox
+    Friend WithEvents chk_xmlSyncByTime As System.Windows.Forms.CheckBox
+    Friend WithEvents cmo_backUpCreate As ComboBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents num_backUpSavePeriod As NumericUpDown
+    Friend WithEvents Label48 As Label
+    Friend WithEvents Label47 As Label
+    Friend WithEvents Label50 As Label
+    Friend WithEvents num_searchDelay As NumericUpDown
+    Friend WithEvents Label49 As Label
+    Friend WithEvents cmo_bonusForSaleWithBonus As ComboBox
+    Friend WithEvents Label51 As Label
+    Friend WithEvents panel_taxSystem As Panel
+    Friend WithEvents cmo_taxSystem As ComboBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents txt_certificatesPrefix As TextBox
+    Friend WithEvents LinkLabel7 As LinkLabel
+    Friend WithEvents chk_testMode As CheckBox
+    Friend WithEvents group_tellavelOnline As GroupBox
+    Friend WithEvents txt_tellavelOnlineApi As TextBox
+    Friend WithEvents Label54 As Label
+    Friend WithEvents chk_tellavelOnline As CheckBox
+    Friend WithEvents lbl_tellavelOnlineConnectionTest As LinkLabel
+    Friend WithEvents panel_tellavelOnline As Panel
+    Friend WithEvents cmd_salary As Button
+    Friend WithEvents group_regional As GroupBox
+    Friend WithEvents cmo_country As System.Windows.Forms.ComboBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents group_mobileSync As System.Windows.Forms.GroupBox
+    Friend WithEvents panel_mobileSync As System.Windows.Forms.Panel
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents txt_mobileSyncPath As System.Windows.Forms.TextBox
+    Friend WithEvents cmd_mobileSyncPath As System.Windows.Forms.Button
+    Friend WithEvents chk_mobileSync As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents panel_ffdVersion As System.Windows.Forms.Panel
+    Friend WithEvents cmo_ffdVersion As System.Windows.Forms.ComboBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanel7 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents panel_payMethods As System.Windows.Forms.Panel
+    Friend WithEvents lbl_defaultPayMehtod As System.Windows.Forms.Label
+    Friend WithEvents cmo_defaultPayMethod As System.Windows.Forms.ComboBox
+    Friend WithEvents group_returns As GroupBox
+    Friend WithEvents chk_allowReturnsWithoutComment As CheckBox
+    Friend WithEvents chk_requestCountOnReserv As CheckBox
+    Friend WithEvents chk_barcodeHarvester As CheckBox
+    Friend WithEvents chk_dontPrintChequeOnNonCashPayment As CheckBox
+    Friend WithEvents chk_networkBigBuffer As CheckBox
+    Friend WithEvents group_sort As GroupBox
+End Class
+End Namespace
