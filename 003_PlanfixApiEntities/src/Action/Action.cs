@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Xml.Serialization;
 using Planfix.Api.Entities.Analitics;
 using Planfix.Api.Entities.Contacts;
-using Planfix.Api.Entities.Shared;
+using Planfix.Api.Entities;
 using Planfix.Api.Entities.Task;
 
 namespace Planfix.Api.Entities.Action
@@ -65,7 +65,7 @@ namespace Planfix.Api.Entities.Action
             if (!isok) return new Answer(response);
             var res = new Answer(response);
             // Id is copied only on an ok status. On any failure the entity keeps its previous Id.
-            if (res.Result != statuses.ok) return res;
+            if (res.Result != Answer.ResultTypes.Ok) return res;
             // Assumes an ok response always carries an "action" node; if it is absent this line
             // throws.
             entity.Id = ((ActionAddResponse) response).action.Id;

@@ -88,6 +88,7 @@ namespace Planfix.Api.Entities.Analitics
         }
     }
 
+    [XmlRoot("request")]
     public class RequestAnaliticGet : IRequest
     {
         [XmlElement(ElementName = "analitic")]

@@ -3,6 +3,7 @@ using System.Xml.Serialization;
 
 namespace Planfix.Api.Entities.Contacts
 {
+	[XmlRoot("request")]
 	public class RequestContactGet : IRequest
 	{
 		[XmlAttribute]

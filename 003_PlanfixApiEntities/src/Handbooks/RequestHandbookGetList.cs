@@ -9,6 +9,7 @@ namespace Planfix.Api.Entities.Handbooks
 	/// <summary>
 	/// Asks for every handbook in one call; there are no paging fields.
 	/// </summary>
+	[XmlRoot("request")]
 	public class RequestHandbookGetList:IRequest
 	{
 		[XmlAttribute]

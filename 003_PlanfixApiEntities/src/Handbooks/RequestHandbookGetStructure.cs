@@ -5,6 +5,7 @@ using Planfix.Api.Entities.Contacts;
 
 namespace Planfix.Api.Entities.Handbooks
 {
+	[XmlRoot("request")]
 	public class RequestHandbookGetStructure:IRequest
 	{
 		[XmlAttribute]

@@ -10,6 +10,7 @@ namespace Planfix.Api.Entities.Process
 	/// <summary>
 	/// The request holds only the account and the method. No paging or filter fields are sent.
 	/// </summary>
+	[XmlRoot("request")]
 	public class RequestProcessGetList : IRequest
 	{
 		[XmlElement(ElementName = "account")]

@@ -9,6 +9,7 @@ namespace Planfix.Api.Entities.Projects
 	/// Only the first page is asked for, with PageCurrent 1 and PageSize 100. A caller has to step
 	/// PageCurrent to read more than 100 projects.
 	/// </summary>
+	[XmlRoot("request")]
 	public class RequestProjectGetList : IRequest
 	{
 		[XmlAttribute(AttributeName = "method")]
