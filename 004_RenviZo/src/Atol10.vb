@@ -416,7 +416,7 @@ Public Class Atol10
         tellavel.devices.kkm.mainKkmDriver.close()
         ' The COM object is released and the shared reference cleared, so the next connect creates
         ' a new driver object.
-        Marshal.ReleaseComObject(tellavel.devices.kkm.mainKkmDriver)
+        If Marshal.IsComObject(tellavel.devices.kkm.mainKkmDriver) Then Marshal.ReleaseComObject(tellavel.devices.kkm.mainKkmDriver)
         tellavel.devices.kkm.mainKkmDriver = Nothing
         Return New tellavel.devices.kkm.actionResult With {.result = tellavel.devices.kkm.actionResult.results.done}
     End Function

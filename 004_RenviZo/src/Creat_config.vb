@@ -11,8 +11,8 @@ Module Creat_config
         Try
             ' A mode of none means first-time setup has not been done yet. The flag is set before
             ' the dialog opens.
-            If main.workMode = workModes.none Then
-                main.correctExit = True
+            If CyvaZa.main.workMode = workModes.none Then
+                CyvaZa.main.correctExit = True
                 'Первоначальные настройки
                 frm_FirstSetup.ShowDialog()
             End If
@@ -46,7 +46,7 @@ Module Creat_config
                 End If
 
                 'Добавляем в БД начальное значение баланса
-                If main.workMode <> workModes.home Then
+                If CyvaZa.main.workMode <> workModes.home Then
                     Dim table As DataTable = SQLSelect("SELECT value FROM config_numeric WHERE parametr='balance'").Tables(0)
                     ' The old INI value is copied only while no balance row exists. "ERROR" means
                     ' the INI value is absent. Non-numeric text makes CType throw, and the outer
@@ -55,7 +55,7 @@ Module Creat_config
                         Dim oldBalance As String = getSetup("Main", "minus_nal", "config.ini", True)
                         If oldBalance <> "ERROR" Then
                             Dim balance As Decimal = CType(oldBalance, Decimal)
-                            main.set_balance(-1, balance)
+                            CyvaZa.main.balance(-1) = balance
                         End If
 
                     End If

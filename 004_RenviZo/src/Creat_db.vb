@@ -25,9 +25,9 @@ Module Creat_db
                 con.Close()
             End If
             'проверяем соединение с базой
-            If IsNothing(mainBaseConnection) Then
-                mainBaseConnection = SQL.ConnectSQL(file, True)
-                mainBaseCommandStr = mainBaseConnection.CreateCommand
+            If IsNothing(Main.mainBaseConnection) Then
+                Main.mainBaseConnection = SQL.ConnectSQL(file, True)
+                Main.mainBaseCommandStr = Main.mainBaseConnection.CreateCommand
             End If
 
             ' Each step still runs when an earlier one fails; rez only records that some counted

@@ -38,7 +38,7 @@ Public Class Funcs
         End Sub
     End Class
 
-    Public Shared Function bottomLeftCorner(cnt As Windows.Forms.Control) As Point
+    Public Shared Function bottomLeftCorner(cnt As System.Windows.Forms.Control) As Point
 
         ' Screen coordinates of the control's bottom-left corner, used to place popups just below
         ' it.
@@ -202,7 +202,7 @@ Public Class Funcs
         Loop While (x <> 0)
     End Function
 
-    Public Shared Function getSheetsFromDocument(cmo As Windows.Forms.ComboBox, filePath As String) As String
+    Public Shared Function getSheetsFromDocument(cmo As System.Windows.Forms.ComboBox, filePath As String) As String
 
         Try
             If filePath.Length = 0 Then Return String.Empty
@@ -624,7 +624,7 @@ Public Class Funcs
         Try
 
             Dim date_time As DateTime = DateTime.MinValue
-            Dim Web As New Windows.Forms.WebBrowser
+            Dim Web As New System.Windows.Forms.WebBrowser
             Web.Navigate("https://nist.time.gov/actualtime.cgi?lzbc=siqm9b")
 
             ' Pumps messages for about two seconds so the WebBrowser can load on this thread. A
@@ -765,15 +765,15 @@ Public Class Funcs
 
     End Sub
 
-    Public Shared Sub showTip(title As String, msg As String, cntrl As Windows.Forms.Control,
+    Public Shared Sub showTip(title As String, msg As String, cntrl As System.Windows.Forms.Control,
                           Optional ico As ToolTipIcon = ToolTipIcon.Info,
-                          Optional isHelp As Boolean = False,
-                          Optional pos As TipPosition = TipPosition.bottom)
+                          Optional manual As Boolean = False,
+                          Optional position As TipPosition = TipPosition.bottom)
         Try
 
             Dim showHelp As Boolean = CyvaZa.design.showHelp
 
-            If isHelp And Not showHelp Then Return
+            If manual And Not showHelp Then Return
             With Main.tt
                 ' Main.tt is shared, so any tip already showing is removed first.
                 .RemoveAll()
@@ -803,7 +803,7 @@ Public Class Funcs
                 Debug.WriteLine("msg: " & msg)
 
                 Dim shift As Point = New Point(0, 0)
-                Select Case pos
+                Select Case position
                     Case TipPosition.center
                     Case TipPosition.top
                     Case TipPosition.bottom
@@ -813,11 +813,11 @@ Public Class Funcs
                     Case TipPosition.nearCursor
                         ' Converts the cursor's screen position into an offset from the control by
                         ' subtracting the control and form locations.
-                        shift = New Point(Windows.Forms.Cursor.Position.X - cntrl.Location.X - cntrl.FindForm.Location.X, Windows.Forms.Cursor.Position.Y - cntrl.Location.Y - cntrl.FindForm.Location.Y)
+                        shift = New Point(System.Windows.Forms.Cursor.Position.X - cntrl.Location.X - cntrl.FindForm.Location.X, System.Windows.Forms.Cursor.Position.Y - cntrl.Location.Y - cntrl.FindForm.Location.Y)
                         Debug.WriteLine("p:" & shift.ToString)
                 End Select
 
-                If pos = TipPosition.center Then
+                If position = TipPosition.center Then
                     .Show(msg, cntrl, delay)
                 Else
                     .Show(msg, cntrl, shift, delay)
@@ -1178,6 +1178,7 @@ Public Class Funcs
             companyMivinix
             ipDravitix
             qualerioGroup
+            ixvaDor
         End Enum
 
         Private partnerid As String = CyvaZa.main.partnerId
@@ -1384,7 +1385,7 @@ Public Class Funcs
 
         End Function
 
-        Public Shared Function copyOrMoveFile(sourcePath As String, destinationPath As String, overWrite As Boolean, deleteSource As Boolean) As Boolean
+        Public Shared Function copyOrMoveFile(sourcePath As String, destinationPath As String, overWrite As Boolean, Optional deleteSource As Boolean = False) As Boolean
 
             Try
 

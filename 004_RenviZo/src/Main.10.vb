@@ -155,7 +155,7 @@ Partial Public Class Main
                 .txt_nal_summ.Text = 0.ToString("F2")
                 ' The print box starts checked only when "print always" is on and a real printer
                 ' type is configured.
-                .chk_print.Checked = CyvaZa.devices.receiptPrinter.printAllways And Not CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.Null
+                .chk_print.Checked = CyvaZa.devices.receiptPrinter.printAllways And Not CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.none
                 .discount_reset()
                 ' Shows the next sale number as the last stored one plus one.
                 .lbl_sale_num.Text = (Funcs.lastSaleNumber() + 1).ToString

@@ -375,7 +375,7 @@ Partial Public Class Main
 
                 frm_secondMonitor.updateInfo()
 
-                If Not IsNothing(clientOrder) And Form.ActiveForm Is m_Main And
+                If Not IsNothing(clientOrder) And Form.ActiveForm Is My.Forms.m_Main And
                         Main.dg_basket.Rows.GetRowCount(DataGridViewElementStates.Visible) = 0 Then
                     MessageBox.Show("Продажа была создана из заказа № " & clientOrder.id & ", но все товара из списка были удалены. " & vbNewLine & vbNewLine & "Заказу присвоен статус ""В ожидании"".", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     resetSale()

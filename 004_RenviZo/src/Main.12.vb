@@ -162,7 +162,7 @@ Partial Public Class Main
                         End If
                     End If
 
-                    add_zip(False, False)
+                    Main.add_zip(False, False)
                     Nlogger.Debug($"Запись о продаже в базу завершена, возвращаю ИД: {saleId}, за {(Now - startDateTime).TotalSeconds.ToString("0.####")} сек")
 
                     Return saleId
@@ -233,15 +233,15 @@ Partial Public Class Main
                 Dim added = Now
 
 
-                If isChangeBasket Then Return
+                If Main.isChangeBasket Then Return
 
-                Dim ind As Integer = dg_basket.Rows.Count - 1
-                Dim goodId As Integer = dg_basket.Rows(ind).Cells(cGoodId.Index).Value
+                Dim ind As Integer = Main.dg_basket.Rows.Count - 1
+                Dim goodId As Integer = Main.dg_basket.Rows(ind).Cells(Main.cGoodId.Index).Value
 
                 Dim dts = SQLSelect("SELECT g.name, g.barcode, gc.name, g.ext1, g.ext2, g.ext3, g.ext4, g.ext5, g.priceC, g.price, gc.digits, gc.goods_type, g.set_status, gc.needComment, ag.stock, gc.is_marked, gc.is_ukr_excise FROM goods as g, goodsCategories as gc, all_goods as ag WHERE ag.id=g.id and g.group_id=gc.id and g.id=" & goodId).Tables(0)
                 If IsNothing(dts) Then
                     MessageBox.Show("Не удалось получить данные о товаре для добавления в корзину.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    dg_basket.Rows.RemoveAt(ind)
+                    Main.dg_basket.Rows.RemoveAt(ind)
                     Return
                 End If
 
@@ -271,38 +271,38 @@ Partial Public Class Main
                 If goodType = 1 Then count = 0
 
 
-                Dim dgr As DataGridViewRow = dg_basket.Rows(ind)
-                If dgr.Cells(cGoodCount.Index).Value Is Nothing Then
+                Dim dgr As DataGridViewRow = Main.dg_basket.Rows(ind)
+                If dgr.Cells(Main.cGoodCount.Index).Value Is Nothing Then
                 Else
-                    count = dgr.Cells(cGoodCount.Index).Value
+                    count = dgr.Cells(Main.cGoodCount.Index).Value
                 End If
 
-                If Not dgr.Cells(cGoodDiscount.Index).Value Is Nothing Then
-                    Discount = dgr.Cells(cGoodDiscount.Index).Value
+                If Not dgr.Cells(Main.cGoodDiscount.Index).Value Is Nothing Then
+                    Discount = dgr.Cells(Main.cGoodDiscount.Index).Value
                 End If
 
                 Dim ps As Integer = dr(12)
 
-                If cGoodImage.Visible Then
+                If Main.cGoodImage.Visible Then
                     Try
-                        dgr.Cells(cGoodImage.Index).Value = frm_goodImage.getGoodImage(goodId)
+                        dgr.Cells(Main.cGoodImage.Index).Value = frm_goodImage.getGoodImage(goodId)
                     Catch ex As Exception
                         Nlogger.Debug(ex, "Не удалось добавить изображение из файла")
                     End Try
                 End If
 
-                dgr.Cells(cModId.Index).Value = -1
+                dgr.Cells(Main.cModId.Index).Value = -1
                 If ps = 2 Then
                     'Добавление состава набора
                     dgr.Visible = False
 
-                    Dim setCount As Decimal = dgr.Cells(cGoodCount.Index).Value
+                    Dim setCount As Decimal = dgr.Cells(Main.cGoodCount.Index).Value
                     Dim setgoods As DataTable = SQLSelect("SELECT good_id, count, discount FROM good_sets WHERE parent_id=" & goodId & " and is_deleted = 0").Tables(0)
                     For Each obj As DataRow In setgoods.Rows
                         Dim good_id As Integer = obj(0)
                         Dim cnt As Decimal = CDec(obj(1)) * If(setCount = 0, 1, setCount)
                         Dim dis As Decimal = obj(2)
-                        dg_basket.Rows.Add(good_id, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cnt, dis)
+                        Main.dg_basket.Rows.Add(good_id, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cnt, dis)
                     Next
                 Else
                     If ps = 3 Then
@@ -313,7 +313,7 @@ Partial Public Class Main
                             dgr.Visible = False
                         Else
                             goodName = goodName + " [" & selectedmodificator.name & "]"
-                            dgr.Cells(cModId.Index).Value = selectedmodificator.id
+                            dgr.Cells(Main.cModId.Index).Value = selectedmodificator.id
                         End If
                     End If
 
@@ -322,7 +322,7 @@ Partial Public Class Main
                         Do
                             CommentValue = frm_goodComment._show("", goodName, True, -1, goodType = 6 OrElse isMarked OrElse isUkrExcise, False)
                             If goodType = 6 Then
-                                Select Case checkCommentForAlcohol(dgr, CommentValue)
+                                Select Case Main.checkCommentForAlcohol(dgr, CommentValue)
                                     Case 0
                                         dgr.Visible = False
                                         Return
@@ -339,7 +339,7 @@ Partial Public Class Main
                         Loop
                         If isMarked Then
                             'Проверяем, не сигареты
-                            Select Case checkCommentForSigarets(dgr, CommentValue)
+                            Select Case Main.checkCommentForSigarets(dgr, CommentValue)
                                 Case 0
                                 Case 1
                             End Select
@@ -368,17 +368,17 @@ Partial Public Class Main
                     dgr.Cells(14).Value = goodType
                     dgr.Cells(15).Value = digits
 
-                    dgr.Cells(cComment.Index).Value = CommentValue
-                    dgr.Cells(cComment.Index).Tag = set_status
+                    dgr.Cells(Main.cComment.Index).Value = CommentValue
+                    dgr.Cells(Main.cComment.Index).Tag = set_status
 
                     dgr.Cells(11).Style.Format = countFormat(digits)
-                    dgr.Cells(cStock.Index).Value = stock
-                    dgr.Cells(cStock.Index).Style.Format = countFormat(digits)
-                    dg_basket.ClearSelection()
+                    dgr.Cells(Main.cStock.Index).Value = stock
+                    dgr.Cells(Main.cStock.Index).Style.Format = countFormat(digits)
+                    Main.dg_basket.ClearSelection()
                     dgr.Selected = True
 
-                    If (goodType = 1 Or CyvaZa.main.requestCountForAllGoods) And Not set_status And Not notRequestCount Then
-                        curBarcodeField = Nothing
+                    If (goodType = 1 Or CyvaZa.main.requestCountForAllGoods) And Not set_status And Not Main.notRequestCount Then
+                        Main.curBarcodeField = Nothing
                         Beep()
 
                         Dim isFreePrice As Boolean = False
@@ -391,11 +391,11 @@ Partial Public Class Main
                         End If
 
                         Dim cs As New count
-                        Dim needDoubleCommaAsPoint As Boolean = Not dgr.Cells(cGoodBarcode.Index).Value.ToString.StartsWith(CyvaZa.devices.barcodeScaner.weightBarcodePrefix)
-                        If Not cs._setCount(dg_basket, cGoodName.Index, cGoodCount.Index, cGoodPrice.Index, cDigits.Index, cGoodType.Index, "", "", isFreePrice Or goodType = 2, "", False, -1, False, needDoubleCommaAsPoint) Then
-                            dgr.Cells(cGoodCount.Index).Value = 0
+                        Dim needDoubleCommaAsPoint As Boolean = Not dgr.Cells(Main.cGoodBarcode.Index).Value.ToString.StartsWith(CyvaZa.devices.barcodeScaner.weightBarcodePrefix)
+                        If Not cs._setCount(Main.dg_basket, Main.cGoodName.Index, Main.cGoodCount.Index, Main.cGoodPrice.Index, Main.cDigits.Index, Main.cGoodType.Index, "", "", isFreePrice Or goodType = 2, "", False, -1, False, needDoubleCommaAsPoint) Then
+                            dgr.Cells(Main.cGoodCount.Index).Value = 0
                         End If
-                        curBarcodeField = txt_shtrih
+                        Main.curBarcodeField = Main.txt_shtrih
                     End If
                 End If
 

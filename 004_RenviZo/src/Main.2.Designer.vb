@@ -31,7 +31,7 @@ Partial Class Main
     Friend WithEvents ToolStripStatusLabel11 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lbl_users As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripStatusLabel13 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents _Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents miОтчеты As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents СменитьТочкуToolStrip As System.Windows.Forms.ToolStripMenuItem

@@ -34,8 +34,8 @@ Partial Public Class Main
 	Public Shared KazanRepay As KazanPay = KazanPay.none
 	Private Shared addZipLockObj As Object = New Object()
 
-	Public WithEvents _Timer3 As New System.Windows.Forms.Timer
-	Dim tt As New ToolTip
+	Public WithEvents Timer3 As New System.Windows.Forms.Timer
+	Friend Shared tt As New ToolTip
 	Dim mercuryDevId As Integer = -1
 	Dim _clientId As Integer = -1
 	Dim _clientDiscount As Decimal = 0
@@ -164,13 +164,13 @@ Partial Public Class Main
 			End If
 
 			If CyvaZa.design.fullScreen Then
-				Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None
-				Me.WindowState = Windows.Forms.FormWindowState.Maximized
+				Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+				Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
 				cmd_close.Visible = True
 			Else
 				' The sizable border is restored only when a previous full-screen activation
 				' removed it.
-				If Me.FormBorderStyle = Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+				If Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None Then Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Sizable
 				Me.StartPosition = FormStartPosition.CenterScreen
 				cmd_close.Visible = False
 			End If
@@ -306,7 +306,7 @@ Partial Public Class Main
         Dim activeGroups = groups.Where(Function(x) Not x.isDeleted).ToList()
         Dim type = CyvaZa.devices.receiptPrinter.type
         ' This only warns. Nothing is blocked, and the caller continues as before.
-        If activeGroups.Any(Function(x) x.markedType <> tellavel.db.goodsAndCategories.groups.markedTypes.NoneType) AndAlso (Not (type = CyvaZa.devices.receiptPrinter.types.atolKKM Or type = CyvaZa.devices.receiptPrinter.types.shtrihMKKM Or type = CyvaZa.devices.receiptPrinter.types.atol10Kkm)) Then
+        If activeGroups.Any(Function(x) x.markedType <> tellavel.db.goodsAndCategories.MarkedProductionTypes.none) AndAlso (Not (type = CyvaZa.devices.receiptPrinter.types.atolKKM Or type = CyvaZa.devices.receiptPrinter.types.shtrihMKKM Or type = CyvaZa.devices.receiptPrinter.types.atol10Kkm)) Then
             'Если есть хоть одна активная маркированная группа и ККМ не АТОЛ или ШтрихM
             MessageBox.Show("Работа с маркируемой продукцией доступна только для ККМ АТОЛ или Штрих-М!", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return

@@ -227,7 +227,7 @@ Partial Public Class Main
         showComment()
         ComPortOpen()
         ' инициализации pos-принтера
-        If Not (CyvaZa.netWork.state = CyvaZa.netWorkState.client And CyvaZa.devices.receiptPrinter.printOnServer) Then InitializeDriversForPrintingDevice()
+        If Not (CyvaZa.netWork.state = CyvaZa.netWorkState.client And CyvaZa.devices.receiptPrinter.printOnServer) Then kkmPrinters.InitializeDriversForPrintingDevice()
         initializeScale()
 
         ' The basket number stays hidden until the first basket switch.

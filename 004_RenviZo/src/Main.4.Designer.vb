@@ -13,7 +13,7 @@ Partial Class Main
     Friend WithEvents miGoodComment As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents lbl_basketNumText As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents lbl_basketNum As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents _timer2 As System.Windows.Forms.Timer
+    Friend WithEvents timer2 As System.Windows.Forms.Timer
     Friend WithEvents miЕГАИС As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ЖурналПродажToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator

@@ -29,7 +29,7 @@ Partial Public Class Main
 
 
             ' Nothing is written or asked of the customer until the server answers.
-            If Not sendPingToServer(False, 3) Then
+            If Not TellavelClient.sendPingToServer(False, 3) Then
                 MessageBox.Show("Продажа не была завершена, т.к. нет связи с сервером. ", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return -1
             End If
@@ -186,7 +186,7 @@ Partial Public Class Main
             ' The printer may total the check differently, because prices go out with discounts
             ' and rounding applied. A correction of 0.03 is shown as 3 kopecks, and the printed
             ' total becomes totalSumm - 0.03. The sale continues only if the user answers Yes.
-            Dim correctionForPrinter As Decimal = getCorrectionWithOnlineKkm(dt_goodsToSale, paymentSumm.ToArray, discountOnSale)
+            Dim correctionForPrinter As Decimal = kkmPrinters.getCorrectionWithOnlineKkm(dt_goodsToSale, paymentSumm.ToArray, discountOnSale)
             If correctionForPrinter <> 0 Then
                 If MessageBox.Show("При печати на Онлайн-ККМ сумма чека будет отличаться на " & (Math.Abs(correctionForPrinter) * 100).ToString("##0") & " копеек от расчета программы и составит:  " & (totalSumm - correctionForPrinter).ToString("N2") & vbCrLf &
                                 vbCrLf & "Данная ситуация связана с необходимостью выполнения требований 54-ФЗ, где информация о ценах передается с учетом скидок\округлений\баллов. Вы можете изменить содержимое чека, чтобы избежать возникновения данной ситуации." & vbCrLf &

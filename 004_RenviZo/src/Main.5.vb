@@ -200,9 +200,9 @@ Partial Public Class Main
                 Dim reg As New Regex("[0-9]+$")
 
                 If CInt(reg.Match(updateVersion).Value) > CInt(reg.Match(Application.ProductVersion).Value) Then
-                    ' A manual update is requested when auto-update is off or the network state is
-                    ' not norm.
-                    If Not CyvaZa.main.autoUpdate Or CyvaZa.netWork.state <> CyvaZa.netWork.allStates.norm Then
+                    ' A manual update is requested when auto-update is off or the program works in a
+                    ' network (the normal state is off).
+                    If Not CyvaZa.main.autoUpdate Or CyvaZa.netWork.state <> CyvaZa.netWorkState.off Then
 
                         showNotification("TELLAVEL.Market - доступна новая версия", "Доступна версия " & updateVersion & ". Автоматическое обновление отключено, необходимо обновить программу вручную! .", 15, False)
                     Else
@@ -515,7 +515,7 @@ skip1:
         End Try
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles _Timer1.Tick
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
 
             If Not IsNothing(_downTime) Then
@@ -549,7 +549,7 @@ skip1:
     End Sub
 
 
-    Private Sub getDataFromPort() Handles _timer2.Tick
+    Private Sub getDataFromPort() Handles timer2.Tick
 
         ' Cleared on every tick so only digits read in this tick reach the field.
         BarcodeByScaner = String.Empty

@@ -58,7 +58,7 @@ Partial Public Class Main
             ' Nothing argument throws on .Length and ends in the Catch.
             If nonPassDBpath.Length = Nothing Then nonPassDBpath = Paths.AppDataPath & "\tellavel.online"
             'проверяем существование папки
-            fileSystem.exitsOrCreateDirectory(nonPassDBpath)
+            Funcs.fileSystem.exitsOrCreateDirectory(nonPassDBpath)
             'копируем файл общей базы данных
             If Not Directory.Exists(Paths.AppDataPath & "\tellavel.online") Then Directory.CreateDirectory(Paths.AppDataPath & "\tellavel.online")
             File.Copy(Paths.AppDataPath & "\main.db", nonPassDBpath & "\nc.db", True)
@@ -117,14 +117,14 @@ Partial Public Class Main
 
                 ' uploadNonCryptDataBase has already created this folder. This check catches the
                 ' case where that failed.
-                If Not fileSystem.exitsOrCreateDirectory(tmpPath) Then
+                If Not Funcs.fileSystem.exitsOrCreateDirectory(tmpPath) Then
                     Nlogger.Error("не удалось создать временную папку для выгрузки данных")
                     Return False
                 End If
 
                 ' The copy is renamed to main.db, so that is the file name inside the zip.
                 Dim copyNonCryptDbPath As String = tmpPath & "\main.db"
-                If Not fileSystem.copyOrMoveFile(tmpPath & "\nc.db", copyNonCryptDbPath, True, True) Then
+                If Not Funcs.fileSystem.copyOrMoveFile(tmpPath & "\nc.db", copyNonCryptDbPath, True, True) Then
                     Nlogger.Error("Не удалось скопировать базу незашифрованную БД для выгрузки данных для мобильного приложения")
                     Return False
                 End If
@@ -134,11 +134,11 @@ Partial Public Class Main
                 Nlogger.Debug("База подготовлена для мобильного приложения")
 
 
-                If Not fileSystem.exitsOrCreateDirectory(remoteControl.mobileSyncPath) Then
+                If Not Funcs.fileSystem.exitsOrCreateDirectory(remoteControl.mobileSyncPath) Then
                     Nlogger.Error("Не удалось создать папку для выгрузки данных для мобильного приложения")
                     Return False
                 End If
-                If Not fileSystem.copyOrMoveFile(tmpPath & "\" & getTellavelID() & ".zip", remoteControl.mobileSyncPath & "\" & getTellavelID() & ".zip", True) Then
+                If Not Funcs.fileSystem.copyOrMoveFile(tmpPath & "\" & getTellavelID() & ".zip", remoteControl.mobileSyncPath & "\" & getTellavelID() & ".zip", True) Then
                     Nlogger.Error("Не удалось скопировать файл архива для мобильного прилоежния")
                     Return False
                 End If
@@ -198,7 +198,7 @@ Partial Public Class Main
                 Debug.WriteLine(fileJsonData)
                 File.WriteAllText(tmpPath & "\" & getTellavelID() & ".json", fileJsonData)
                 Shell(Paths.z7 & " a -tzip """ & tmpPath & "\" & getTellavelID() & ".zip2"" -pARCHIVE_PASSWORD """ & tmpPath & "\" & getTellavelID() & ".json""", AppWinStyle.Hide, True)
-                If Not fileSystem.copyOrMoveFile(tmpPath & "\" & getTellavelID() & ".zip2", remoteControl.mobileSyncPath & "\" & getTellavelID() & ".zip2", True) Then
+                If Not Funcs.fileSystem.copyOrMoveFile(tmpPath & "\" & getTellavelID() & ".zip2", remoteControl.mobileSyncPath & "\" & getTellavelID() & ".zip2", True) Then
                     Nlogger.[Error]("Не удалось скопировтаь файл zip2 для мобильного приложения")
                     Return False
                 End If
@@ -222,7 +222,7 @@ Partial Public Class Main
         End Try
 
     End Function
-    Private Sub _Timer3_Tick(sender As Object, e As EventArgs) Handles _Timer3.Tick
+    Private Sub _Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick
         Try
 
             Dim currentTime As DateTime = Now
@@ -419,7 +419,7 @@ Partial Public Class Main
     Private Function exportDbToFile() As Boolean
         Try
             Nlogger.Debug("Выгрузка БД в файл по расписанию")
-            If Not fileSystem.exitsOrCreateDirectory(CyvaZa.exportImport.dbExportToFile.filePath) Then
+            If Not Funcs.fileSystem.exitsOrCreateDirectory(CyvaZa.exportImport.dbExportToFile.filePath) Then
                 Nlogger.Error("Папка для выгрузки БД в файл не найдена и ее не удалось создать")
                 Return False
             Else
@@ -471,10 +471,10 @@ Partial Public Class Main
         If txt_nal_summ.ReadOnly Then
             txt_shtrih.Focus()
             If certificatesInBasket.Count > Nothing Then
-                showTip("Сумма активированных сертификатов", "Это сумма сертификатов, которые были активированы для данной продажи." & vbCrLf & "Нажмите ИТОГ, чтобы ввести сумму для других способов оплаты.", txt_nal_summ, ToolTipIcon.Info, default_position:=TipPosition.bottom)
+                showTip("Сумма активированных сертификатов", "Это сумма сертификатов, которые были активированы для данной продажи." & vbCrLf & "Нажмите ИТОГ, чтобы ввести сумму для других способов оплаты.", txt_nal_summ, ToolTipIcon.Info, position:=TipPosition.bottom)
             End If
             If clientOrder IsNot Nothing Then
-                showTip("Сумма предоплаты по заказу", "Это сумма предоплаты, которую внес покупатель для заказа." & vbCrLf & "Нажмите ИТОГ, чтобы ввести сумму для других способов оплаты.", txt_nal_summ, ToolTipIcon.Info, default_position:=TipPosition.bottom)
+                showTip("Сумма предоплаты по заказу", "Это сумма предоплаты, которую внес покупатель для заказа." & vbCrLf & "Нажмите ИТОГ, чтобы ввести сумму для других способов оплаты.", txt_nal_summ, ToolTipIcon.Info, position:=TipPosition.bottom)
             End If
         Else
             ' 0.ToString("F2") uses the current culture, so this matches "0,00" or "0.00".
@@ -605,9 +605,9 @@ Partial Public Class Main
         wait.UdpateStatusText(locate.getStr(locate.strs.завершениеРаботы))
         ' The timers are stopped first so no scheduled job starts during shutdown. They are not
         ' restarted if the exit fails.
-        _Timer1.Stop()
-        _timer2.Stop()
-        _Timer3.Stop()
+        Timer1.Stop()
+        timer2.Stop()
+        Timer3.Stop()
         Try
             ZidiumHelper.sendAppExit()
             formsDesign.saveFormSize(Me, dg_basket)

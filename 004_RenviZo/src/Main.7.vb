@@ -42,7 +42,7 @@ Partial Public Class Main
             End If
             ' The correct-exit flag is set before the backup and archive are created.
             CyvaZa.main.correctExit = True   ' 2. Отмечаем что корректный выход
-            Backup()    ' 3. создаем бекап
+            BackupUpdate.Backup()    ' 3. создаем бекап
 
             add_zip(True, True)
 
@@ -199,7 +199,7 @@ Partial Public Class Main
                 Exit Sub
             End If
             Dim _cL As client = client.getClientById(_clientId)
-            Dim _gR As group = group.getGroupById(_cL.groupId)
+            Dim _gR As clientsAndGroups.group = clientsAndGroups.group.getGroupById(_cL.groupId)
             Nlogger.Debug("Получаю суммы покупателя")
             Dim clientSumms As client.clientSumms = _cL.getSumms(client.clientSumms.sourses.both)
 

@@ -138,7 +138,7 @@ Public Class SalePoint
             Nlogger.Debug("Начинаю загружать информацию по точке с ИД:" & pointId)
 
             'Читаем файл с настройками рассылки текущей точки.
-            Dim remoteControlSet As String = TELLAVEL.INIs.GetINIsetup("main", "remoteControl", remoteControl.dataPath & "\" & pointId & ".ini", False)
+            Dim remoteControlSet As String = INIs.GetINIsetup("main", "remoteControl", remoteControl.dataPath & "\" & pointId & ".ini", False)
 
             'Получаем - включен ли удаленный контроль в конфигурационном файле TELLAVEL.Market в у нас И у точки, данные из которой в данный момент загружаем
             Main.selectedPoint.remoteControl = CBool(CBool(CType(IIf(remoteControlSet.ToLower = "true", "1", "0"), Integer)) And CBool(CType(IIf(remoteControl.enableRemoteControl, "1", "0"), Integer)))

@@ -8,7 +8,7 @@ Partial Class Sens_main
     Private Sub Sense_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ch = True
         Try
-            If readOnlyMode = True Then MsgBox("Режим КАФЕ недоступен в режиме Read Only") : Close()
+            If Main.readOnlyMode = True Then MsgBox("Режим КАФЕ недоступен в режиме Read Only") : Close()
             If CyvaZa.main.workMode = CyvaZa.workModes.home Then MessageBox.Show("Выполнение данного действия недопустимо в режиме Дом\Офис", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning) : Me.Close() : Return
             ' btnW must be set before MenuCreate, because createButton sizes every tile from it.
             btnW = cafe.menuButtonWidth

@@ -24,7 +24,7 @@ Partial Public Class Sens_main
             GC.Collect()
             ' Every menu action first needs the server to answer within 3 attempts. Otherwise the
             ' user is told and nothing changes.
-            If Not sendPingToServer(onlyCheck:=False, attempts:=3) Then
+            If Not sendPingToServer(fromSetting:=False, pingTime:=3) Then
                 MessageBox.Show("Действие невозможно выполнить. т.к. нет связи с сервером.", "TELLAVEL.Market - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -234,7 +234,7 @@ Partial Public Class Sens_main
                 Exit Sub
             End If
 
-            If Not sendPingToServer(onlyCheck:=False, attempts:=3) Then
+            If Not sendPingToServer(fromSetting:=False, pingTime:=3) Then
                 MessageBox.Show("Действие невозможно выполнить. т.к. нет связи с сервером.", "TELLAVEL.Market - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If

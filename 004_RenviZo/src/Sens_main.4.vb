@@ -9,7 +9,7 @@ Partial Public Class Sens_main
 
     Private Sub cmd_ok_click() Handles cmd_OK.MouseUp, cmd_OK.Click
         Try
-            If sendPingToServer(False, 3) = False Then
+            If TellavelClient.sendPingToServer(False, 3) = False Then
                 MessageBox.Show("Действие невозможно выполнить. т.к. нет связи с сервером.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -92,7 +92,7 @@ Partial Public Class Sens_main
                 ' As a client, a failed server close returns False and the order stays open. Only
                 ' the server's own database is updated locally.
                 If CyvaZa.netWork.state = CyvaZa.netWorkState.client Then
-                    If sendCloseCafeOrderToServer(orderId, saleId, summIn) = False Then
+                    If TellavelClient.sendCloseCafeOrderToServer(orderId, saleId, summIn) = False Then
                         Nlogger.Debug("Заказ не был закрыт на сервере, возможно из-за ошибки")
                         'НЕ ИЗМЕНЯЕМ ФЛАГ ОПЛАЧЕН
                         Return False
@@ -218,7 +218,7 @@ Partial Public Class Sens_main
             Next
 
             If CyvaZa.netWork.state = CyvaZa.netWorkState.client Then
-                Dim oId As Integer = sendSaveOrderToServer(newOrder, orderId, tableNum, peoplesCount, _clientId)
+                Dim oId As Integer = TellavelClient.sendSaveOrderToServer(newOrder, orderId, tableNum, peoplesCount, _clientId)
 
                 ' Only a positive id counts as saved; otherwise the label keeps its old number.
                 If oId > 0 Then
@@ -383,7 +383,7 @@ Partial Public Class Sens_main
 
     Private Sub cmd_add_to_old_Click(sender As Object, e As EventArgs) Handles cmd_active_orders.MouseUp
         'если есть связь с сервером -- открываем список активных столиков
-        If sendPingToServer(False, 3) = False Then
+        If TellavelClient.sendPingToServer(False, 3) = False Then
             MessageBox.Show("Действие невозможно выполнить. т.к. нет связи с сервером.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If

@@ -154,7 +154,7 @@ Partial Public Class Sens_main
     End Sub
 
     Private Sub mi_getGoodsReport_Click(sender As Object, e As EventArgs) Handles mi_getGoodsReport.Click
-        getGoodsReport()
+        kkmPrinters.getGoodsReport()
     End Sub
 
     Private Sub cmd_ok_click(sender As Object, e As EventArgs) Handles cmd_OK.Click, cmd_OK.MouseUp

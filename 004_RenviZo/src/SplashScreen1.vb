@@ -413,7 +413,7 @@ Public NotInheritable Class SplashScreen1
                 If BackupUpdate.update_at_start() Then
                     Nlogger.Debug("Обнаружено обновление программы")
                     Dim loadBeta = CyvaZa.main.updateBetaChanel
-                    Dim restarter = Funcs.Paths.AppPath & "\TELLAVEL.Restarter.exe"
+                    Dim restarter = Funcs.Paths.AppPath & "\Restarter\App.Restarter.exe"
                     If System.IO.File.Exists(restarter) Then
                         Nlogger.Debug("Запускаем Restarter для установки обновления")
 
@@ -421,14 +421,15 @@ Public NotInheritable Class SplashScreen1
                         Application.DoEvents()
                         Thread.Sleep(200)
                         ' The path is quoted because the program folder may contain spaces.
-                        ' "/beta" is passed only when the beta channel is enabled.
-                        Process.Start("""" & restarter & """", If(loadBeta, "/beta", ""))
+                        ' "/beta" or "/release" names the channel's folder, where the updater and
+                        ' update_at_start look for the update.
+                        Process.Start("""" & restarter & """", If(loadBeta, "/beta", "/release"))
                         ' -2 makes the caller exit without a message so the updater can replace
                         ' the program files.
                         Return -2
                     Else
                         ' Without the updater the update is skipped and startup continues.
-                        Nlogger.Warn("Не найден файл TELLAVEL.Restarter.exe")
+                        Nlogger.Warn("Не найден файл Restarter\App.Restarter.exe")
                     End If
                 End If
             Catch ex As Exception

@@ -8,7 +8,7 @@ Public Class tellavelShop
             Dim deltaFolder As String = CyvaZa.remoteControl.dataPath & "\Delta_v3\" & KEY.getTellavelID("key.tellavel")
             ' When the directory check returns False, there is nothing to process and the pass
             ' counts as success.
-            If Not fileSystem.exitsOrCreateDirectory(deltaFolder) Then Return True
+            If Not Funcs.fileSystem.exitsOrCreateDirectory(deltaFolder) Then Return True
 
             Dim dirDelta As New DirectoryInfo(deltaFolder)
             Dim fGML() As FileSystemInfo = dirDelta.GetFileSystemInfos("*.gml")

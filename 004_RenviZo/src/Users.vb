@@ -31,13 +31,13 @@ Public Class Users
                 ' cell. Code 100 is the one the super-administrator check counts.
                 Select Case rules
                     Case 10
-                        rules_str = locate.getTranslatedInterfaceStr(locate.stringsForInterface.продавец)
+                        rules_str = locate.getStr(locate.strs.продавец)
                     Case 20
-                        rules_str = locate.getTranslatedInterfaceStr(locate.stringsForInterface.менеджер)
+                        rules_str = locate.getStr(locate.strs.менеджер)
                     Case 30
-                        rules_str = locate.getTranslatedInterfaceStr(locate.stringsForInterface.администратор)
+                        rules_str = locate.getStr(locate.strs.администратор)
                     Case 100
-                        rules_str = locate.getTranslatedInterfaceStr(locate.stringsForInterface.суперадминистратор)
+                        rules_str = locate.getStr(locate.strs.суперадминистратор)
                 End Select
 
                 rows(i) = New DataGridViewRow
@@ -70,7 +70,7 @@ Public Class Users
     Public Sub user_edit()
         ' Editing needs exactly one selected row; zero or several are refused with a message.
         If dg_users.SelectedRows.Count <> 1 Then
-            MessageBox.Show(locate.getTranslatedMsg(locate.stringsForMsgs.должнаБытьВыбранаОднаЗапись), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(locate.getMsg(locate.stringsForMsgs.должнаБытьВыбранаОднаЗапись), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
         Dim id As Integer = dg_users.SelectedRows(0).Cells(0).Value
@@ -84,7 +84,7 @@ Public Class Users
         Try
             Dim cnt As Integer = dg_users.SelectedRows.Count
             If cnt = 0 Then
-                MessageBox.Show(locate.getTranslatedMsg(locate.stringsForMsgs.необходимоВыбратьХотяБыОднуЗапись), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(locate.getMsg(locate.stringsForMsgs.необходимоВыбратьХотяБыОднуЗапись), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
 
@@ -105,7 +105,7 @@ Public Class Users
 
             Dim cnt_super As Integer = dt.Rows(0)(0)
             If cnt_super = 0 Then
-                MessageBox.Show(locate.getTranslatedMsg(locate.stringsForMsgs.приВыполненииДанногоДействияНеОстанетсяСуперАдминистратора), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                MessageBox.Show(locate.getMsg(locate.stringsForMsgs.приВыполненииДанногоДействияНеОстанетсяСуперАдминистратора), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
 

@@ -32,9 +32,9 @@ Namespace RenviZo
         End Function
 
         Private Shared Function checkMyEXE() As Boolean
-            ' These names have no folder, so they resolve against the current working directory,
+            ' These paths are relative, so they resolve against the current working directory,
             ' not the program folder.
-            Return ({"TELLAVEL.Restarter.exe", "TELLAVEL.Updater.exe"}.All(Function(iFile) File.Exists(iFile)))
+            Return ({"Restarter\App.Restarter.exe", "Updater\App.Updater.exe"}.All(Function(iFile) File.Exists(iFile)))
         End Function
 
         Private Shared Function checkFRtempl2() As Boolean

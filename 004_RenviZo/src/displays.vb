@@ -2,14 +2,14 @@ Namespace RenviZo
 Public Class displays
 
     ''' <summary>
-    ''' Creates the COM object only once and caches it in devices.shtrihMdisplay. A failed attempt
+    ''' Creates the COM object only once and caches it in Main.devices.shtrihMdisplay. A failed attempt
     ''' caches nothing, so the next call tries again.
     ''' </summary>
     Public Shared Function loadShtrihM() As Boolean
         Try
-            If IsNothing(devices.shtrihMdisplay) Then
+            If IsNothing(Main.devices.shtrihMdisplay) Then
                 Nlogger.Debug("Подключаем драйвер дисплея  Штрих-М")
-                devices.shtrihMdisplay = CreateObject("DrvDspl.v1_2")
+                Main.devices.shtrihMdisplay = CreateObject("DrvDspl.v1_2")
             Else
                 Nlogger.Debug("Драйвер дисплея ШТРИХ-М  уже был подключен")
             End If
@@ -34,9 +34,9 @@ Public Class displays
     ''' </summary>
     Public Shared Function loadAtol() As Boolean
         Try
-            If IsNothing(devices.atolDisplay) Then
+            If IsNothing(Main.devices.atolDisplay) Then
                 Nlogger.Debug("Подключаем драйвер дисплея ATOL")
-                devices.atolDisplay = CreateObject("AddIn.Line45")
+                Main.devices.atolDisplay = CreateObject("AddIn.Line45")
             Else
                 Nlogger.Debug("Драйвер дисплея ATOL  уже был подключен")
             End If
@@ -56,7 +56,7 @@ Public Class displays
     ''' An unrecognised display type sends nothing. The senders' success or failure results are
     ''' discarded here.
     ''' </summary>
-    Shared Sub sendText(ByVal strArray As String())
+    Shared Sub sendText(ByVal ParamArray strArray As String())
         Select Case CyvaZa.devices.display.type
             Case CyvaZa.devices.display.types.escPos
                 sendToEscPos(strArray)
@@ -71,9 +71,9 @@ Public Class displays
         Try
             ' Serialises use of the shared driver object, so concurrent callers cannot interleave
             ' clear and write calls.
-            SyncLock lockObj
+            SyncLock Main.lockObj
                 If Not loadAtol() Then Return False
-                With devices.atolDisplay
+                With Main.devices.atolDisplay
                     Nlogger.Debug("Инициализация дисплея ATOL")
                     .DeviceEnabled = True
                     ' The driver is enabled, a window is created and the display is cleared on
@@ -103,9 +103,9 @@ Public Class displays
 
     Private Shared Function sendToShtrih(ByVal strArray As String()) As Boolean
         Try
-            SyncLock lockObj
+            SyncLock Main.lockObj
                 If Not loadShtrihM() Then Return False
-                With devices.shtrihMdisplay
+                With Main.devices.shtrihMdisplay
                     Nlogger.Debug("Инициализация дисплея Штрих-М")
                     .InitialDispl()
                     Nlogger.Debug("Очистка дисплея Штрих-М")

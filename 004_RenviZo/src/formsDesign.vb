@@ -178,7 +178,7 @@ Public Class formsDesign
     ''' <param name="lightBtns">Светлые кнопки</param>
     ''' <param name="darkButtons">Темные кнопки</param>
     Public Shared Sub setButtonStyle(cmd_ok As Button,
-                                     cmd_cancel As Button,
+                                     Optional cmd_cancel As Button = Nothing,
                                      Optional ByVal lightBtns As Button() = Nothing,
                                      Optional ByVal darkButtons As Button() = Nothing)
 

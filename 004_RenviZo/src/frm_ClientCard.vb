@@ -261,7 +261,7 @@ Public Class frm_ClientCard
 
     Private Sub txt_card_TextChanged(ByVal sender As Object, e As EventArgs) Handles txt_card.TextChanged
         '' если у нас есть нестандартный считыватель карт, то убираем всякие преффиксы и суффиксы
-        If CyvaZa.devices.magnitCardReader.type <> devices.modMagnitCardReader.readerTypes.stendart Then
+        If CyvaZa.devices.magnitCardReader.type <> Main.devices.modMagnitCardReader.readerTypes.stendart Then
             Dim magPrefix As String = CyvaZa.devices.magnitCardReader.prefix
             Dim magSuffix As String = CyvaZa.devices.magnitCardReader.suffix
             ' Tries the raw text first, then the text passed through

@@ -70,7 +70,7 @@ Public Class frm_Credits
             chk_showClosed.Checked = False
             loadCreditList()
             ' Read-only mode hides the payment button only after the list has loaded.
-            If readOnlyMode Then cmd_payment.Visible = False
+            If Main.readOnlyMode Then cmd_payment.Visible = False
         Catch ex As Exception
             frm_errorMsg.error("Ошибка загрузки формы должников", ex, True)
         End Try
@@ -127,7 +127,7 @@ Public Class frm_Credits
                 MessageBox.Show("Выполнение данного действия недопустимо в режиме Дом\Офис", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            If sendPingToServer(False, 3) = False Then
+            If TellavelClient.sendPingToServer(False, 3) = False Then
                 MessageBox.Show("Внесение платежа по задолженности недоступно, т.к. нет связи с сервером.", "TELLAVEL.Market - внесение платежа по задолженности", MessageBoxButtons.OK, MessageBoxIcon.Exclamation) : Exit Sub
             End If
             Dim dgSelRowsCount As Integer = dg_credits.SelectedRows.Count
@@ -185,7 +185,7 @@ Public Class frm_Credits
 
                 ' A failed row shows a message and the loop carries on with the remaining rows.
                 If CyvaZa.netWork.state = CyvaZa.netWorkState.client Then
-                    If sendCreditPaymentToServer(saleId, defSumm, payMethod, creditUserId) = False Then
+                    If TellavelClient.sendCreditPaymentToServer(saleId, defSumm, payMethod, creditUserId) = False Then
                         MessageBox.Show("Не удалось передать информацию о платеже по задолженности на сервер", "TELLAVEL.Market - внесение платежа по задолженности", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 Else
@@ -210,7 +210,7 @@ Public Class frm_Credits
             ' branch.
             If CyvaZa.devices.receiptPrinter.FfdVersion > 1 AndAlso (transType = CyvaZa.devices.receiptPrinter.types.atolKKM Or transType = CyvaZa.devices.receiptPrinter.types.vikiPrintKkm Or transType = CyvaZa.devices.receiptPrinter.types.atol10Kkm Or transType = CyvaZa.devices.receiptPrinter.types.shtrihMKKM) Then
                 Using kkm As New tellavel.devices.kkm.baseKkm(tellavel.devices.kkm.baseKkm.kkmTypes.notSet)
-                    If kkm.connect(False).result = tellavel.devices.kkm.sresult.success AndAlso kkm.isOnlineKkm Then
+                    If kkm.connect(False).result = tellavel.devices.kkm.actionResult.results.done AndAlso kkm.isOnlineKkm Then
                         DoFfd105CreditPayment(saleId, inputSumm, payMethod, userId) : isKkmProsessing = False
                     End If
                 End Using
@@ -232,7 +232,7 @@ Public Class frm_Credits
         Try
             ' The lock keeps the receipt, the insert and the cash box update together for one
             ' payment at a time.
-            SyncLock lockObj
+            SyncLock Main.lockObj
                 ' In client mode the server handles the register. The receipt is sent before the
                 ' INSERT below.
                 If CyvaZa.netWork.state <> CyvaZa.netWorkState.client Then sendCreditPaymentToKkm(saleId, summ, payMethod, userId)

@@ -80,7 +80,7 @@ Public Class frm_FirstSetup
                                     Next
                                     For Each dirPahth In IO.Directory.GetDirectories(zipWorkDirectory)
                                         Dim dirName = New IO.DirectoryInfo(dirPahth).Name
-                                        fileSystem.MoveDirectory(zipWorkDirectory & dirName, Paths.AppDataPath & "\" & dirName, True)
+                                        Funcs.fileSystem.MoveDirectory(zipWorkDirectory & dirName, Paths.AppDataPath & "\" & dirName, True)
                                     Next
 
                                     If IO.Directory.Exists(tempDirPath) Then IO.Directory.Delete(tempDirPath, True)

@@ -312,7 +312,7 @@ Public Class frm_GoodsReturn
 
         For Each drGood As DataRow In dtgoodList.Rows
             ' One gift certificate in the list blocks the whole return.
-            If CInt(drGood.Item("goods_type")) = TypesOfGoods.certificate Then Return False
+            If CInt(drGood.Item("goods_type")) = tellavel.db.goodsAndCategories.goodsTypes.certificates Then Return False
         Next
 
         Return True
@@ -543,7 +543,7 @@ Public Class frm_GoodsReturn
 
             ' With this setting on, nothing is sent to the register, yet the return still counts
             ' as printed.
-            If CyvaZa.main.nonFiscalForFregat Then Return True
+            If CyvaZa.main.nonFiscalForTelsadex Then Return True
 
             Dim table As New DataTable
 

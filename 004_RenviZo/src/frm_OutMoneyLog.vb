@@ -86,7 +86,7 @@ Public Class frm_OutMoneyLog
         setButtonStyle(Nothing, Nothing, New Button() {cmd_add, cmd_delete, cmd_edit}, Nothing)
 
         cmo_sections.Visible = (CyvaZa.netWork.state = CyvaZa.netWorkState.server)
-        loadSections(cmo_sections)
+        frm_sections.loadSections(cmo_sections)
 
         Try
             With cmo_cat
@@ -161,7 +161,7 @@ Public Class frm_OutMoneyLog
 
             ' The drawer is credited once, after the commit. It is not credited if an earlier step
             ' throws.
-            CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) + summ)
+            CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) + summ
             out_list_generate()
 
         Catch ex As Exception

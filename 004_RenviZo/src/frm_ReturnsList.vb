@@ -5,7 +5,7 @@ Public Class frm_ReturnsList
         Try
             'генерирует найденные возвраты
 
-            Dim newStartWortTime As Date = main.startWortTime
+            Dim newStartWortTime As Date = CyvaZa.main.startWortTime
 
             ' A business day runs from the configured opening time to the same time next day, so
             ' with opening at 09:30 a one-day range covers 09:30 that day to 09:30 the following

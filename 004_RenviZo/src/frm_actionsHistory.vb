@@ -481,7 +481,7 @@ Public Class frm_actionsHistory
                 frm.ShowDialog()
                 ' The list is reloaded only while clientOrder is Nothing; otherwise this form
                 ' closes after the order dialog.
-                If clientOrder Is Nothing Then
+                If Main.clientOrder Is Nothing Then
                     loadClientOrders()
                 Else
                     Close()
@@ -517,7 +517,7 @@ Public Class frm_actionsHistory
                     Dim xId As Integer = dg_actionsList.SelectedRows(0).Cells(cId.Index).Value
                     Dim frm As New frm_orderCard With {._orderId = xId}
                     frm.ShowDialog()
-                    If clientOrder Is Nothing Then
+                    If Main.clientOrder Is Nothing Then
                         loadClientOrders()
                     Else
                         Close()

@@ -3,6 +3,7 @@ Public Class frm_addDiscountRule
 
 
     Dim currenResult As result
+    Public ruleId As Integer
 
     Public Function _show(oldData As result) As result
         ' A fresh result on each call keeps save False unless saveRule gets through, so closing

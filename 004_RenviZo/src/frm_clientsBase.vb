@@ -52,7 +52,7 @@ Public Class frm_clientsBase
 
 
         ' In read-only mode, editing stays reachable, but adding and deleting are hidden.
-        If Not readOnlyMode Then Exit Sub
+        If Not Main.readOnlyMode Then Exit Sub
 
         'Только чтение
         cmd_add.Visible = False

@@ -26,7 +26,7 @@ Public Class frm_clietnsGroupCard
         ' A discount outside the control's range, 0 to 100 by default, throws.
         Me.num_discount.Value = group.discount
         Me.chk_nonUseBonuses.Checked = group.nonUseBonus
-        If readOnlyMode Then Me.cmd_ok.Visible = False
+        If Main.readOnlyMode Then Me.cmd_ok.Visible = False
 
         Me.ShowDialog()
         ' Only a validated Save sets result; any other close saves nothing.

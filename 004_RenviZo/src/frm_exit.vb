@@ -15,11 +15,11 @@ Public Class frm_exit
 
         ' Reset on every load, so closing by the title bar counts as cancel.
         selectedCmd = 0
-        Dim isNonFiscal As Boolean = main.nonFiscalForTelsadex
+        Dim isNonFiscal As Boolean = CyvaZa.main.nonFiscalForTelsadex
         cmd_zOrderAndExit.Visible = devices.receiptPrinter.isKKm And Not isNonFiscal
 
 
-        chk_shutdownPC.Checked = main.shutdownOnExit
+        chk_shutdownPC.Checked = CyvaZa.main.shutdownOnExit
     End Sub
 
 

@@ -67,7 +67,7 @@ Partial Public Class frm_goodCard
                         Exit Sub
                     End If
 
-                    If selectedPoint.remoteControl Then
+                    If Main.selectedPoint.remoteControl Then
 
                         If isAlcoholGood Then
                             MessageBox.Show("В режиме Дом\Офис добавление товаров типа АЛКОГОЛЬ сейчас недоступно.", "TELLAVEL.Market - добавление товара", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -193,7 +193,7 @@ Partial Public Class frm_goodCard
                 Dim newSetStatus As Integer = cmo_setStatus.SelectedIndex
 
                 If CyvaZa.main.workMode = CyvaZa.workModes.home Then
-                    If selectedPoint.remoteControl Then
+                    If Main.selectedPoint.remoteControl Then
 
                         If isAlcoholGood Then
                             MessageBox.Show("Редактирование товаров типа АЛКОГОЛЬ сейчас недоступно в режиме Дом\Офис. Изменения не будут сохранены!", "TELLAVEL.Market - карточка товара", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -237,8 +237,8 @@ Partial Public Class frm_goodCard
             If _goodId = -1 Then
                 ' In home mode, a new good may only be added when the selected point allows remote
                 ' control.
-                If workMode = workModes.home Then
-                    If Not selectedPoint.remoteControl Then
+                If CyvaZa.main.workMode = workModes.home Then
+                    If Not Main.selectedPoint.remoteControl Then
                         MessageBox.Show("В выбранной торговой точке отключено удаленное управление. Добавление нового товара недопустимо.", "TELLAVEL.Market - новый товар", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Close()
                         Exit Sub
@@ -274,7 +274,7 @@ Partial Public Class frm_goodCard
                     correctFormForGroup()
                 End If
 
-                If workMode = workModes.home Then
+                If CyvaZa.main.workMode = workModes.home Then
                     If fromWaybill Then
                         tab_goodParamets.TabPages.Remove(page_goodSet)
                         tab_goodParamets.TabPages.Remove(page_images)
@@ -322,7 +322,7 @@ Partial Public Class frm_goodCard
 
                 ' In home mode, kits cannot be edited and stock is read-only. Otherwise stock
                 ' needs the editStock right and a non-kit status.
-                If workMode = workModes.home Then
+                If CyvaZa.main.workMode = workModes.home Then
                     page_goodSet.Enabled = False
                     txt_stock.ReadOnly = True
                 Else

@@ -258,12 +258,12 @@ Partial Class frm_goodDiscount
     Friend WithEvents Label2 As Label
     Friend WithEvents txt_summWithDiscount As TextBox
     Friend WithEvents Label3 As Label
-    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents cmd_no As Button
     Friend WithEvents txt_discountSumm As TextBox
     Friend WithEvents Label4 As Label
     Friend WithEvents lbl_name As Label
     Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
-    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
 End Class
 End Namespace

@@ -38,7 +38,7 @@ Partial Public Class frm_goodsCatalog
             ' Row auto-sizing is off during the bulk add and restored to DisplayedCells after the
             ' loop.
             dg_goodsList.Invoke(Sub() Me.dg_goodsList.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.None)
-            Dim goodslst As New Generic.List(Of DataGridViewRow)
+            Dim goodslst As New List(Of DataGridViewRow)
 
             dg_goodsList.Invoke(Sub() Me.dg_goodsList.Rows.Clear()) : Application.DoEvents()
 
@@ -144,7 +144,7 @@ Partial Public Class frm_goodsCatalog
                     Invoke(Sub() lbl_names.Text = rp.ToString("N0"))
                     Invoke(Sub() lbl_inPriceSumm.Text = Goods.inSumm.ToString("N2"))
                     
-                    goodslst = New Generic.List(Of DataGridViewRow)
+                    goodslst = New List(Of DataGridViewRow)
                     Application.DoEvents()
                 End If
             Next

@@ -120,7 +120,7 @@ Partial Public Class frm_goodsCatalog
             lbl_more.Visible = isShowInPrice
 
             'Видимость пунктов меню редактора этикеток
-            If CyvaZa.devices.labelScales.type = CyvaZa.devices.labelScalesTpyes.independenceOfDB Then
+            If CyvaZa.devices.labelScales.type = CyvaZa.devices.labelScales.types.none Then
                 ToolStripSeparator2.Visible = False
                 miToLabelScale.Visible = False
             Else

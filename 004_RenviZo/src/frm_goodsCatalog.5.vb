@@ -169,7 +169,7 @@ Partial Public Class frm_goodsCatalog
     End Sub
 
     Private Sub СохранитьВToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles СохранитьВToolStripMenuItem.Click
-        Call dataGridViewToFile(dg_goodsList)
+        Call exportData.dataGridViewToFile(dg_goodsList)
     End Sub
 
     Private Sub miToLabelScale_Click(sender As Object, e As EventArgs) Handles miToLabelScale.Click

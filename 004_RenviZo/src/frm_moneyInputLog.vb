@@ -19,7 +19,7 @@ Public Class frm_moneyInputLog
         frm_sections.loadSections(cmo_section)
 
 
-        If readOnlyMode Then
+        If Main.readOnlyMode Then
             'редактирование только для виндового клиента
             cmd_add.Visible = False
             cmd_edit.Visible = False
@@ -142,7 +142,7 @@ Public Class frm_moneyInputLog
                 SQlcommit()
 
                 ' The till is lowered only after the commit succeeds.
-                CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) - s)
+                CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) - s
 
                 generateTableOfInputMoney()
             End If

@@ -734,7 +734,7 @@ result:
                         SQL.SQLInsertUpdate("INSERT INTO order_payments (date_time, order_id, summ, pay_method, comment, user_id, is_deleted) VALUES (" & Funcs.dateSQL(paydate) & ", " & orderId & ", " & Funcs.SummSQL(paysumm) & ", " & paymethod & ", '" & Funcs.TextSQL(paycomment) & "', " & payuser & ", 0)", True)
 
                         'меняем деньги в кассе по наличным
-                        If paymethod = 0 And paysumm > 0 Then CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) + paysumm)
+                        If paymethod = 0 And paysumm > 0 Then CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) + paysumm
                     Else
                         'удаленная новая платежка - можно ничего не делать
                     End If
@@ -754,15 +754,15 @@ result:
                             ' edited to 300 takes 200 out.
                             If paymethod = 0 Then
                                 'остался наличными - меняем сумму в кассе на разницу
-                                CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) + (paysumm - oldSumm))
+                                CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) + (paysumm - oldSumm)
                             Else
                                 'поменяли на безнал - деньги были обналичены, поэтому отнимаем из кассы
-                                CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) - oldSumm)
+                                CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) - oldSumm
                             End If
                         Else
                             If paymethod = 0 Then
                                 'было не наличкой - стало нал - добавляем это сумму в кассу
-                                CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) + paysumm)
+                                CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) + paysumm
                             Else
                                 'было не наличкой, стало НЕналичка - ничего с сумой в кассе не делаем
                             End If
@@ -775,7 +775,7 @@ result:
                         If oldPayMethod = 0 Then
                             ' Deleting a cash payment takes its stored amount back out of the
                             ' drawer. Deleted rows are flagged in the table, not removed.
-                            CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) - oldSumm)
+                            CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) - oldSumm
                         End If
                     End If
                 End If

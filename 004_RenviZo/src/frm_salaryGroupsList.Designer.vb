@@ -200,6 +200,6 @@ Partial Class frm_salaryGroupsList
     Friend WithEvents cmd_delete As Button
     Friend WithEvents cmd_edit As Button
     Friend WithEvents cmd_add As Button
-    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
 End Class
 End Namespace

@@ -1109,7 +1109,7 @@ Partial Class frm_saleCard
     Friend WithEvents cPayMethod As DataGridViewTextBoxColumn
     Friend WithEvents cPayComment As DataGridViewTextBoxColumn
     Friend WithEvents cPayUser As DataGridViewTextBoxColumn
-    Friend WithEvents panel_deposit As Panel
+    Friend WithEvents panel_deposit As System.Windows.Forms.Panel
     Friend WithEvents Label9 As Label
     Friend WithEvents lbl_depositSum As Label
     Friend WithEvents lbl_fiscalCheque As Label

@@ -418,7 +418,7 @@ Public Class frm_saleCard
             If paymentMethod = 0 Then
                 ' Only cash payments change the drawer balance, by taking the payment's sum out of
                 ' it.
-                CyvaZa.main.set_moneyInBox(-1, CyvaZa.main.get_moneyInBox(-1) - paymentSumm)
+                CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) - paymentSumm
             End If
 
             ' The payment is only flagged as deleted, and loadPayments then leaves it out of the

@@ -46,14 +46,14 @@ Partial Class frm_sales
     Friend WithEvents chk_client As CheckBox
     Friend WithEvents lbl_clientName As Label
     Friend WithEvents cmo_payMethod As ComboBox
-    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents group_serverFilter As GroupBox
     Friend WithEvents cmo_section As ComboBox
     Friend WithEvents Label1 As Label
     Friend WithEvents Label2 As Label
     Friend WithEvents cmo_user As ComboBox
     Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
-    Friend WithEvents Panel2 As Panel
-    Friend WithEvents panel_fiscalFilter As Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents panel_fiscalFilter As System.Windows.Forms.Panel
 End Class
 End Namespace

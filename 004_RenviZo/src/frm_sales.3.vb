@@ -23,7 +23,7 @@ Partial Public Class frm_sales
         Debug.WriteLine("start load sales/ start: " & iStartDate.ToString & "\ end: " & iEndDate.ToString)
         Nlogger.Debug("Начинаю загрузку журнала продаж")
         ''Ping
-        If Not sendPingToServer(False, 3) Then Exit Sub
+        If Not TellavelClient.sendPingToServer(False, 3) Then Exit Sub
 
         Dim wThreadPingAlert As Thread
         ' The splash runs on a background thread so it can update while this thread loads.

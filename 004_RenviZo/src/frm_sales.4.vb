@@ -53,7 +53,7 @@ Partial Public Class frm_sales
             Dim zzw = GetFilteredList(salesFilter)
             Dim asas = SalesAndReturns.Returns.getList()
             Dim allReturns = asas.Where(Function(x) Not x.isDeleted)
-            Dim allUsers = Users.GetUsersList(False)
+            Dim allUsers = tellavel.db.Users.GetUsersList(False)
             Dim allClients = clientsAndGroups.client.getClientsList(False, -1)
             Dim allGoods = goodsAndCategories.goods.getGoodsList(False)
             Dim allGroups = goodsAndCategories.groups.getGroupsList
@@ -203,5 +203,23 @@ Partial Public Class frm_sales
 
 
     End Sub
+
+    ' Period and search text of the last loadSaleList_newTEst call, read by the filters below.
+    Private dtStartPeriod, dtEndPeriod As Date
+    Private strFiltr As String = String.Empty
+
+    ' Both bounds strict, as in loadSaleList.
+    Private Function _getFilter(sale As Sale) As Boolean
+        Return sale.dateTime > dtStartPeriod And sale.dateTime < dtEndPeriod
+    End Function
+
+    ' x is {sale, item, good}: lower-cased name or barcode as a substring, or the sale id exactly.
+    Private Function _getSearchFilter(x As Object) As Boolean
+        Return x.good.name.ToString.ToLower.Contains(strFiltr.ToLower) Or x.sale.id.ToString = strFiltr Or ("" & x.good.barcode).Contains(strFiltr)
+    End Function
+
+    Private Function _getSectionFilter(sale As Sale) As Boolean
+        Return sale.sectionId = _sectionId
+    End Function
 End Class
 End Namespace

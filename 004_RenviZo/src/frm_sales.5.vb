@@ -222,7 +222,7 @@ Partial Public Class frm_sales
             End If
 
             ' A negative id means the access check did not pass.
-            Dim uId = tellavel.db.usersRules.doWithLevelAccess(tellavel.db.usersRules.actions.sales_delete)
+            Dim uId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_delete)
             If uId < 0 Then
                 Exit Sub
             End If
@@ -302,7 +302,7 @@ Partial Public Class frm_sales
                 Dim dv = SQL.SQLSelect("SELECT TOTAL(summ) FROM sales_payments WHERE method=0 AND is_deleted=0 AND sale_id=" & sId).Tables(0).Rows(0)(0)
                 ' This must run before the payments are marked deleted just below, otherwise the
                 ' query above would find nothing to subtract.
-                CyvaZa.main.set_moneyInBox(, CyvaZa.main.get_moneyInBox() - CDec(dv))
+                CyvaZa.main.moneyInBox() = CyvaZa.main.moneyInBox() - CDec(dv)
                 'Делаем не активными все задействованные в продаже товары из базы
                 SQL.SQLInsertUpdate("UPDATE sales_payments SET is_deleted=1 WHERE sale_id=" & sId, True)
                 SQL.SQLInsertUpdate("UPDATE sales SET is_deleted=1 WHERE id=" & sId, True)

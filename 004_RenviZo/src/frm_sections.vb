@@ -25,11 +25,11 @@ Public Class frm_sections
             Dim row(dt.Rows.Count) As DataGridViewRow
 
             row(0) = New DataGridViewRow
-            Dim balance_own As Decimal = CyvaZa.main.get_balance(-1)
+            Dim balance_own As Decimal = CyvaZa.main.balance(-1)
             ' The server row gets section id 0, which cmd_delete_Click refuses to delete. The
             ' argument order must match the grid column order.
-            row(0).CreateCells(dg_sections, 0, KEY.getTellavelID("key.tellavel"), "СЕРВЕР (этот компьютер)", CyvaZa.main.get_moneyInBox(-1), balance_own)
-            Dim total_moneyInBox As Decimal = CyvaZa.main.get_moneyInBox(-1)
+            row(0).CreateCells(dg_sections, 0, KEY.getTellavelID("key.tellavel"), "СЕРВЕР (этот компьютер)", CyvaZa.main.moneyInBox(-1), balance_own)
+            Dim total_moneyInBox As Decimal = CyvaZa.main.moneyInBox(-1)
             Dim total_balance As Decimal = balance_own
 
             Dim icounter As Integer = 1

@@ -15,7 +15,7 @@ Public Class frm_selecModificators
         ' Debounces typing: the list reloads once typing has paused for main.searchDelay ms. The
         ' timer ticks every 100 ms, so with a delay of 300 the reload comes 300–400 ms after the
         ' last key.
-        If (Now - lastKeyPressTime).TotalMilliseconds > main.searchDelay Then
+        If (Now - lastKeyPressTime).TotalMilliseconds > CyvaZa.main.searchDelay Then
             '-- отменяем таймер, чтобы больше не перезапускал метод, пока мы сами не запустим его снова 
             lastKeyPressTime = Now.AddYears(1)
             loadMods()

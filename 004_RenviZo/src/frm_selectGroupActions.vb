@@ -37,7 +37,7 @@ Public Class frm_selectGroupActions
                 lbl.Enabled = False
             Next
             'панели
-            For Each pnl As Panel In {panel_changePrice, panel_priceCountFrom, panel_changeExtPrice, Me.panel_extPriceCountFrom, Me.panel_minStock}
+            For Each pnl As System.Windows.Forms.Panel In {panel_changePrice, panel_priceCountFrom, panel_changeExtPrice, Me.panel_extPriceCountFrom, Me.panel_minStock}
                 pnl.Enabled = False
             Next
             'радиобаттоны

@@ -14,6 +14,10 @@ Partial Public Class frm_settings
         '------------------------------------------------------------------------------
     End Sub
 
+    Private Sub setMeBackColor()
+        Me.BackColor = CyvaZa.design.backColor
+    End Sub
+
     '*** set controls enable/disable for partner --------------------------------------
     Private Sub setEnableControls()
         '------------------------------------------------------------------------------

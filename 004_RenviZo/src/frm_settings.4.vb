@@ -219,7 +219,7 @@ Partial Public Class frm_settings
         Main.serverIpAddress = txt_netWorkServerIP.Text
         netWork.bigBuffer = chk_networkBigBuffer.Checked
         Dim startTime As DateTime = Now
-        If Not sendPingToServer(True, 5) Then
+        If Not TellavelClient.sendPingToServer(True, 5) Then
             MessageBox.Show("Не удалось подключиться к серверу по указанному IP-адресу. Возможно, что сервер не запущен или указан неверный IP-адрес. ",
                             "TELLAVEL.Market - пинг сервера", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else

@@ -45,7 +45,7 @@ Partial Public Class frm_settings
                         Next
                         ' Journal rows for sales and returns are removed, but goods stock stays as
                         ' it is, as the warning says.
-                        SQLInsertUpdate("DELETE FROM stockChangesByActions_journal WHERE actionType=" & CStr(Funcs.stockChangeByActionType.sale) & " OR actionType=" & CStr(Funcs.stockChangeByActionType.saleReturn), True)
+                        SQLInsertUpdate("DELETE FROM stockChangesByActions_journal WHERE actionType=" & CStr(Funcs.parentAtionsType.sale) & " OR actionType=" & CStr(Funcs.parentAtionsType.sale_return), True)
 
                         result = True
                     End If
@@ -88,7 +88,7 @@ Partial Public Class frm_settings
                         For Each tablename As String In tablesList
                             SQLInsertUpdate("DROP TABLE IF EXISTS " & tablename, True)
                         Next
-                        SQLInsertUpdate("DELETE FROM stockChangesByActions_journal WHERE actionType=" & CStr(Funcs.stockChangeByActionType.write_off), True)
+                        SQLInsertUpdate("DELETE FROM stockChangesByActions_journal WHERE actionType=" & CStr(Funcs.parentAtionsType.write_off), True)
 
                         result = True
                     End If
@@ -171,7 +171,7 @@ Partial Public Class frm_settings
 
                             'создадим новую категорию
                             SQLInsertUpdate("INSERT INTO goodsCategories (name, id_parent, goods_type, units, digits) " &
-                   " VALUES ('" & NewCategoryName & "', -1, " & CStr(goods.goodType.good) & ", '', 0)", True)
+                   " VALUES ('" & NewCategoryName & "', -1, " & CStr(tellavel.db.goodsAndCategories.goodsTypes.singleOrBundle) & ", '', 0)", True)
 
                             ' This takes the highest id as the id of the category just inserted.
                             ' That holds only if no other row is added to goodsCategories between
@@ -204,7 +204,7 @@ Partial Public Class frm_settings
             ' leaves everything as it was.
             If result Then
                 Creat_db.CreateDataBases()
-                basket.resetSale()
+                Main.basket.resetSale()
                 chk_resetMode.Checked = False
                 showNotification("Удаление данных завершено", "Выбранная информация была успешно удалена из базы данных TELLAVEL.Market!", 10, False)
             End If
@@ -257,7 +257,7 @@ Partial Public Class frm_settings
 
     Private Sub cmd_labelScaleSetup_Click(sender As Object, e As EventArgs) Handles cmd_labelScaleSetup.Click
         If labelScales.loadShtrihDriver() Then
-            With devices.shtrihMlabelScale
+            With Main.devices.shtrihMlabelScale
                 ' The driver is disconnected before and after the properties dialog, so it is left
                 ' disconnected when setup ends.
                 .disconnect()
@@ -281,9 +281,9 @@ Partial Public Class frm_settings
                                 "TELLAVEL.Market", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
 
                 'чтобы БД перестала быть использована
-                mainBaseConnection.Close()
-                mainBaseConnection.Dispose()
-                mainBaseCommandStr.Dispose()
+                Main.mainBaseConnection.Close()
+                Main.mainBaseConnection.Dispose()
+                Main.mainBaseCommandStr.Dispose()
                 ' The shared connection and command were disposed above, but collection is forced
                 ' as well so that unreferenced SQLite objects drop their handles on main.db before
                 ' it is copied and replaced.
@@ -359,8 +359,8 @@ Partial Public Class frm_settings
                 GC.Collect()
 
                 'объявляем коммандный текст снова
-                mainBaseConnection = SQL.ConnectSQL(AppPaths & "\main.db", True)
-                mainBaseCommandStr = mainBaseConnection.CreateCommand
+                Main.mainBaseConnection = SQL.ConnectSQL(AppPaths & "\main.db", True)
+                Main.mainBaseCommandStr = Main.mainBaseConnection.CreateCommand
 
                 MessageBox.Show("Восстановление целостности базы данных завершено!" & vbNewLine & vbNewLine &
                                 "Необходимо перезапустить программу.", "TELLAVEL.Market",

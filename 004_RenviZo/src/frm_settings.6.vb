@@ -17,7 +17,7 @@ Partial Public Class frm_settings
         Try
 
             ' Enabled is set first because the add-or-remove step below depends on it.
-            p_cafe.Enabled = cmo_mode.SelectedIndex = Funcs.mode.cafe
+            p_cafe.Enabled = cmo_mode.SelectedIndex = CyvaZa.workModes.cafe
 
             'проверка на существование строки для кафе
             Dim existRowIndex As Integer = -1

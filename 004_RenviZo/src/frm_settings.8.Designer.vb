@@ -30,7 +30,7 @@ Partial Class frm_settings
     Friend WithEvents Label49 As Label
     Friend WithEvents cmo_bonusForSaleWithBonus As ComboBox
     Friend WithEvents Label51 As Label
-    Friend WithEvents panel_taxSystem As Panel
+    Friend WithEvents panel_taxSystem As System.Windows.Forms.Panel
     Friend WithEvents cmo_taxSystem As ComboBox
     Friend WithEvents Label52 As Label
     Friend WithEvents Label53 As Label
@@ -42,7 +42,7 @@ Partial Class frm_settings
     Friend WithEvents Label54 As Label
     Friend WithEvents chk_tellavelOnline As CheckBox
     Friend WithEvents lbl_tellavelOnlineConnectionTest As LinkLabel
-    Friend WithEvents panel_tellavelOnline As Panel
+    Friend WithEvents panel_tellavelOnline As System.Windows.Forms.Panel
     Friend WithEvents cmd_salary As Button
     Friend WithEvents group_regional As GroupBox
     Friend WithEvents cmo_country As System.Windows.Forms.ComboBox

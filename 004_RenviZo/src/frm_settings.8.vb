@@ -198,8 +198,8 @@ Partial Public Class frm_settings
                     ' rejected.
                     If .r_netWorkClient.Checked = True Then
                         netWork.bigBuffer = .chk_networkBigBuffer.Checked
-                        Main.serverIpAddress = .txt_netWorkServerIP.Text
-                        If sendPingToServer(True, 3) = False Then
+                        RenviZo.Main.serverIpAddress = .txt_netWorkServerIP.Text
+                        If TellavelClient.sendPingToServer(True, 3) = False Then
                             txt = "Не удалось подключиться к серверу по указанному IP-адресу. Возможно, что сервер не запущен или указан неверный IP-адрес. " & vbNewLine & vbNewLine &
                                     "Необходимо указать корректный IP-адрес сервера или отключить режим 'Клиент'."
                             tab = .dataBase_p

@@ -8,7 +8,7 @@ Namespace RenviZo
 Partial Public Class frm_waybillAddFromExcel
     Inherits System.Windows.Forms.Form
 
-    Private Sub frm_waybillAddFromExcel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frm_waybillAddFromExcel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             translateForm(Me, Nothing)
 
@@ -127,7 +127,7 @@ Partial Public Class frm_waybillAddFromExcel
             ' In home mode, new categories cannot be added to the base. Set-if-new becomes the
             ' choice, so checkForm will then require sGroupSetIfNew when categories come from a
             ' column.
-            If main.workMode = workModes.home Then
+            If CyvaZa.main.workMode = workModes.home Then
                 r_groupAddToBaseIfNew.Enabled = False
                 r_groupAddToBaseIfNew.Checked = False
                 r_groupSetIfNew.Checked = True

@@ -88,7 +88,7 @@ Partial Public Class frm_waybillCard
             'не дадим пользователю изменить номер накладной
             txt_waybillNumber.ReadOnly = CyvaZa.ext.autoNumerateWaybills
             'проверяем уровень прав пользователя
-            Dim action As frm_usersRules.actions = If(_waybillId = -1, frm_usersRules.actions.createWaybill, frm_usersRules.actions.editWayBill)
+            Dim action As frm_usersRules.actions = If(_waybillId = -1, frm_usersRules.actions.waybill_add, frm_usersRules.actions.waybill_edit)
             ' If the action needs a higher level than this user has, another user with enough
             ' rights is asked for. That user's id replaces _autheredUserId, so the purchase-price
             ' check below uses it. A result of -1 closes the form.

@@ -35,12 +35,12 @@ Partial Public Class frm_waybillCard
             If IsNothing(dg_goodsList.Rows(rowIndex).Cells(1).Value) Then
                 ' Rows prepared in goodsToRowsAdd are used first; the database is queried only
                 ' when none match.
-                Dim rowRows = From qwe As DataRow In goodsToRowsAdd Where qwe("id").ToString = id_row.ToString Select qwe
+                Dim rowRows = From qwe As DataRow In goodsToRowsAdd Where qwe("good_id").ToString = id_row.ToString Select qwe
                 Dim rowsList As List(Of DataRow) = rowRows.ToList
 
                 If Not rowsList.Any Then
                     ' The positional reads below depend on this column order. Rows cached in
-                    ' goodsToRowsAdd must follow the same layout, match on an "id" column holding
+                    ' goodsToRowsAdd must follow the same layout, match on the "good_id" column holding
                     ' the good id, and carry "set_status".
                     rowsList = SQLSelect("SELECT g.name, g.barcode, gc.name, g.ext1, g.ext2, g.ext3, g.ext4, g.ext5, gc.digits, gc.goods_type , gc.id, g.price, gwip.in_price, g.set_status, g.id as good_id FROM goods as g, goodsCategories as gc, active_goods_with_lastinPrice as gwip WHERE g.group_id=gc.id and gwip.id=g.id and g.id=" & id_row).Tables(0).AsEnumerable.ToList
                 End If
@@ -65,7 +65,7 @@ Partial Public Class frm_waybillCard
                 goods_type = rowToAdd(9)
                 ' Type 7 rows are hidden rather than removed, like every other rejected line here.
                 If (goods_type = 7) Then
-                    MessageBox.Show("Товар данного типа не может быть добавлен в накладную.", "TELLAVEL.Market - " & Me.Text, vbOKOnly, MessageBoxIcon.Exclamation)
+                    MessageBox.Show("Товар данного типа не может быть добавлен в накладную.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     dg_goodsList.Rows(rowIndex).Visible = False
                     Exit Sub
                 End If
@@ -254,7 +254,7 @@ Partial Public Class frm_waybillCard
                             Dim catPrice As Decimal = SQL.SQLSelect("SELECT price FROM goods WHERE id=" & gId).Tables(0).Rows(0)(0)
                             If catPrice <> setPrice Then
                                 Dim modId As Integer = gr.Cells(cModId.Index).Value
-                                If workMode = workModes.home Then
+                                If CyvaZa.main.workMode = workModes.home Then
                                     gr.Cells(cGoodId.Index).Tag = gId
                                     gr.Cells(cModId.Index).Tag = modId
                                     ' Home-office mode creates no copy here. The original good id
@@ -286,7 +286,7 @@ Partial Public Class frm_waybillCard
                     Return False
                 Else
                     ' In home-office mode Yes changes nothing locally.
-                    If workMode = workModes.home Then
+                    If CyvaZa.main.workMode = workModes.home Then
                         'Do nothing
                         Return True
                     End If
@@ -360,7 +360,7 @@ Partial Public Class frm_waybillCard
                 edited = False
                 showNotification("TELLAVEL.Market - новая накладная", "Информация о новой накладной отправлена в торговую точку.", 30, False)
             Else
-                MessageBox.Show("Накладная не была сохранена, возможно, из-за возникшей ошибки.", "TELLAVEL.Market - сохранение накладной", vbOKOnly, MessageBoxIcon.Error)
+                MessageBox.Show("Накладная не была сохранена, возможно, из-за возникшей ошибки.", "TELLAVEL.Market - сохранение накладной", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             ' The form closes whether or not newWaybill succeeded; only an exception makes this
             ' return False.
@@ -375,7 +375,7 @@ Partial Public Class frm_waybillCard
     Private Sub saveWaybill() Handles cmd_save.Click
         Try
             ' Only dates are compared, so a later time today is not flagged.
-            If InvateDate.Value.Date > Now.Date Then
+            If InvateDate.Value.Date > DateTime.Now.Date Then
                 If Not MessageBox.Show("Дата накладной больше, чем текущая дата, возможно, допущена ошибка." & vbCrLf & vbCrLf & "Продолжить сохранение накладной?", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     Exit Sub
                 End If
@@ -383,10 +383,10 @@ Partial Public Class frm_waybillCard
             If _waybillId = -1 Then
                 ' Without remote control on the selected point, only a warning is shown and
                 ' nothing is sent.
-                If workMode = workModes.home Then
+                If CyvaZa.main.workMode = workModes.home Then
                     'check remote control
                     If Not Main.selectedPoint.remoteControl Then
-                        MessageBox.Show("В выбранной торговой точке отключено удаленное управление. Данные не будет сохранены!", "TELLAVEL.Market - новая накладная", vbOKOnly, MessageBoxIcon.Warning)
+                        MessageBox.Show("В выбранной торговой точке отключено удаленное управление. Данные не будет сохранены!", "TELLAVEL.Market - новая накладная", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Else
                         ' checkInPrice runs before checkPricesForExistsGoods, and either one
                         ' returning False ends the save.
@@ -435,7 +435,7 @@ Partial Public Class frm_waybillCard
                     Main.add_zip(False, False)
                 End If
             Else
-                If workMode = workModes.home Then
+                If CyvaZa.main.workMode = workModes.home Then
                     MessageBox.Show("Сохранение изменений в накладной в режиме Дом\Офис сейчас не поддерживается", "TELLAVEL.Market - сохранение накладной", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     ' Registry data can't be merged into a saved waybill.

@@ -12,7 +12,7 @@ Partial Public Class frm_waybillCard
     Private Sub addNewGoodsToCatalog()
         Dim lastStep As Integer = 0
         Try
-            SyncLock lockObj
+            SyncLock Main.lockObj
                 SQLbegin()
                 Nlogger.Debug("Начинаем добавление новых товаров в каталог из накладной")
                 For Each row As DataGridViewRow In dg_goodsList.Rows
@@ -151,7 +151,7 @@ Partial Public Class frm_waybillCard
     Public Shared Function createNewWaybill(ByVal number As String, ByVal supplierId As Integer, ByVal inDate As Date, ByVal inWay As Boolean, ByVal comment As String, ByVal goodsT As DataTable,
                                      Optional ByVal userId As Integer = -1, Optional with_payments As Boolean = False) As Integer
         Try
-            SyncLock lockObj
+            SyncLock Main.lockObj
                 SQLbegin()
                 ' With auto-numbering on, the number column is left out of the insert and the
                 ' number argument is ignored.

@@ -118,7 +118,7 @@ Partial Public Class frm_waybillCard
             Dim rows(0 To ds.Tables(0).Rows.Count - 1) As DataGridViewRow
 
             Dim i As Integer = 0
-            Dim stockDraftBeerInDal As Boolean = main.egais.stockDraftBeerInDal
+            Dim stockDraftBeerInDal As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
 
             For Each row In ds.Tables(0).Rows
 
@@ -268,7 +268,7 @@ Partial Public Class frm_waybillCard
             End With
 
             'если выбрана возможность добавить новый товар, вне зависимости от того, создан ли он был или нет
-            If main.workMode = workModes.home Then
+            If CyvaZa.main.workMode = workModes.home Then
                 'добавляем его в накладную. Проверок не делаем, т.к. это должны быть сделаны ранее, при добавлении товара.
                 With goodCard
 
@@ -461,7 +461,7 @@ Partial Public Class frm_waybillCard
                         If paymentMethod = 2 Then
                             ' A result of -1 means the KKM cash is unknown. Then nothing is
                             ' withdrawn from the KKM, but main.moneyInBox is still reduced.
-                            Dim nal As Decimal = getSummInKKM()
+                            Dim nal As Decimal = kkmPrinters.getSummInKKM()
 
                             If nal <> -1 And CyvaZa.devices.receiptPrinter.isKKm Then
                                 ' If the sum exceeds the cash in the KKM, the withdrawal is
@@ -469,11 +469,11 @@ Partial Public Class frm_waybillCard
                                 If paymentSumm > nal Then
                                     MessageBox.Show("В ККМ недостаточно наличных для снятия. Наличных в ККМ: " & nal.ToString("N2") & vbNewLine & vbNewLine & "Снятие будет зафиксировано в программе, но не будет зафиксировано в ККМ.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 Else
-                                    outMoneyFromKKM(paymentSumm)
+                                    kkmPrinters.outMoneyFromKKM(paymentSumm)
                                 End If
 
                             End If
-                            main.moneyInBox = main.moneyInBox - paymentSumm
+                            CyvaZa.main.moneyInBox = CyvaZa.main.moneyInBox - paymentSumm
                         End If
                     End If
 
@@ -489,7 +489,7 @@ Partial Public Class frm_waybillCard
                     Dim oldSumm As Decimal = dt.Rows(0)("summ")
 
                     If oldPaymentMethod = 2 Then
-                        main.moneyInBox = main.moneyInBox + oldSumm
+                        CyvaZa.main.moneyInBox = CyvaZa.main.moneyInBox + oldSumm
                     End If
 
 
@@ -497,7 +497,7 @@ Partial Public Class frm_waybillCard
                         'если изменяется метод на "Из кассы"
 
                         If paymentMethod = 2 Then
-                            main.moneyInBox = main.moneyInBox - paymentSumm
+                            CyvaZa.main.moneyInBox = CyvaZa.main.moneyInBox - paymentSumm
                         End If
 
                         ' The date and user of a saved payment are never changed here.
@@ -574,7 +574,7 @@ Partial Public Class frm_waybillCard
 
     Private Sub cmd_deletePayment_Click(sender As Object, e As EventArgs) Handles cmd_deletePayment.Click
         ' Removing payments is blocked in home mode.
-        If main.workMode = workModes.home Then
+        If CyvaZa.main.workMode = workModes.home Then
             MessageBox.Show("Действие недоступно в режиме Дом\Офис.", "TELLAVEL.Market - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If

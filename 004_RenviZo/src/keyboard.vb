@@ -1,6 +1,13 @@
 Namespace RenviZo
 Public Class keyboard
     Private currLang As Integer = 0
+    ''' <summary>
+    ''' Раскладка экранной клавиатуры (значение currLang)
+    ''' </summary>
+    Private Enum Lang
+        русский = 0
+        английский = 1
+    End Enum
     Public isCancel As Boolean = False
 
     ''' <summary>

@@ -414,7 +414,7 @@ Public Class locate
     ''' column headers, each matched by Name. Objects in noTranslateObjects keep their designer
     ''' text. Errors are logged and never reach the caller.
     ''' </summary>
-    Shared Sub translateForm(iForm As Form, Optional noTranslateObjects() As Object = Nothing)
+    Shared Sub translateForm(iForm As Form, ParamArray noTranslateObjects() As Object)
         Try
             Try
                 ' The icon is set before the language check, so it changes even when no

@@ -13,11 +13,11 @@ Public Class panel
                 ' as one value. Sections are edited one by one instead.
                 showTip("Это общая сумма наличных", "Редактирование общей суммы недоступно. Нажмите ""Информация по отделам""" & vbCrLf & "и выберите необходимый отдел для редактирования.", lbl_nal, ToolTipIcon.Info, False, TipPosition.bottom)
             Else
-                Dim newSumm As Decimal = CyvaZa.main.get_moneyInBox(-1)
+                Dim newSumm As Decimal = CyvaZa.main.moneyInBox(-1)
                 ' The old value is kept only to write the change into the actions log.
                 Dim oldSumm As Decimal = newSumm
                 If frm_moneyInsert._show(newSumm) Then
-                    CyvaZa.main.set_moneyInBox(-1, newSumm)
+                    CyvaZa.main.moneyInBox(-1) = newSumm
 
                     'записать в журнал действий
                     Dim action1 As New tellavel.db.actionsHystory.action()
@@ -245,11 +245,11 @@ Public Class panel
 
             If showTotals Then
                 Dim dt As DataTable = SQL.SQLSelect("SELECT TOTAL(summ_in_box), TOTAL(balance) FROM sections WHERE is_deleted=0").Tables(0)
-                lbl_nal.Text = (CDec(dt.Rows(0)(0)) + CyvaZa.main.get_moneyInBox(-1)).ToString("N2")
-                lbl_balance.Text = (CyvaZa.main.get_balance(-1) + CDec(dt.Rows(0)(1))).ToString("N2")
+                lbl_nal.Text = (CDec(dt.Rows(0)(0)) + CyvaZa.main.moneyInBox(-1)).ToString("N2")
+                lbl_balance.Text = (CyvaZa.main.balance(-1) + CDec(dt.Rows(0)(1))).ToString("N2")
             Else
-                lbl_nal.Text = CyvaZa.main.get_moneyInBox(-1).ToString("N2")
-                lbl_balance.Text = CyvaZa.main.get_balance(-1).ToString("N2")
+                lbl_nal.Text = CyvaZa.main.moneyInBox(-1).ToString("N2")
+                lbl_balance.Text = CyvaZa.main.balance(-1).ToString("N2")
             End If
 
             Dim salesCounter As Decimal = CDec(lbl_sales_count.Text)
@@ -315,9 +315,9 @@ Public Class panel
         If CyvaZa.netWork.state = CyvaZa.netWorkState.server Then
             showTip("Это общая сумма баланса", "Редактирование общей суммы недоступно. Нажмите ""Информация по отделам""" & vbCrLf & "и выберите необходимый отдел для редактирования.", lbl_balance, ToolTipIcon.Info, False, TipPosition.bottom)
         Else
-            Dim newSumm As Decimal = CyvaZa.main.get_balance(-1)
+            Dim newSumm As Decimal = CyvaZa.main.balance(-1)
             If frm_moneyInsert._show(newSumm) Then
-                CyvaZa.main.set_balance(-1, newSumm)
+                CyvaZa.main.balance(-1) = newSumm
                 lbl_balance.Text = newSumm.ToString("N2")
             End If
         End If

@@ -243,7 +243,7 @@ Partial Class revision_choice
     End Sub
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents dg_goodsList As DataGridView
-    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents cmd_cancel As Button
     Friend WithEvents cmd_ok As Button
     Friend WithEvents cId As DataGridViewTextBoxColumn

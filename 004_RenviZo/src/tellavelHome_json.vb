@@ -57,7 +57,7 @@ Public Class tellavelHome_json
         Public Function save() As Boolean
             Dim pointId As String = Main.selectedPoint.id
             Dim dir_temp = remoteControl.dataPath & "\Delta_v5\" & pointId
-            If Not fileSystem.exitsOrCreateDirectory(dir_temp) Then
+            If Not Funcs.fileSystem.exitsOrCreateDirectory(dir_temp) Then
                 Nlogger.Error("Не удалось создать папку для delta-файлов")
                 Return False
             End If

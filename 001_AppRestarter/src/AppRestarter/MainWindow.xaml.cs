@@ -35,6 +35,9 @@ namespace AppRestarter
         {
             try
             {
+                // Market.exe starts the restarter from its own current directory: the relative
+                // paths below are taken from the restarter's folder (Restarter\ beside Market.exe).
+                Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory);
                 SetText("Please, wait...");
 
                 var args = String.Empty;
@@ -56,8 +59,8 @@ namespace AppRestarter
 
                 if (!skipUpdate)
                 {
-                    // Relative paths resolve against the current directory, not the executable's
-                    // folder.
+                    // Relative paths resolve against the current directory, the executable's
+                    // folder (set above).
                     if (File.Exists(@"..\Updater\App.Updater.exe"))
                     {
                         var process = new Process

@@ -39,6 +39,9 @@ namespace AppUpdater
         {
             try
             {
+                // "..\Market.exe" and ".." below are the program folder seen from Updater\, whatever
+                // current directory the restarter's elevated start gives.
+                Directory.SetCurrentDirectory(AppDomain.CurrentDomain.BaseDirectory);
                 LogHelper.WriteLog("\r\n" +
                                    "\r\n" +
                                    "--------------------------------\r\nUpdater started");

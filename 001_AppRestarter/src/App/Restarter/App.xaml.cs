@@ -1,11 +1,11 @@
 using System.Windows;
 
-namespace App.Restarter
+namespace AppRestarter
 {
     /// <summary>
     /// Empty; the startup window comes from StartupUri in App.xaml.
     /// </summary>
-    public class App : Application
+    public partial class App : Application
     {
     }
 }

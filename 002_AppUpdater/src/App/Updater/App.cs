@@ -1,8 +1,8 @@
 using System.Windows;
 
-namespace App.Updater
+namespace AppUpdater
 {
-    public class App : Application
+    public partial class App : Application
     {
     }
 }
