@@ -53,7 +53,7 @@ Public Module INIs
             SyncLock iniLock
                 ' The folder is cut at the last separator of either kind, since the callers build
                 ' paths with backslashes also where the program runs under Mono.
-                Dim cut As Integer = Math.Max(path.LastIndexOf(""c), path.LastIndexOf("/"c))
+                Dim cut As Integer = Math.Max(path.LastIndexOf("\"c), path.LastIndexOf("/"c))
                 If cut > 0 AndAlso Not IO.Directory.Exists(path.Substring(0, cut)) Then IO.Directory.CreateDirectory(path.Substring(0, cut))
 
                 Dim lines As List(Of String) = If(IO.File.Exists(path), readLines(path), New List(Of String))

@@ -83,12 +83,12 @@ Module KEY
         Dim ci As New clsComputerInfo
         Dim cpu As String = wmiValue(Function() ci.cpuId())
         If cpu.Length = 0 Then cpu = linuxValue("/proc/cpuinfo", "model name", "Hardware", "CPU part")
-        Dim system As String = wmiValue(Function() ci.biosId() & ci.baseId())
-        If system.Length = 0 Then system = linuxValue("/etc/machine-id")
-        If system.Length = 0 Then system = linuxValue("/var/lib/dbus/machine-id")
+        Dim board As String = wmiValue(Function() ci.biosId() & ci.baseId())
+        If board.Length = 0 Then board = linuxValue("/etc/machine-id")
+        If board.Length = 0 Then board = linuxValue("/var/lib/dbus/machine-id")
         Dim mac As String = wmiValue(Function() ci.macId())
         If mac.Length = 0 Then mac = firstMac()
-        Return "CPU: " & cpu & "; Система: " & system & "; MAC: " & mac
+        Return "CPU: " & cpu & "; Система: " & board & "; MAC: " & mac
     End Function
 
     Private Function wmiValue(read As Func(Of String)) As String

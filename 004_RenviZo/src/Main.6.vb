@@ -233,8 +233,8 @@ Partial Public Class Main
             ' once per such tick.
             If currentTime.Second = Nothing Then
 
-                ' An unset LastLicenseCheckTime is DateTime.MinValue, so the first minute mark
-                ' after start always runs check_key.
+                ' LastLicenseCheckTime starts at Now (Main.2.vb) and check_key sets it on each
+                ' check, so the licence is checked again every 12 hours.
                 If currentTime.AddHours(-12) > LastLicenseCheckTime Then
                     check_key()
                 End If

@@ -420,10 +420,11 @@ Public NotInheritable Class SplashScreen1
                         lbl_starInfo.Text = locate.getStr(locate.strs.программаБудетПерезагруженаДляЗагрзукиОбновления)
                         Application.DoEvents()
                         Thread.Sleep(200)
-                        ' The path is quoted because the program folder may contain spaces.
+                        ' The path goes as a file name, so spaces in the program folder need no
+                        ' quotes (a quoted name is not found under Mono).
                         ' "/beta" or "/release" names the channel's folder, where the updater and
                         ' update_at_start look for the update.
-                        Process.Start("""" & restarter & """", If(loadBeta, "/beta", "/release"))
+                        Process.Start(restarter, If(loadBeta, "/beta", "/release"))
                         ' -2 makes the caller exit without a message so the updater can replace
                         ' the program files.
                         Return -2

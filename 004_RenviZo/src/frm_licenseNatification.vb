@@ -166,12 +166,15 @@ Public Class frm_licenseNatification
 
             If IO.File.Exists(tmpFilePath) Then IO.File.Delete(tmpFilePath)
 
-            If Not My.Computer.Network.Ping("vendor.example") Then
+            ' Адрес сервера ключей: настройка main/licenceServer в Local Config.xml, иначе сервер по умолчанию.
+            Dim licenceServer As String = CyvaZa.getSetup("main", "licenceServer", "Local Config.xml")
+            If licenceServer = CyvaZa.errValue Then licenceServer = "https://vendor.example"
+            If Not My.Computer.Network.Ping(New Uri(licenceServer).Host) Then
                 PublicSub.Nlogger.Debug("Нет пинга до сервера tellavel.market")
                 Return False
             End If
 
-            My.Computer.Network.DownloadFile("https://vendor.example/market/keys/" & KEY.getTellavelID("key.tellavel") & "_key.tellavel", tmpFilePath, "", "", False, 30000, True)
+            My.Computer.Network.DownloadFile(licenceServer & "/market/keys/" & KEY.getTellavelID("key.tellavel") & "_key.tellavel", tmpFilePath, "", "", False, 30000, True)
 
             If IO.File.Exists(tmpFilePath) Then
                 PublicSub.Nlogger.Debug("Лицензия была загружена во временный файл")

@@ -435,10 +435,10 @@ endFunc:
                     netWork.serverIP = System.Net.IPAddress.Parse(.txt_netWorkServerIP.Text)
                     netWork.bigBuffer = .chk_networkBigBuffer.Checked
 
-                    backUp.create = .chk_createBackUp.Checked
-                    backUp.path = .txt_backUpPath.Text
-                    backUp.createPeriod = .cmo_backUpCreate.SelectedIndex
-                    backUp.savePeriod = .num_backUpSavePeriod.Value
+                    CyvaZa.backUp.create = .chk_createBackUp.Checked
+                    CyvaZa.backUp.path = .txt_backUpPath.Text
+                    CyvaZa.backUp.createPeriod = .cmo_backUpCreate.SelectedIndex
+                    CyvaZa.backUp.savePeriod = .num_backUpSavePeriod.Value
 
                 End With
 

@@ -107,7 +107,7 @@ Partial Public Class frm_waybillAddFromExcel
                 Dim name As Object = cell(num_name)
                 If IsNothing(good) And IsNothing(name) Then Continue For
 
-                Dim inPrice As Object = If(IsNothing(cell(num_inPrice)), Nothing, CDec(Val(cell(num_inPrice))))
+                Dim inPrice As Object = If(IsNothing(cell(num_inPrice)), Nothing, CObj(CDec(Val(cell(num_inPrice)))))
                 Dim count As Decimal = If(num_count.Value > 0, Val(cell(num_count)), 1)
                 Dim price As Object = Nothing
                 If r_priceFromColumn.Checked And Not IsNothing(cell(num_price)) Then price = CDec(Val(cell(num_price)))
@@ -141,7 +141,7 @@ Partial Public Class frm_waybillAddFromExcel
                 Dim cat As DataRow = categories(gr)
                 If IsNothing(cat) Then Continue For
 
-                Dim ext() As String = (From n In {num_ext1, num_ext2, num_ext3, num_ext4, num_ext5} Select If(cell(n), "").ToString).ToArray
+                Dim ext() As String = {num_ext1, num_ext2, num_ext3, num_ext4, num_ext5}.Select(Function(n) If(cell(n), "").ToString).ToArray
                 Dim newRow As Integer = dg.Rows.Add(Nothing, Nothing, barcode, cat("name").ToString, name.ToString.Trim, ext(0), ext(1), ext(2), ext(3), ext(4),
                                                     If(inPrice, 0D), count, Nothing, cat("digits"), cat("goods_type"), If(price, 0D))
                 dg.Rows(newRow).Cells(3).Tag = gr

@@ -131,7 +131,7 @@ namespace DeviceStubs
             }
         }
 
-        private static void Save() { Journal.Save(Device, state); stateStamp = Journal.StateStamp(Device); }
+        private static void Save() { Journal.Save(Device, S); stateStamp = Journal.StateStamp(Device); }
 
         private int shiftState()
         {
@@ -319,9 +319,10 @@ namespace DeviceStubs
                 if (paid - cash > total) return 10;
                 decimal change = paid - total;
                 bool sell = S.ReceiptType == LIBFPTR_RT_SELL;
-                if (!sell && cash > S.CashSum) return 8;
+                // The change comes out of the cash, so the drawer moves by the cash less the change.
+                if (!sell && cash - change > S.CashSum) return 8;
 
-                S.CashSum += sell ? cash - change : -cash;
+                S.CashSum += sell ? cash - change : -(cash - change);
                 if (sell) S.ShiftSales += total; else S.ShiftReturns += total;
                 S.ShiftReceipts++; S.ReceiptNumber++; S.DocumentNumber++;
                 Journal.Write(Device, receiptText(sell ? "КАССОВЫЙ ЧЕК. ПРИХОД" : "КАССОВЫЙ ЧЕК. ВОЗВРАТ ПРИХОДА", total, change));

@@ -54,7 +54,7 @@ namespace DeviceStubs
             {
                 error = body() ?? "";
                 if (error.Length > 0) { state = null; return false; }
-                Journal.Save(Device, state);
+                Journal.Save(Device, S);
                 stateStamp = Journal.StateStamp(Device);
                 return true;
             }
@@ -124,8 +124,9 @@ namespace DeviceStubs
                 if (S.Paid < S.Total) return null;
                 bool sale = S.ReceiptType == 0;
                 decimal change = S.Paid - S.Total;
-                if (!sale && S.CashPaid > S.CashSum) return "Недостаточно наличных в кассе";
-                S.CashSum += sale ? S.CashPaid - Math.Min(change, S.CashPaid) : -S.CashPaid;
+                decimal cashMove = S.CashPaid - Math.Min(change, S.CashPaid);   // the change comes out of the cash
+                if (!sale && cashMove > S.CashSum) return "Недостаточно наличных в кассе";
+                S.CashSum += sale ? cashMove : -cashMove;
                 if (sale) S.ShiftSales += S.Total; else S.ShiftReturns += S.Total;
                 S.DocumentNumber++;
                 Journal.Write(Device, "==== " + (sale ? "ФИСКАЛЬНЫЙ ЧЕК. ПРОДАЖА" : "ФИСКАЛЬНЫЙ ЧЕК. ВОЗВРАТ") + " ====\r\n" + header() + "\r\n" +

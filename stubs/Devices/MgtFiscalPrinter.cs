@@ -64,7 +64,7 @@ namespace DeviceStubs
                 lastError = ""; lastErrorNumber = 0;
                 try { body(); }
                 catch { state = null; throw; }     // a refused command leaves the register as it was
-                Journal.Save(Device, state);
+                Journal.Save(Device, S);
                 stateStamp = Journal.StateStamp(Device);
             }
         }
@@ -173,8 +173,9 @@ namespace DeviceStubs
         {
             bool sale = S.ReceiptType == 0;
             decimal change = S.Paid - S.Total;
-            if (!sale && S.CashPaid > S.CashSum) fail(5, "Недостаточно наличных в кассе");
-            S.CashSum += sale ? S.CashPaid - Math.Min(change, S.CashPaid) : -S.CashPaid;
+            decimal cashMove = S.CashPaid - Math.Min(change, S.CashPaid);   // the change comes out of the cash
+            if (!sale && cashMove > S.CashSum) fail(5, "Недостаточно наличных в кассе");
+            S.CashSum += sale ? cashMove : -cashMove;
             if (sale) S.ShiftSales += S.Total; else S.ShiftReturns += S.Total;
             S.DocumentNumber++;
             Journal.Write(Device, receiptText((sale ? "КАССОВЫЙ ЧЕК. ПРИХОД" : "КАССОВЫЙ ЧЕК. ВОЗВРАТ ПРИХОДА") + (S.Service ? " (СЕРВИСНЫЙ)" : "")) + "СДАЧА: " + Journal.Money(change) + "\r\n");

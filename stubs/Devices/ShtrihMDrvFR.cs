@@ -94,7 +94,7 @@ namespace DeviceStubs
             lock (sync)
             {
                 ResultCode = body();
-                if (ResultCode == 0) { Journal.Save(Device, state); stateStamp = Journal.StateStamp(Device); }
+                if (ResultCode == 0) { Journal.Save(Device, S); stateStamp = Journal.StateStamp(Device); }
                 return ResultCode;
             }
         }
@@ -225,9 +225,10 @@ namespace DeviceStubs
                 if (paid < total) return 69;
                 if (paid - Summ1 > total) return 72;
                 bool sale = S.CheckType == 0;
-                if (!sale && Summ1 > S.CashSum) return 70;
                 Change = paid - total;
-                S.CashSum += sale ? Summ1 - Change : -Summ1;
+                // The change comes out of the cash, so the drawer moves by the cash less the change.
+                if (!sale && Summ1 - Change > S.CashSum) return 70;
+                S.CashSum += sale ? Summ1 - Change : -(Summ1 - Change);
                 if (sale) S.ShiftSales += total; else S.ShiftReturns += total;
                 S.DocumentNumber++;
                 Journal.Write(Device, checkText(sale ? "КАССОВЫЙ ЧЕК. ПРИХОД" : "КАССОВЫЙ ЧЕК. ВОЗВРАТ ПРИХОДА", total, true));
