@@ -1,0 +1,22 @@
+#!/usr/bin/env bash
+# Builds the four parts and the stand-ins, then runs every test and prints "N passed, N failed".
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
+for p in 001_AppRestarter/src 002_AppUpdater/src 003_PlanfixApiEntities/src 003_PlanfixApiEntities/example \
+         stubs/trackerapi stubs/utm 004_RenviZo/src/App.vbproj; do
+  echo "== build $p"
+  dotnet build "$p" -v q -nologo -clp:ErrorsOnly
+done
+passed=0; failed=0; status=0
+for t in 003_PlanfixApiEntities/tests 004_RenviZo/tests; do
+  echo "== test $t"
+  out=$(xvfb-run -a dotnet test "$t" -nologo 2>&1) || status=1
+  echo "$out" | grep -E "error|Failed |Passed!|Failed!" || true
+  line=$(echo "$out" | grep -oE "Failed: +[0-9]+, Passed: +[0-9]+" | tail -1)
+  [ -n "$line" ] || { echo "$out" | tail -30; status=1; continue; }
+  failed=$((failed + $(echo "$line" | sed -E 's/Failed: +([0-9]+),.*/\1/')))
+  passed=$((passed + $(echo "$line" | sed -E 's/.*Passed: +([0-9]+)/\1/')))
+done
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ] && exit $status || exit 1
