@@ -99,6 +99,32 @@ Public Module SQL
     End Function
 
     ''' <summary>
+    ''' The same as SQLSelect for new SQL that takes its values as parameters (@name). It reads the
+    ''' database of this machine, as SQLInsertUpdate writes it. Nothing means the query failed.
+    ''' </summary>
+    Public Function SQLSelectWithParams(ByVal sql As String, ByVal ParamArray parameters() As System.Data.SQLite.SQLiteParameter) As DataSet
+        Try
+            SyncLock sqlLock
+                setCommand(sql)
+                Main.mainBaseCommandStr.Parameters.AddRange(parameters)
+                Try
+                    Dim ds As New DataSet
+                    Using adapter As New System.Data.SQLite.SQLiteDataAdapter(Main.mainBaseCommandStr)
+                        adapter.Fill(ds)
+                    End Using
+                    Return ds
+                Finally
+                    Main.mainBaseCommandStr.Parameters.Clear()
+                End Try
+            End SyncLock
+        Catch ex As Exception
+            PublicSub.Nlogger.Error(ex, "Ошибка выполнения запроса к базе данных: " & sql)
+            ZidiumHelper.sendError(ex, "Ошибка выполнения запроса к базе данных")
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Opens a transaction on the shared connection. Every statement from any thread runs inside it
     ''' until SQLcommit or SQLrollback.
     ''' </summary>

@@ -23,7 +23,7 @@ Namespace RenviZo.SplashScreenThreaded
                 ' CloseSplashScreen clears sf, so all callers share one screen. While sf is
                 ' Nothing, status updates are dropped without error, so callers need not check
                 ' whether the screen is showing.
-                sf.ShowSplashScreen()
+                sf.showWindow()
             End If
 
         End Sub
@@ -36,7 +36,7 @@ Namespace RenviZo.SplashScreenThreaded
             If sf IsNot Nothing Then
 
                 ' Вызываем метод заставки, предназначенный для скрытия заставки 
-                sf.CloseSplashScreen()
+                sf.closeWindow()
 
                 ' Очищаем поле нашего класса заставки,
                 ' для того, чтобы была возможность
@@ -53,7 +53,7 @@ Namespace RenviZo.SplashScreenThreaded
             If sf IsNot Nothing Then
                 ' Обращаемся к методу, предназначенному
                 ' для изменения текста статуса
-                sf.UdpateStatusText(Text)
+                sf.setStatusText(Text)
             End If
         End Sub
 
@@ -66,7 +66,7 @@ Namespace RenviZo.SplashScreenThreaded
                 ' Обращаемся к методу, предназначенному
                 ' для изменения текста статуса с указанием
                 ' типа иконки
-                sf.UdpateStatusTextWithStatus(Text, tom)
+                sf.setStatusTextWithStatus(Text, tom)
             End If
         End Sub
     End Class
