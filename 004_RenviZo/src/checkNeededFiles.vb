@@ -42,8 +42,8 @@ Namespace RenviZo
         End Function
 
         Private Shared Function CheckDlls() As Boolean
-            ' Both SQLite interop builds must be present, whichever bitness the process runs as.
-            Return ({"x64\SQLite.Interop.dll", "x86\SQLite.Interop.dll", "System.Data.SQLite.dll", "Zidium.Api.dll"}.All(AddressOf File.Exists))
+            ' The native SQLite library that System.Data.SQLite loads as e_sqlite3 must be present.
+            Return ({"libe_sqlite3.so", "System.Data.SQLite.dll", "Zidium.Api.dll"}.All(AddressOf File.Exists))
         End Function
 
         Private Shared Function checkFRfiles() As Boolean

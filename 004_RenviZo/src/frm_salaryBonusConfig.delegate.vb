@@ -1,7 +1,7 @@
 Namespace RenviZo
 Public Class frm_salaryBonusConfig
 
-    Private db = New Object
+    Private db = New tellavel_marketEntities
     Private userId As Integer
     Private bonusRuleId As Integer
 

@@ -18,7 +18,7 @@ Public Class frm_salaryBonusList
         End If
     End Sub
 
-    Private db As New Object
+    Private db = New tellavel_marketEntities
     Private userId As Integer
 
     Private Function loadList() As Boolean

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Namespace RenviZo
 Public Class frm_salaryConfig
 
-    Private db = New Object
+    Private db = New tellavel_marketEntities
     Private saved As Boolean = False
 
     'оформление формы
@@ -136,7 +136,7 @@ Public Class frm_salaryConfig
             Dim user_id = id_from_active_user(Me.cmo_users.SelectedIndex)
             Dim config = Me.db.salary_config.Where(Function(sc) sc.user_id = user_id).ToList
 
-            Dim uConfig = If(config.Count = 0, New Object, config.First)
+            Dim uConfig = If(config.Count = 0, New salary_config, config.First)
 
             With uConfig
                 .user_id = user_id

@@ -2,7 +2,7 @@ Namespace RenviZo
 Public Class frm_salaryGroupsList
 
     Private userId As Integer
-    Private db = New Object()
+    Private db = New tellavel_marketEntities
 
     Public Sub New(userId As Integer)
 
