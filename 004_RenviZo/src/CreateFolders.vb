@@ -5,7 +5,7 @@ Public Module CreateFolders
     ''' Рабочие папки в папке данных, в которые программа пишет, не создавая их сама
     ''' </summary>
     Private ReadOnly workFolders As String() = {"configs", "log", "temp", "cache\me", "MailOrders",
-                                                "egais\to_send", "send", "update", "Goods\images"}
+                                                "egais\to_send", "send", "update", "Goods\images", "Lang"}
 
     ''' <summary>
     ''' Создает папку данных и рабочие папки в ней, если их нет. Папку, которую создать не удалось,

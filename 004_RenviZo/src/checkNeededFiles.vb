@@ -32,9 +32,7 @@ Namespace RenviZo
         End Function
 
         Private Shared Function checkMyEXE() As Boolean
-            ' These paths are relative, so they resolve against the current working directory,
-            ' not the program folder.
-            Return ({"Restarter\App.Restarter.exe", "Updater\App.Updater.exe"}.All(Function(iFile) File.Exists(iFile)))
+            Return ({"Restarter\App.Restarter.exe", "Updater\App.Updater.exe"}.All(Function(iFile) File.Exists(Funcs.Paths.AppPath & "\" & iFile)))
         End Function
 
         Private Shared Function checkFRtempl2() As Boolean

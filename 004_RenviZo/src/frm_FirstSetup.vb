@@ -281,7 +281,7 @@ Public Class frm_FirstSetup
             End If
             cmo_lang.Items.Add("русский")
 
-            For Each tmpLang In IO.Directory.GetFiles(Paths.AppDataPath & "\lang", "*.xml").Select(Function(lang1) IO.Path.GetFileNameWithoutExtension(lang1.ToLower()))
+            For Each tmpLang In IO.Directory.GetFiles(Paths.AppDataPath & "\Lang", "*.xml").Select(Function(lang1) IO.Path.GetFileNameWithoutExtension(lang1.ToLower()))
                 cmo_lang.Items.Add(tmpLang)
             Next
             cmo_lang.Text = lang.ToLower

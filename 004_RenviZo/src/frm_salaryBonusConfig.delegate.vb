@@ -52,21 +52,24 @@ Public Class frm_salaryBonusConfig
 
     Private Function saveRule() As Boolean
         Try
+            Dim rule
             If Me.bonusRuleId = -1 Then
-                'ничего делать не нужно
+                ' -1 is a new rule: it is added and written by SaveChanges below.
+                rule = New salary_bonusConfig
+                db.salary_bonusConfig.Add(rule)
             Else
-                Dim rule = db.salary_bonusConfig _
+                rule = db.salary_bonusConfig _
                         .Where(Function(r)
                                    Return r.id = Me.bonusRuleId
                                End Function) _
                         .First
-
-                rule.sum = CDec(txt_summ.Text)
-                rule.percent = Me.num_percent.Value
-                rule.user_id = Me.userId
-                ' Clearing is_deleted restores a rule marked deleted.
-                rule.is_deleted = 0
             End If
+
+            rule.sum = CDec(txt_summ.Text)
+            rule.percent = Me.num_percent.Value
+            rule.user_id = Me.userId
+            ' Clearing is_deleted restores a rule marked deleted.
+            rule.is_deleted = 0
 
             db.SaveChanges()
 

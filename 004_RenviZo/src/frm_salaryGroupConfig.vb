@@ -63,6 +63,7 @@ Public Class frm_salaryGroupConfig
     Private Sub cmd_group_Click(sender As Object, e As EventArgs) Handles cmd_group.Click
 
         frm_CategorySelect.ShowDialog()
+        If frm_CategorySelect.Canceled Or frm_CategorySelect.SelectCategoryId = -1 Then Exit Sub
 
         Dim groupId As Integer = frm_CategorySelect.SelectCategoryId
 

@@ -72,9 +72,9 @@ Public Class frm_salaryGroupsList
         If q = Windows.Forms.DialogResult.Yes Then
             For Each row As DataGridViewRow In dg_list.SelectedRows
                 Dim id As Integer = CInt(row.Cells(0).Value)
-                ' Deletion only sets the flag, so the row stays in the table. This matches on
-                ' group_id alone, and First throws when no row has that id.
-                db.salary_groupsConfig.Where(Function(g) g.group_id = id).First.is_deleted = 1
+                ' Deletion only sets the flag, so the row stays in the table. It matches the
+                ' listed row: this employee's active row for the category.
+                db.salary_groupsConfig.Where(Function(g) g.group_id = id And g.user_id = userId And CInt(g.is_deleted) = 0).First.is_deleted = 1
             Next
             ' Saving once after the loop writes all flagged rows together.
             db.SaveChanges()

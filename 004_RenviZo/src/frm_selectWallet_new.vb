@@ -29,7 +29,7 @@ Public Class frm_selectWallet_new
             End If
 
             _bonusMax = 0
-            If clientId <> -1 And CyvaZa.discount.depositSystemOn Then
+            If clientId <> -1 AndAlso CyvaZa.discount.depositSystemOn Then
                 Dim points As Decimal = tellavel.db.clientsAndGroups.client.getClientById(clientId).getSumms(tellavel.db.clientsAndGroups.client.clientSumms.sourses.local).depositSum
                 _bonusMax = Math.Max(0, Math.Min(points, Math.Round(_total * CyvaZa.discount.maximumDepositPay / 100, 2, MidpointRounding.AwayFromZero)))
                 lbl_bonusAvailable.Text = "Доступно баллов: " & points.ToString("N2") & ", можно списать: " & _bonusMax.ToString("N2")

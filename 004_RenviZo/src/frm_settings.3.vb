@@ -18,6 +18,51 @@ Partial Public Class frm_settings
         Me.BackColor = CyvaZa.design.backColor
     End Sub
 
+    '*** load: every tab from the saved settings --------------------------------------------------------
+    Private Sub frm_settings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' First: the loaders below then set the EGAIS group and panel from the saved values.
+        setEnableControls()
+        ' The options that no LoadSettings function fills; chk_printDocAllways must be set before
+        ' LoadSettings.devices reads it. Work mode n is item n-1, as save.newWorkMode reads it.
+        cmo_mode.SelectedIndex = CyvaZa.main.workMode - 1
+        chk_startWithWindows.Checked = CStr(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", "TELLAVEL.Market", "")) <> ""
+        chk_Qiuckwork.Checked = CyvaZa.cafe.quickWork
+        chk_deleteWithSaleBack.Checked = CyvaZa.main.changeCountInSalesAfterReturn
+        chk_allowUseNonstandartBarcodes.Checked = CyvaZa.main.useNonStandartBarcode
+        chk_doActionsWithActiveUser.Checked = CyvaZa.users.doActionWithActiveUser
+        chk_needAuthOnSale.Checked = CyvaZa.users.needAtuhOnSale
+        chk_showSalerOrder.Checked = cyvaza2.salerOrder.enable
+        chk_printDocAllways.Checked = CyvaZa.devices.receiptPrinter.printAllways
+        chk_fullUserNameInDoc.Checked = CyvaZa.devices.receiptPrinter.FullUserNameInDoc
+        txt_weightBarcodesPrefix.Text = CyvaZa.devices.barcodeScaner.weightBarcodePrefix
+        txt_discountCardsPrefix.Text = CyvaZa.devices.barcodeScaner.discountCardBarcode
+        txt_randomGeneratorPrefix.Text = CyvaZa.devices.barcodeScaner.randomGeneratorPrefix
+        ' Each loader reports its own error, so one failing group leaves the others loaded.
+        LoadSettings.main()
+        LoadSettings.devices()
+        LoadSettings.remoteControl()
+        LoadSettings.sales()
+        LoadSettings.cafe()
+        LoadSettings.dataBase()
+        LoadSettings.userInterface()
+        LoadSettings.regional()
+        LoadSettings.goodsProperty()
+        LoadSettings.other()
+        LoadSettings.clients()
+    End Sub
+
+    '*** save: checks, then every group; the form closes only when all of them were saved ----------------
+    Private Sub cmd_saveSettings_Click(sender As Object, e As EventArgs) Handles cmd_saveSettings.Click
+        If Not save.chekParamets() OrElse Not save.chekWorkMode() Then Exit Sub
+        ' And, not AndAlso: a group that fails reports its error and the others are still saved.
+        If save.main() And save.sales() And save.users() And save.goodsProperty() And save.remoteControl() And save.devices() And
+           save.cafe() And save.designAndRegional() And save.ext() And save.dataBase() And save.clients() Then Close()
+    End Sub
+
+    Private Sub cmd_cancel_Click(sender As Object, e As EventArgs) Handles cmd_cancel.Click
+        Close()
+    End Sub
+
     '*** set controls enable/disable for partner --------------------------------------
     Private Sub setEnableControls()
         '------------------------------------------------------------------------------

@@ -143,7 +143,7 @@ Partial Public Class frm_settings
     End Sub
 
 
-    Private Sub lbl_printTextOnEscPos_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lbl_printTextOnEscPos_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_printTextOnEscPos.LinkClicked
         frm_printTextOnEscPos.ShowDialog()
     End Sub
 
@@ -203,6 +203,58 @@ Partial Public Class frm_settings
         txt_clientExt3.Enabled = chk_clientExt3.Checked
     End Sub
 
+    ''' <summary>
+    ''' chk_PriceN enables txt_priceNName and chk_extN enables txt_extNName, the pairs that
+    ''' LoadSettings.goodsProperty matches by name in the same panel.
+    ''' </summary>
+    Private Sub chk_PriceAndExt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_Price1.CheckedChanged, chk_Price2.CheckedChanged, chk_Price3.CheckedChanged,
+        chk_Price4.CheckedChanged, chk_Price5.CheckedChanged, chk_ext1.CheckedChanged, chk_ext2.CheckedChanged, chk_ext3.CheckedChanged, chk_ext4.CheckedChanged, chk_ext5.CheckedChanged
+        Dim chk As CheckBox = sender
+        chk.Parent.Controls(chk.Name.Replace("chk_Price", "txt_price").Replace("chk_ext", "txt_ext") & "Name").Enabled = chk.Checked
+    End Sub
+
+    Private Sub chk_emailReportsInSale_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_emailReportsInSale.CheckedChanged
+        txt_emailReportSaleSumm.Enabled = chk_emailReportsInSale.Checked
+    End Sub
+
+    Private Sub chk_emailReportsInTime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_emailReportsInTime.CheckedChanged
+        txt_emailReportTime.Enabled = chk_emailReportsInTime.Checked
+    End Sub
+
+    ''' <summary>
+    ''' A client that prints on the server uses neither its own register nor its printer options.
+    ''' </summary>
+    Private Sub chk_printOnServer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_printOnServer.CheckedChanged
+        panel_printersConfigs.Enabled = Not chk_printOnServer.Checked
+        panel_usualPrinterParametrs.Enabled = Not chk_printOnServer.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Only a COM-port scanner has port settings.
+    ''' </summary>
+    Private Sub cmo_scanerType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmo_scanerType.SelectedIndexChanged
+        cmd_ScannerSettings.Visible = cmo_scanerType.SelectedIndex = CyvaZa.devices.barcodeScaner.types.com
+    End Sub
+
+    ''' <summary>
+    ''' Tests the register chosen in the list, saved or not (the list order is baseKkm.kkmTypes):
+    ''' connects through the device layer and prints a non-fiscal test line.
+    ''' </summary>
+    Private Sub lbl_testKKM_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_testKKM.LinkClicked
+        Try
+            Using kkm As New tellavel.devices.kkm.baseKkm(cmo_printerType.SelectedIndex)
+                If kkm.connect(False).result = tellavel.devices.kkm.actionResult.results.done AndAlso
+                    kkm.printNonFiscalString("Тест ФР: TELLAVEL.Market", tellavel.devices.kkm.textPosition.center) AndAlso kkm.cutPaper() Then
+                    MessageBox.Show("Тест ФР выполнен: связь установлена, тестовая строка напечатана.", "TELLAVEL.Market - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Else
+                    MessageBox.Show("Не удалось подключиться к ФР выбранного типа или напечатать тестовую строку.", "TELLAVEL.Market - " & Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
+            End Using
+        Catch ex As Exception
+            frm_errorMsg.error("Ошибка теста ФР", ex, True)
+        End Try
+    End Sub
+
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         Dim addr As System.Net.IPAddress
         Try
@@ -257,7 +309,7 @@ Partial Public Class frm_settings
 
     End Sub
 
-    Private Sub cmd_scaleSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_scaleSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_scaleSetup.Click
         Dim scaleType As Integer = cmo_scaleType.SelectedIndex
         Select Case scaleType
             ' Index 3 loads a driver and opens its own properties dialog. Index 0 hides the setup
@@ -296,7 +348,7 @@ Partial Public Class frm_settings
         cmd_displaySetup.Visible = cmo_displayType.SelectedIndex > 0
     End Sub
 
-    Private Sub cmd_displaySetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_displaySetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_displaySetup.Click
         ' Index 0 has no case, and its button is hidden anyway.
         Select Case cmo_displayType.SelectedIndex
             Case 1
@@ -319,7 +371,7 @@ Partial Public Class frm_settings
         displays.sendText({s})
     End Sub
 
-    Private Sub lbl_salerOrderConfig_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lbl_salerOrderConfig_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_salerOrderConfig.LinkClicked
         frm_configSalerOrder.ShowDialog()
     End Sub
 

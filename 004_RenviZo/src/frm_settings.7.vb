@@ -28,7 +28,7 @@ Partial Public Class frm_settings
                     .cmo_lang.Items.Clear()
                     Dim lang As String = CyvaZa.Regional.Lang
                     .cmo_lang.Items.Add("русский")
-                    For Each file As String In IO.Directory.GetFiles(Funcs.Paths.AppDataPath & "\lang", "*.xml")
+                    For Each file As String In IO.Directory.GetFiles(Funcs.Paths.AppDataPath & "\Lang", "*.xml")
                         Dim l As String = file
                         l = IO.Path.GetFileNameWithoutExtension(l.ToLower)
                         .cmo_lang.Items.Add(l)

@@ -130,8 +130,8 @@ Public Class salaryEntitySet(Of T As {salaryEntity, New})
     ''' </summary>
     Public Function Where(predicate As [Delegate]) As salaryEntityList(Of T)
         Dim result As New salaryEntityList(Of T)
-        For Each entity In load("")
-            If CBool(predicate.DynamicInvoke(entity)) Then result.Add(entity)
+        For Each item As T In load("")
+            If CBool(predicate.DynamicInvoke(item)) Then result.Add(item)
         Next
         Return result
     End Function
@@ -185,24 +185,24 @@ Public Class salaryEntitySet(Of T As {salaryEntity, New})
     Friend Function save() As Integer
         Dim written As Integer = 0
         Dim dataColumns = columns.Where(Function(p) p IsNot idColumn).ToArray()
-        For Each entity In added.ToList()
+        For Each item As T In added.ToList()
             Dim ds As DataSet = SQL.SQLSelectWithParams("INSERT INTO " & table & " (" & String.Join(", ", dataColumns.Select(Function(p) p.Name)) &
                                                         ") VALUES (" & String.Join(", ", dataColumns.Select(Function(p) "@" & p.Name)) & "); SELECT last_insert_rowid()",
-                                                        paramsOf(entity, dataColumns))
+                                                        paramsOf(item, dataColumns))
             If ds Is Nothing Then Throw New ApplicationException("Не удалось добавить строку в таблицу " & table)
-            idColumn.SetValue(entity, Convert.ChangeType(ds.Tables(0).Rows(0)(0), idColumn.PropertyType))
-            added.Remove(entity)
-            tracked(CLng(idColumn.GetValue(entity))) = entity
-            entity.saved = values(entity)
+            idColumn.SetValue(item, Convert.ChangeType(ds.Tables(0).Rows(0)(0), idColumn.PropertyType))
+            added.Remove(item)
+            tracked(CLng(idColumn.GetValue(item))) = item
+            item.saved = values(item)
             written += 1
         Next
-        For Each entity In tracked.Values
-            If Not isChanged(entity) Then Continue For
+        For Each item As T In tracked.Values
+            If Not isChanged(item) Then Continue For
             If Not SQL.SQLInsertUpdateWithParams("UPDATE " & table & " SET " & String.Join(", ", dataColumns.Select(Function(p) p.Name & "=@" & p.Name)) & " WHERE id=@" & idColumn.Name,
-                                                 paramsOf(entity, columns)) Then
-                Throw New ApplicationException("Не удалось записать строку " & CStr(idColumn.GetValue(entity)) & " таблицы " & table)
+                                                 paramsOf(item, columns)) Then
+                Throw New ApplicationException("Не удалось записать строку " & CStr(idColumn.GetValue(item)) & " таблицы " & table)
             End If
-            entity.saved = values(entity)
+            item.saved = values(item)
             written += 1
         Next
         Return written
