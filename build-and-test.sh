@@ -11,7 +11,7 @@ done
 passed=0; failed=0; status=0
 for t in 003_PlanfixApiEntities/tests 004_RenviZo/tests; do
   echo "== test $t"
-  out=$(xvfb-run -a dotnet test "$t" -nologo 2>&1) || status=1
+  out=$(xvfb-run -a dotnet test "$t" -nologo --blame-hang-timeout 5m 2>&1) || status=1
   echo "$out" | grep -E "error|Failed |Passed!|Failed!" || true
   line=$(echo "$out" | grep -oE "Failed: +[0-9]+, Passed: +[0-9]+" | tail -1)
   [ -n "$line" ] || { echo "$out" | tail -30; status=1; continue; }

@@ -120,7 +120,8 @@ Public Class frm_goodsSearch
                 End If
             Next
         End If
-        _target.Rows.Add(goodId)
+        ' Rows.Add(Integer) would add that many empty rows, so the id goes in an array.
+        _target.Rows.Add(New Object() {goodId})
     End Sub
 
     Private Sub cmd_add_Click() Handles cmd_add.Click, dg_goods.CellDoubleClick

@@ -44,16 +44,16 @@ Public Class frm_selectWallet_new
             lbl_prepaid.Text = _prepaid.ToString("N2")
             lbl_certs.Text = _certs.ToString("N2")
             For Each t As TextBox In {txt_cash, txt_card, txt_nonCash, txt_bonus}
-                t.Text = 0.ToString("N2")
+                t.Text = 0.ToString("F2")
             Next
             ' The default method gets the whole rest. Cash gets what was typed on the main form,
             ' which may be more than the total (change) or less (credit); with an order or
             ' certificates that field holds their sum, so the rest is used instead.
             Dim rest As Decimal = due()
             Select Case CyvaZa.main.defaultPayMethod
-                Case 1 : txt_card.Text = rest.ToString("N2")
-                Case 2 : txt_nonCash.Text = rest.ToString("N2")
-                Case Else : txt_cash.Text = If(orderId = -1 And _certs = 0, payed, rest).ToString("N2")
+                Case 1 : txt_card.Text = rest.ToString("F2")
+                Case 2 : txt_nonCash.Text = rest.ToString("F2")
+                Case Else : txt_cash.Text = If(orderId = -1 And _certs = 0, payed, rest).ToString("F2")
             End Select
             reCalc()
             Me.ShowDialog()
@@ -127,7 +127,7 @@ Public Class frm_selectWallet_new
         Dim others As Decimal = {txt_cash, txt_card, txt_nonCash, txt_bonus}.Where(Function(x) x IsNot t).Sum(Function(x) Math.Max(value(x), 0))
         Dim rest As Decimal = Math.Max(due() - others, 0)
         If t Is txt_bonus Then rest = Math.Min(rest, _bonusMax)
-        t.Text = rest.ToString("N2")
+        t.Text = rest.ToString("F2")
         t.SelectAll()
     End Sub
 

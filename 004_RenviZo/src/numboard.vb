@@ -60,6 +60,14 @@ Public Class numboard
         If (e.KeyChar = "."c Or e.KeyChar = ","c) And cmd_dot.Enabled Then cmd_dot_Click(Nothing, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' As on the keyboard form, the back key shows a cross while the field is empty, because it then
+    ''' cancels.
+    ''' </summary>
+    Private Sub txt_pass_TextChanged(sender As Object, e As EventArgs) Handles txt_pass.TextChanged
+        cmd_back.BackgroundImage = If(txt_pass.TextLength = 0, My.Resources.ic_close_black_48dp, My.Resources.ic_chevron_left_black_48dp)
+    End Sub
+
     Private Sub focusTxt()
         txt_pass.Focus()
         txt_pass.SelectionStart = txt_pass.TextLength

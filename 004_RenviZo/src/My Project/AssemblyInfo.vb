@@ -12,3 +12,4 @@ Imports System.Runtime.InteropServices
 <Assembly: ComVisible(False)>
 <Assembly: AssemblyVersion("5.0.0.0")>
 <Assembly: AssemblyFileVersion("5.0.0.0")>
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Market.Tests")>
