@@ -267,5 +267,30 @@ Module KEY
         End Try
     End Sub
 
+    <System.Runtime.InteropServices.DllImport("libc", SetLastError:=True)>
+    Private Function statx(dirfd As Integer, pathname As String, flags As Integer, mask As UInteger, buf As Byte()) As Integer
+    End Function
+
+    ''' <summary>
+    ''' Время создания папки. Под Mono DirectoryInfo.CreationTime - меньшее из времен изменения папки,
+    ''' и каждый новый файл в ней сдвигает его на сейчас; поэтому в Linux берется и настоящее время
+    ''' создания (statx, stx_btime), и из двух - более раннее.
+    ''' </summary>
+    Public Function folderCreationTime(path As String) As Date
+        Dim created As Date = New IO.DirectoryInfo(path).CreationTime
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then Return created
+        Try
+            Dim buf(255) As Byte
+            Const AT_FDCWD As Integer = -100, STATX_BTIME As UInteger = &H800UI
+            If statx(AT_FDCWD, path.Replace("\", "/"), 0, STATX_BTIME, buf) = 0 AndAlso (BitConverter.ToUInt32(buf, 0) And STATX_BTIME) <> 0 Then
+                Dim born As Date = DateTimeOffset.FromUnixTimeSeconds(BitConverter.ToInt64(buf, 80)).LocalDateTime
+                If born < created Then created = born
+            End If
+        Catch ex As Exception
+            PublicSub.Nlogger.Error(ex, "Не удалось прочитать время создания папки " & path)
+        End Try
+        Return created
+    End Function
+
 End Module
 End Namespace

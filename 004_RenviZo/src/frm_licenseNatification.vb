@@ -234,8 +234,7 @@ Public Class frm_licenseNatification
 
             PublicSub.Nlogger.Debug("Предоставляю пробный период")
 
-            Dim di As New IO.DirectoryInfo(Funcs.Paths.AppDataPath)
-            Dim dirCreated As Double = (Now() - di.CreationTime).TotalDays
+            Dim dirCreated As Double = (Now() - KEY.folderCreationTime(Funcs.Paths.AppDataPath)).TotalDays
 
             If dirCreated > 30 Then
                 PublicSub.Nlogger.Debug("Отказ в генерации демо лицензии 2")
