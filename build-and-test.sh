@@ -4,7 +4,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all DOTNET_CLI_TELEMETRY_OPTOUT=1 DOTNET_NOLOGO=1
 for p in 001_AppRestarter/src 002_AppUpdater/src 003_PlanfixApiEntities/src 003_PlanfixApiEntities/example \
-         stubs/trackerapi stubs/utm 004_RenviZo/src/App.vbproj; do
+         stubs/trackerapi stubs/utm stubs/licence-server 004_RenviZo/src/App.vbproj; do
   echo "== build $p"
   dotnet build "$p" -v q -nologo -clp:ErrorsOnly
 done
