@@ -5,10 +5,11 @@ Public Class GlobalPass
 
     End Sub
     ''' <summary>
-    ''' Hiding rather than closing keeps txt_pass readable by whoever showed this dialog.
+    ''' DialogResult hides the modal dialog without disposing it, so txt_pass stays readable by whoever
+    ''' showed it (Hide under Mono leaves the owner disabled).
     ''' </summary>
     Private Sub OK_Button_Click()
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub Cancel_Button_Click(sender As System.Object, e As System.EventArgs)

@@ -111,7 +111,7 @@ Partial Public Class Main
                 File.Delete(fileName)
             Next
 
-            filesArray = Directory.GetFiles(CyvaZa.backUp.path, "*" & "_tellavelBackup" & ".zip")
+            filesArray = If(Directory.Exists(CyvaZa.backUp.path), Directory.GetFiles(CyvaZa.backUp.path, "*" & "_tellavelBackup" & ".zip"), New String() {})
             For Each fileName As String In filesArray.Where(Function(fileName1) (Now - File.GetCreationTime(fileName1)).TotalDays > CyvaZa.backUp.savePeriod)
                 File.Delete(fileName)
             Next

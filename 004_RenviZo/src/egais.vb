@@ -414,6 +414,7 @@ Public Class egais
             Dim sr = New IO.StreamReader(responseStream)
 
             Dim response = sr.ReadToEnd()
+            httpResponse.Close()
 
             Return New egais.answerFromUtm With {.result = True, .answer = response}
 
@@ -501,6 +502,7 @@ Public Class egais
 
             Dim sr = New IO.StreamReader(responseStream)
             Dim writesomething As String = sr.ReadToEnd()
+            response.Close()
             Nlogger.Debug("Ответ отправки файла: " & writesomething)
 
             Return New egais.answerFromUtm With {.result = True, .answer = writesomething}

@@ -44,7 +44,7 @@ Public Class frm_LicenceInfo
 
     'генератор QR-кодов
     Public Shared Function getBarcode(textStr As String, Optional useBackcolor As Boolean = False, Optional backColor As Color = Nothing) As Bitmap
-        If IsNothing(backColor) Then
+        If backColor.IsEmpty Then
             backColor = Color.White
         End If
         Try

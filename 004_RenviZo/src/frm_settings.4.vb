@@ -92,7 +92,7 @@ Partial Public Class frm_settings
         locate.creatLanguageFile("", cmo_lang.Text)
     End Sub
 
-    Private Sub chk_syncDB_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chk_syncDB_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chk_syncDB.CheckedChanged
         panel_baseUpload.Enabled = chk_syncDB.Checked
     End Sub
 
@@ -104,7 +104,7 @@ Partial Public Class frm_settings
         num_searchResultsLimit.Enabled = chk_searchResultsLimit.Checked
     End Sub
 
-    Private Sub chk_roundTotalToRouble_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chk_roundTotalToRouble_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chk_roundTotalToRouble.CheckedChanged
         num_roundTotalTo.Enabled = chk_roundTotalToRouble.Checked
     End Sub
 
@@ -285,11 +285,11 @@ Partial Public Class frm_settings
         End If
     End Sub
 
-    Private Sub chk_depositSystem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chk_depositSystem_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_depositSystem.CheckedChanged
         panel_depositSystem.Enabled = chk_depositSystem.Checked
     End Sub
 
-    Private Sub cmd_photoPathSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_photoPathSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_photoPathSelect.Click
         Dim fb As New FolderBrowserDialog
         fb.Description = "Выберите папку для хранения фотографий товаров"
         fb.ShowDialog()
@@ -325,14 +325,14 @@ Partial Public Class frm_settings
         End Select
     End Sub
 
-    Private Sub cmo_scaleType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmo_scaleType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmo_scaleType.SelectedIndexChanged
         ' Index 0 hides the setup button, and only index 1 offers the connect-without-driver
         ' option.
         cmd_scaleSetup.Visible = cmo_scaleType.SelectedIndex > 0
         chk_casConnectWithoutDriver.Visible = cmo_scaleType.SelectedIndex = 1
     End Sub
 
-    Private Sub cmd_selectColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_selectColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_selectColor.Click
         Dim cd As New ColorDialog
         ' ShowDialog's result is ignored. On Cancel, cd.Color still holds the value set here, so
         ' backColor is written back unchanged.
@@ -344,7 +344,7 @@ Partial Public Class frm_settings
         setMeBackColor()
     End Sub
 
-    Private Sub cmo_displayType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmo_displayType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmo_displayType.SelectedIndexChanged
         cmd_displaySetup.Visible = cmo_displayType.SelectedIndex > 0
     End Sub
 
@@ -364,7 +364,7 @@ Partial Public Class frm_settings
         End Select
     End Sub
 
-    Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
         Dim s As String = InputBox("введите текст для вывода на дисплей")
         ' InputBox returns an empty string on Cancel, so an empty line is still sent to the
         ' display.
@@ -375,30 +375,30 @@ Partial Public Class frm_settings
         frm_configSalerOrder.ShowDialog()
     End Sub
 
-    Private Sub chk_showSalerOrder_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chk_showSalerOrder_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_showSalerOrder.CheckedChanged
         lbl_salerOrderConfig.Enabled = chk_showSalerOrder.Checked
     End Sub
 
-    Private Sub chk_showHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chk_showHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_showHelp.MouseHover
         showTip("Подсказка TELLAVEL.Market", "Если опция включена, то вот такие подсказки Вы будете иногда видеть." & vbNewLine & _
                 "Их можно будет отключить или включить в настройках программы позже.",
                 chk_showHelp, ToolTipIcon.Info, False, TipPosition.bottom)
     End Sub
 
-    Private Sub lbl_kkmMethodConfig_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lbl_kkmMethodConfig_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_kkmMethodConfig.LinkClicked
         frm_kkmPayMethodConfig.ShowDialog()
     End Sub
 
-    Private Sub cmo_cardReaderType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmo_cardReaderType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmo_cardReaderType.SelectedIndexChanged
 
         panel_magnitCardReaderConfigs.Visible = cmo_cardReaderType.SelectedIndex > 0
     End Sub
 
-    Private Sub chk_secondPrinter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chk_secondPrinter_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_secondPrinter.CheckedChanged
         panel_secondPrinter.Enabled = chk_secondPrinter.Checked
     End Sub
 
-    Private Sub cmd_groupsForSecondPrinter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmd_groupsForSecondPrinter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_groupsForSecondPrinter.Click
         frm_CategorySelect._getGrups(cmd_groupsForSecondPrinter, selectedGroupForSecondPrinter, True)
 
         ' When no group is selected, the button caption falls back to locate.strs.нет.
@@ -406,11 +406,11 @@ Partial Public Class frm_settings
 
     End Sub
 
-    Private Sub chk_blockMarket_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chk_blockMarket_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chk_blockMarket.CheckedChanged
         num_blockMarket.Enabled = chk_blockMarket.Checked
     End Sub
 
-    Private Sub cmd_syncXmlPathOpen_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub cmd_syncXmlPathOpen_Click(sender As System.Object, e As System.EventArgs) Handles cmd_syncXmlPathOpen.Click
         Dim fd As New FolderBrowserDialog
         fd.Description = "Выберите папку для обмена через XML"
         fd.ShowDialog()
@@ -419,11 +419,11 @@ Partial Public Class frm_settings
         If fd.SelectedPath.Length > 3 Then txt_syncXmlPath.Text = fd.SelectedPath
     End Sub
 
-    Private Sub chk_syncWith1C_CheckedChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub chk_syncWith1C_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chk_syncWith1C.CheckedChanged
         panel_sync1C.Enabled = chk_syncWith1C.Checked
     End Sub
 
-    Private Sub chk_draftBeerStokcInDal_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_draftBeerStokcInDal_CheckedChanged(sender As Object, e As EventArgs) Handles chk_draftBeerStokcInDal.Click
         If chk_draftBeerStokcInDal.Checked Then
             If MessageBox.Show("Данная опция подразумевает, что остатки разливного пива " &
                                "(товары, которые находятся в категории с типом товара " &
@@ -438,7 +438,7 @@ Partial Public Class frm_settings
         End If
     End Sub
 
-    Private Sub lbl_salesTest_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lbl_salesTest_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_salesTest.LinkClicked
         Dim countr As Integer
         Try
             ' Input that is not a number makes the conversion throw, and the Catch below reports
@@ -491,7 +491,7 @@ Partial Public Class frm_settings
         End Try
     End Sub
 
-    Private Sub chk_resetMode_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_resetMode_CheckedChanged(sender As Object, e As EventArgs) Handles chk_resetMode.CheckedChanged
         If chk_resetMode.Checked Then
             ' Failed authorization unchecks the box, which raises this handler again with Checked
             ' False. That inner call skips authorization and disables panel_reset, so panel_reset

@@ -12,7 +12,7 @@ Partial Public Class frm_settings
 
 #Region "Справочная информация"
 
-    Private Sub lbl_delete_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub lbl_delete_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbl_delete.LinkClicked
         Try
             Dim result As Boolean = False
 
@@ -213,18 +213,18 @@ Partial Public Class frm_settings
         End Try
     End Sub
 
-    Private Sub cmo_inpriceRule_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmo_inpriceRule_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmo_inpriceRule.SelectedIndexChanged
 
     End Sub
 
-    Private Sub cmo_inpriceRule_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub cmo_inpriceRule_DropDownClosed(sender As Object, e As EventArgs) Handles cmo_inpriceRule.DropDownClosed
         ' This shows on every drop-down close, even when the chosen rule did not change.
         MessageBox.Show("Расчет прибыли по новой формуле вступит в силу только для новых продаж. " &
                         "Ранее сделанные продажи будут считаться по предыдущей схеме.", "TELLAVEL.Market - " & Me.Text,
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Private Sub cmo_delete_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmo_delete_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmo_delete.SelectedIndexChanged
         Dim btn_text As String = "Удалить"
         ' Indexes 5 and 6 must match the zero-stock and category cases in lbl_delete_LinkClicked.
         Select Case cmo_delete.SelectedIndex
@@ -237,7 +237,7 @@ Partial Public Class frm_settings
         lbl_delete.Text = btn_text
     End Sub
 
-    Private Sub cmo_secondMonitor_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cmo_secondMonitor_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmo_secondMonitor.SelectedIndexChanged
         group_slideShow.Visible = cmo_secondMonitor.SelectedIndex > 0
     End Sub
 
@@ -404,7 +404,7 @@ Partial Public Class frm_settings
         panel_tellavelOnline.Enabled = chk_tellavelOnline.Checked
     End Sub
 
-    Private Sub page_integrations_Click(sender As Object, e As EventArgs)
+    Private Sub page_integrations_Click(sender As Object, e As EventArgs) Handles page_integrations.Click
 
     End Sub
 
@@ -492,12 +492,12 @@ Partial Public Class frm_settings
     End Function
 
 
-    Private Sub chk_printDocAllways_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_printDocAllways_CheckedChanged(sender As Object, e As EventArgs) Handles chk_printDocAllways.CheckedChanged
         chk_kkmAllowSalesWithoutCheque.Visible = chk_printDocAllways.Checked
     End Sub
 
 
-    Private Sub chk_payMethods_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_payMethods_CheckedChanged(sender As Object, e As EventArgs) Handles chk_payMethods.CheckedChanged
         panel_payMethods.Enabled = chk_payMethods.Checked
     End Sub
 
@@ -524,7 +524,7 @@ Partial Public Class frm_settings
     End Sub
 
 
-    Private Sub chk_syncClients_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_syncClients_CheckedChanged(sender As Object, e As EventArgs) Handles chk_syncClients.CheckedChanged
         panel_clientsSync.Enabled = chk_syncClients.Checked
     End Sub
 
@@ -554,7 +554,7 @@ Partial Public Class frm_settings
         panel_actionHistory.Enabled = chk_actionHistory.Checked
     End Sub
 
-    Private Sub chk_onlineKkm_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_onlineKkm_CheckedChanged(sender As Object, e As EventArgs) Handles chk_onlineKkm.CheckedChanged
         chk_noSendDigitalCheque.Visible = chk_onlineKkm.Checked
         ' The FFD version panel appears only for the printer types at indexes 4, 5 and 8, and only
         ' while online KKM is checked.

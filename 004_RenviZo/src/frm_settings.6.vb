@@ -13,7 +13,19 @@ Partial Public Class frm_settings
 
     End Sub
 
-    Private Sub cmo_mode_SelectedIndexChanged(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' The side menu: each row's Tag is the Name of the tab it opens (the café row is added by
+    ''' cmo_mode_SelectedIndexChanged, the others by frm_settings_Load).
+    ''' </summary>
+    Private Sub dg_paramList_SelectionChanged(sender As Object, e As EventArgs) Handles dg_paramList.SelectionChanged
+        If dg_paramList.CurrentRow IsNot Nothing AndAlso dg_paramList.CurrentRow.Tag IsNot Nothing Then TabControl1.SelectTab(dg_paramList.CurrentRow.Tag.ToString)
+    End Sub
+
+    Private Sub chk_mail_CheckedChanged(sender As Object, e As EventArgs) Handles chk_mail.CheckedChanged
+        mailPanel.Enabled = chk_mail.Checked
+    End Sub
+
+    Private Sub cmo_mode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmo_mode.SelectedIndexChanged
         Try
 
             ' Enabled is set first because the add-or-remove step below depends on it.

@@ -33,7 +33,7 @@ Public Class wait
     ''' </summary>
     Public Sub showWindow()
         Try
-            Me.ShowDialog()
+            Application.Run(Me) ' не ShowDialog: под Mono модальное окно в другом потоке не дает закрыть формы основного потока
         Catch ex As Exception
             PublicSub.Nlogger.Error(ex, "Ошибка отображения окна ожидания")
         Finally

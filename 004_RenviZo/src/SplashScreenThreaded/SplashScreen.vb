@@ -10,21 +10,28 @@ Namespace RenviZo.SplashScreenThreaded
 
         ' Закрытое поле класса заставки
         Private Shared sf As wait = Nothing
+        Private Shared closedBeforeShow As Date = Date.MinValue
+        Private Shared ReadOnly lk As New Object
 
         ' Открытый метод (интерфейс) класса заставки, использующийся
         ' для запуска заставки.
         Public Shared Sub ShowSplashScreen()
 
             ' Проверка, не запущена ли заставка
-            If sf Is Nothing Then
-                ' Создаем заставку и запускаем ее
-                sf = New wait()
-                ' Only the first call creates a wait; later calls do nothing until
-                ' CloseSplashScreen clears sf, so all callers share one screen. While sf is
-                ' Nothing, status updates are dropped without error, so callers need not check
-                ' whether the screen is showing.
-                sf.showWindow()
-            End If
+            Dim w As wait = Nothing
+            SyncLock lk
+                If sf Is Nothing AndAlso Now - closedBeforeShow > TimeSpan.FromSeconds(2) Then
+                    ' Создаем заставку и запускаем ее
+                    sf = New wait() : w = sf
+                End If
+                closedBeforeShow = Date.MinValue
+            End SyncLock
+            ' Only the first call creates a wait; later calls do nothing until
+            ' CloseSplashScreen clears sf, so all callers share one screen. While sf is
+            ' Nothing, status updates are dropped without error, so callers need not check
+            ' whether the screen is showing. A close that came just before this thread ran
+            ' (the caller started the thread and closed at once) is kept, so the screen is not shown.
+            If w IsNot Nothing Then w.showWindow()
 
         End Sub
 
@@ -33,6 +40,7 @@ Namespace RenviZo.SplashScreenThreaded
         Public Shared Sub CloseSplashScreen()
 
             ' Проверка, запущена ли заставка
+            SyncLock lk
             If sf IsNot Nothing Then
 
                 ' Вызываем метод заставки, предназначенный для скрытия заставки 
@@ -42,7 +50,10 @@ Namespace RenviZo.SplashScreenThreaded
                 ' для того, чтобы была возможность
                 ' ее опять запустить
                 sf = Nothing
+            Else
+                closedBeforeShow = Now
             End If
+            End SyncLock
         End Sub
 
         ' Открытый метод (интерфейс) класса заставки, предназначенный

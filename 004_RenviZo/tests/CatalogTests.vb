@@ -1,0 +1,109 @@
+Imports System.Data.SQLite
+Imports System.IO
+Imports System.Windows.Forms
+Imports RenviZo.tellavel.db
+
+<Collection("database")>
+Public Class CatalogTests
+
+    <Fact>
+    Public Sub CategoryIsAddedThenChangedKeepingItsUid()
+        TestData.UseFreshDatabase()
+        Dim id = NewCategory("Напитки")
+        Assert.True(id > 0)
+        Dim uid = goodsAndCategories.groups.getGroupsList().Single(Function(g) g.id = id).uid
+        Assert.False(String.IsNullOrEmpty(uid))
+
+        Assert.Equal(id, frm_CategoryCard.createUpdateCategory(id, "Соки", -1, 1, "кг", 3, 50, True, 0, 1, False, 1, 0, -1, -1, 0, 0, False, ""))
+
+        Dim changed = goodsAndCategories.groups.getGroupsList().Single()
+        Assert.Equal(Tuple.Create("Соки", goodsAndCategories.goodsTypes.weight, 3, uid), Tuple.Create(changed.name, changed.goodsType, changed.digits, changed.uid))
+    End Sub
+
+    <Fact>
+    Public Sub GoodAddedByTheCardIsListedInItsCategoryWithItsStock()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+        Dim id = NewGood("Чай", cat, 120, 7)
+        Dim good = goodsAndCategories.goods.getGoodsList(True).Single()
+        Assert.Equal(Tuple.Create(id, "Чай", cat, 120D, 7D), Tuple.Create(good.id, good.name, good.groupId, good.price, good.stock))
+    End Sub
+
+    <Fact>
+    Public Sub WriteOffLowersStockAndIsJournaled()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)
+        Dim goods As New DataTable
+        For Each c In {"id", "count", "mod_id"}
+            goods.Columns.Add(c)
+        Next
+        goods.Rows.Add(tea, 3, -1)
+
+        Using form As New frm_goodsListForActions
+            Assert.True(form.createWriteOff("Порча упаковки", goods))
+        End Using
+
+        Assert.Equal(7D, Stock(tea))
+        Dim wo = writeOffs.GetList().Single()
+        Assert.Equal("Порча упаковки", wo.comment)
+        Assert.Equal(3D, wo.itemsList.Single(Function(i) i.goodId = tea).quantity)
+    End Sub
+
+    <Fact>
+    Public Sub SavedWaybillRaisesStockAndKeepsItsLines()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 2)
+        Dim goods As New DataTable
+        For Each c In {"id", "count", "inPrice", "modId"}
+            goods.Columns.Add(c)
+        Next
+        goods.Rows.Add(tea, 5, 60, -1)
+
+        Dim id = frm_waybillCard.createNewWaybill("Н-15", -1, Now, False, "поставка", goods)
+
+        Assert.True(id > 0)
+        Assert.Equal(7D, Stock(tea))
+        Dim line = waybills.getWaybillsList().Single(Function(w) w.id = id).itemsList.Single()
+        Assert.Equal(Tuple.Create(tea, 5D, 60D), Tuple.Create(line.goodId, line.quantity, line.incomePrice))
+    End Sub
+
+    <Fact>
+    Public Sub WaybillLinesAreLoadedFromATwoRowWorkbook()
+        Dim dataPath = TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+        Dim tea = NewGood("Чай", cat, 100, 0)
+        Dim book = Path.Combine(dataPath, "waybill.xlsx")
+        Dim wb As New NPOI.XSSF.UserModel.XSSFWorkbook
+        Dim sheet = wb.CreateSheet("Накладная")
+        For Each r In {New Object() {0, "Чай", 4, 55.5}, New Object() {1, "Кофе", 2, 300}}
+            Dim row = sheet.CreateRow(CInt(r(0)))
+            row.CreateCell(0).SetCellValue(CStr(r(1)))
+            row.CreateCell(1).SetCellValue(CDbl(r(2)))
+            row.CreateCell(2).SetCellValue(CDbl(r(3)))
+        Next
+        Using fs As New FileStream(book, FileMode.Create)
+            wb.Write(fs)
+        End Using
+
+        Using card As New frm_waybillCard, import As New frm_waybillAddFromExcel
+            ' As _show(card) does before it shows the window.
+            SetPrivate(import, "waybillForm", card)
+            Directory.CreateDirectory(Path.Combine(dataPath, "Templates", "ExcelImportToWaybill"))
+            CallPrivate(import, "frm_waybillAddFromExcel_Load", Nothing, EventArgs.Empty)
+            SetPrivate(import, "tempExcelFilePath", Funcs.getSheetsFromDocument(import.cmo_dataSheet, book))
+            SetPrivate(import, "sGroupSet", cat)
+            import.cmo_match1.SelectedIndex = 2
+            import.num_match1.Value = 1
+            import.num_name.Value = 1
+            import.num_count.Value = 2
+            import.num_inPrice.Value = 3
+            CallPrivate(import, "cmd_save_Click", Nothing, EventArgs.Empty)
+
+            Dim lines = card.dg_goodsList.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList
+            Assert.Equal(2, lines.Count)
+            Assert.Equal(Tuple.Create(tea, 4D, 55.5D), Tuple.Create(CInt(lines(0).Cells(0).Value), CDec(lines(0).Cells(11).Value), CDec(lines(0).Cells(10).Value)))
+            Assert.Equal(Tuple.Create("Кофе", 2D, 300D), Tuple.Create(CStr(lines(1).Cells(4).Value), CDec(lines(1).Cells(11).Value), CDec(lines(1).Cells(10).Value)))
+        End Using
+    End Sub
+
+End Class

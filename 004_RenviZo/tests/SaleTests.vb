@@ -1,0 +1,74 @@
+Imports System.Windows.Forms
+Imports System.Data.SQLite
+
+<Collection("database")>
+Public Class SaleTests
+
+    Private Shared Function Count(table As String, saleId As Integer) As Long
+        Return CLng(Scalar("SELECT COUNT(*) FROM " & table & " WHERE sale_id=@s", New SQLiteParameter("@s", saleId)))
+    End Function
+
+    <Fact>
+    Public Sub SellingABasketWritesTheSaleLowersStockAndRaisesCash()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+        Dim tea = NewGood("Чай", cat, 100, 10)
+        Dim milk = NewGood("Молоко", cat, 50, 5)
+        Dim cashBefore = Cash()
+
+        Dim saleId = Sell(250, {tea, 2, 100}, {milk, 1, 50})
+
+        Assert.True(saleId > 0)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM sales WHERE id=@s", New SQLiteParameter("@s", saleId))))
+        Assert.Equal(2L, Count("sale_items", saleId))
+        Assert.Equal(250D, CDec(Scalar("SELECT TOTAL(summ) FROM sales_payments WHERE method=0 and sale_id=@s", New SQLiteParameter("@s", saleId))))
+        Assert.Equal(8D, Stock(tea))
+        Assert.Equal(4D, Stock(milk))
+        Assert.Equal(cashBefore + 250D, Cash())
+    End Sub
+
+    <Fact>
+    Public Sub ReturningALineWritesTheReturnAndPutsStockAndCashBack()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)
+        Dim saleId = Sell(200, {tea, 2, 100})
+        Dim itemId = CInt(Scalar("SELECT id FROM sale_items WHERE sale_id=@s", New SQLiteParameter("@s", saleId)))
+        Dim cashBefore = Cash()
+
+        Dim ret As New frm_GoodsReturn.goodsReturn
+        ret.data.comment = "брак"
+        ret.data.summToReturn = 100
+        ret.data.paymentListToReturn.Add(New frm_GoodsReturn.goodsReturn.returnPayment With {.summ = 100, .payMethod = 0})
+        ret.data.goodsListToReturn.Add(New frm_GoodsReturn.goodsReturn.goodToReturn With {.saleItemId = itemId, .countToReturn = 1})
+        Assert.True(ret.save())
+
+        Dim returned = tellavel.db.SalesAndReturns.Returns.getList().Single()
+        Assert.Equal(100D, returned.summ)
+        Assert.Equal(1D, returned.itemsList.Single(Function(i) i.saleItemId = itemId).quantity)
+        Assert.Equal(-100D, CDec(Scalar("SELECT TOTAL(summ) FROM sales_payments WHERE summ<0 and sale_id=@s", New SQLiteParameter("@s", saleId))))
+        Assert.Equal(9D, Stock(tea))
+        Assert.Equal(cashBefore - 100D, Cash())
+    End Sub
+
+    <Fact>
+    Public Sub DeletingASaleRestoresStockAndMarksItsPaymentsDeleted()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)
+        Dim saleId = Sell(300, {tea, 3, 100})
+        Dim cashBefore = Cash()
+
+        Using journal As New frm_sales
+            journal._loadSalesList()
+            Dim row = journal.dg_Sales.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(journal.cNum.Index).Value) = saleId)
+            row.Selected = True
+            ' Both confirmations of the handler are answered Yes.
+            Dialogs.Answer(DialogResult.Yes, Sub() CallPrivate(journal, "cmd_delete_Click", Nothing, EventArgs.Empty))
+        End Using
+
+        Assert.Equal(10D, Stock(tea))
+        Assert.Equal(cashBefore - 300D, Cash())
+        Assert.Equal(1L, CLng(Scalar("SELECT is_deleted FROM sales WHERE id=@s", New SQLiteParameter("@s", saleId))))
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM sales_payments WHERE is_deleted=0 and sale_id=@s", New SQLiteParameter("@s", saleId))))
+    End Sub
+
+End Class
