@@ -91,6 +91,7 @@ Partial Public Class Main
                         Dim saleitemId As Integer = SQLSelect("SELECT  id FROM sale_items WHERE sale_id=" & saleId & " ORDER by ID DESC LIMIT 1").Tables(0).Rows(0)(0)
                         If AddToGoodStock(obj.id, -stockCount, parentAtionsType.sale, saleitemId, obj.modId) = False Then
                             Nlogger.Error("Не удалось изменить остаток товара в базе")
+                            SQLrollback()
                             Return -1
                         End If
 

@@ -122,7 +122,7 @@ Partial Public Class Main
                 Directory.Delete(directoryName, True)
             Next
 
-            For Each fileName As String In Directory.GetFiles(Funcs.Paths.AppDataPath & "\Temp")
+            For Each fileName As String In Directory.GetFiles(Funcs.Paths.AppDataPath & "\temp")
                 File.Delete(fileName)
             Next
 

@@ -85,13 +85,13 @@ Public Class frm_egaisActionsJournal
                         Debug.WriteLine("ticket adress: " + ticketAdress)
 
                         ' The order of these checks matters. "replyrest" also matches shop-stock
-                        ' addresses, so "replyrestshop" must be tested before it. The ticket test
+                        ' addresses (ReplyRestsShop_v2), so "replyrest*shop" must be tested before it. The ticket test
                         ' comes first and wins over both.
                         If ticketAdress.ToLower() Like "*ticket*" Then
                             ' The line break before each status relies on the status column
                             ' wrapping its text.
                             actionStatus += vbCrLf + "Получен тикет"
-                        ElseIf ticketAdress.ToLower() Like "*replyrestshop*" Then
+                        ElseIf ticketAdress.ToLower() Like "*replyrest*shop*" Then
                             actionStatus += vbCrLf + "Получены остатки по магазину"
                         ElseIf ticketAdress.ToLower() Like "*replyrest*" Then
                             actionStatus += vbCrLf + "Получены остатки по складу"
@@ -157,7 +157,7 @@ Public Class frm_egaisActionsJournal
 
                         If ticketAdress.ToLower() Like "*ticket*" Then
                             actionStatus += vbCrLf + "Получен тикет"
-                        ElseIf ticketAdress.ToLower() Like "*replyrestshop*" Then
+                        ElseIf ticketAdress.ToLower() Like "*replyrest*shop*" Then
                             actionStatus += vbCrLf + "Получены остатки по магазину"
                         ElseIf ticketAdress.ToLower() Like "*replyrest*" Then
                             actionStatus += vbCrLf + "Получены остатки по складу"

@@ -59,13 +59,13 @@ Public Class CashTests
     Public Sub SectionCashMovesOnlyThatSectionsBox()
         SQL.SQLInsertUpdate("INSERT INTO sections (name, summ_in_box) VALUES ('Касса 2', 100)")
         Dim section = CInt(SQL.SQLSelect("SELECT max(id) FROM sections").Tables(0).Rows(0)(0))
-        Dim main = CyvaZa.main.moneyInBox(-1)
+        Dim mainBox = CyvaZa.main.moneyInBox(-1)
 
         frm_moneyInput.writeInputMoneyToDB(50, "", 1, section)
         out_money.writeOutMoneyToDB(30, "", 1, 1, 1, section)
         Check_money.writeRecalcResulToBD(115, 1, section)
 
-        Assert.Equal(main, CyvaZa.main.moneyInBox(-1))
+        Assert.Equal(mainBox, CyvaZa.main.moneyInBox(-1))
         Assert.Equal(115D, CyvaZa.main.moneyInBox(section))
         Assert.Equal(120D, CDec(Row("SELECT need_summ FROM NalCheck_log")(0)))
     End Sub

@@ -10,6 +10,7 @@ Public Class UtmFixture
     Implements IDisposable
 
     Public ReadOnly Url As String
+    Public ReadOnly Project As String
     Public ReadOnly DataDir As String = Path.Combine(Path.GetTempPath(), "utm-tests-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly utm As Process
 
@@ -18,9 +19,9 @@ Public Class UtmFixture
         Do Until Directory.Exists(Path.Combine(repo.FullName, "stubs", "utm"))
             repo = repo.Parent
         Loop
-        Dim project = Path.Combine(repo.FullName, "stubs", "utm")
-        Dim dll = Path.Combine(project, "bin", "Debug", "net10.0", "UtmStub.dll")
-        If Not File.Exists(dll) Then Process.Start(New ProcessStartInfo("dotnet", "build """ & project & """ -nologo") With {.UseShellExecute = False}).WaitForExit()
+        Project = Path.Combine(repo.FullName, "stubs", "utm")
+        Dim dll = Path.Combine(Project, "bin", "Debug", "net10.0", "UtmStub.dll")
+        If Not File.Exists(dll) Then Process.Start(New ProcessStartInfo("dotnet", "build """ & Project & """ -nologo") With {.UseShellExecute = False}).WaitForExit()
 
         Dim free As New Sockets.TcpListener(IPAddress.Loopback, 0)
         free.Start()
@@ -80,8 +81,7 @@ Public Class EgaisTests
     <Fact>
     Public Sub IncomingWaybillIsListedAcceptedByActAndItsTicketShown()
         Directory.CreateDirectory(Path.Combine(utm.DataDir, "incoming"))
-        Dim sample = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/utm/samples/WayBill_v4.xml")
-        File.Copy(sample, Path.Combine(utm.DataDir, "incoming", Guid.NewGuid().ToString("N") & ".xml"))
+        File.Copy(Path.Combine(utm.Project, "samples", "WayBill_v4.xml"), Path.Combine(utm.DataDir, "incoming", Guid.NewGuid().ToString("N") & ".xml"))
 
         Dim wb = egais.getEgaisWaybills_new().Single(Function(w) w.status = entity.egais.waybillStatuses.new)
         Assert.Equal({4, "A-100", "7700000001"}, {wb.version, wb.number, wb.shipper.inn})
@@ -111,7 +111,7 @@ Public Class EgaisTests
             wb.form2.regId = "TTN-90000000" & version
             wb.goods.Add(New entity.egais.waybill.waybillGood With {.identity = "1", .quantity = 2, .realQuantity = 2})
 
-            Dim sent = egais.sendWaybillAct(wb, False)
+            Dim sent = egais.sendWaybillAct(wb)
 
             Assert.True(sent.result)
             Dim t = Ticket(sent.answer)

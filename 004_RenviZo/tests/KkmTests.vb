@@ -35,12 +35,7 @@ Public Class KkmTests
     End Function
 
     Friend Shared Function AddGood(name As String, price As Decimal) As Integer
-        SQL.SQLInsertUpdate("INSERT INTO goodsCategories (Name, goods_type, units) VALUES ('Товары', 0, 'шт')")
-        Dim cat = SQL.SQLSelect("SELECT max(id) FROM goodsCategories").Tables(0).Rows(0)(0)
-        Assert.True(SQL.SQLInsertUpdateWithParams("INSERT INTO goods (group_id, barcode, name, price) VALUES (@g, @b, @n, @p)",
-            New System.Data.SQLite.SQLiteParameter("@g", cat), New System.Data.SQLite.SQLiteParameter("@b", "46" & name.Length),
-            New System.Data.SQLite.SQLiteParameter("@n", name), New System.Data.SQLite.SQLiteParameter("@p", price)))
-        Return CInt(SQL.SQLSelect("SELECT max(id) FROM goods").Tables(0).Rows(0)(0))
+        Return NewGood(name, NewCategory("Товары"), price, 0)
     End Function
 
     Private Sub Sell(goodsT As DataTable, cash As Decimal, Optional chequeDiscount As Decimal = 0)

@@ -28,6 +28,21 @@ Public Class SaleTests
     End Sub
 
     <Fact>
+    Public Sub SaleThatCannotChangeStockLeavesNothingBehind()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)
+        Dim orphan = NewGood("Без категории", 999, 10, 5)
+
+        Assert.Equal(-1, Sell(110, {tea, 1, 100}, {orphan, 1, 10}))
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM sales")))
+        Assert.Equal(10D, Stock(tea))
+
+        Dim saleId = Sell(100, {tea, 1, 100})
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM sales WHERE id=@s", New SQLiteParameter("@s", saleId))))
+        Assert.Equal(9D, Stock(tea))
+    End Sub
+
+    <Fact>
     Public Sub ReturningALineWritesTheReturnAndPutsStockAndCashBack()
         TestData.UseFreshDatabase()
         Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)

@@ -1,0 +1,39 @@
+Imports System.IO
+Imports System.IO.Compression
+
+''' <summary>
+''' A sale printed on a Windows printer goes through the FastReport receipt template; the FastReport
+''' stand-in writes what it rendered to $FASTREPORT_STUB_OUT.
+''' </summary>
+<Collection("database")>
+Public Class ReportTemplateTests
+
+    <Fact>
+    Public Sub ReceiptTemplateRendersTheRowsAndSumsTheSaleRegisters()
+        TestData.UseFreshDatabase()
+        Dim outDir = Path.Combine(Path.GetTempPath(), "fr-tests-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("FASTREPORT_STUB_OUT", outDir)
+        CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.receipt
+        ' The template folder as the program resolves it, filled from the installer's data.
+        Dim folder = CyvaZa.FRpaths.cashMemo.Replace("\", "/")
+        Directory.CreateDirectory(folder)
+        Using zip = ZipFile.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.zip"))
+            zip.GetEntry("TemplatesFR/cash-memo/shop-receipt.frx").ExtractToFile(folder & "shop-receipt.frx", True)
+        End Using
+        Dim tea = KkmTests.AddGood("Чай", 100), cup = KkmTests.AddGood("Кружка", 20)
+
+        Assert.True(New printDocs().printShopCheck(KkmTests.Goods({tea, 2, 100, 10, ""}, {cup, 1, 20, 0, ""}), 42, {0D, 150D, 40D, 0D, 0D, 0D}, 0, 10))
+
+        Dim text = File.ReadAllText(Directory.GetFiles(outDir, "*-shop-receipt.txt").Single()).Replace(vbCr, "")
+        Dim n = Function(v As Decimal) v.ToString("N2")
+        Assert.Contains("Товарный чек № 42", text)
+        Dim lines = text.Substring(text.IndexOf("Чай"))
+        Assert.Matches("^Чай\n2 шт +x " & n(100) & " += " & n(180) & "\nскидка " & n(20) & "\nКружка\n1 шт +x " & n(20) & " += " & n(20) & "\nскидка " & n(0) & "\n", lines)
+        Assert.Contains("Скидка на чек: " & n(10), text)
+        Assert.Contains("ИТОГО: " & n(190), text)
+        Assert.Contains("Наличными: " & n(150), text)
+        Assert.Contains("Картой: " & n(40), text)
+        Assert.Contains("goods: строк 2", text)
+    End Sub
+
+End Class
