@@ -8,10 +8,13 @@ for p in 001_AppRestarter/src 002_AppUpdater/src 003_PlanfixApiEntities/src 003_
   echo "== build $p"
   dotnet build "$p" -v q -nologo -clp:ErrorsOnly
 done
+echo "== build stubs/serial"
+mkdir -p stubs/serial/bin && gcc -shared -fPIC -O2 -o stubs/serial/bin/modem-ioctl.so stubs/serial/modem-ioctl.c -ldl
 passed=0; failed=0; status=0
 for t in 003_PlanfixApiEntities/tests 004_RenviZo/tests; do
   echo "== test $t"
-  out=$(xvfb-run -a dotnet test "$t" -nologo --blame-hang-timeout 5m 2>&1) || status=1
+  pre=""; [ "$t" = 004_RenviZo/tests ] && pre="$PWD/stubs/serial/bin/modem-ioctl.so"   # Mono opens a pty as a serial port
+  out=$(LD_PRELOAD=$pre xvfb-run -a dotnet test "$t" -nologo --blame-hang-timeout 5m 2>&1) || status=1
   echo "$out" | grep -E "error|Failed |Passed!|Failed!" || true
   line=$(echo "$out" | grep -oE "Failed: +[0-9]+, Passed: +[0-9]+" | tail -1)
   [ -n "$line" ] || { echo "$out" | tail -30; status=1; continue; }

@@ -1341,9 +1341,9 @@ Public Class Funcs
         Public Shared Function MoveDirectory(source As String, target As String, overWrite As Boolean) As Boolean
 
             Try
-                ' Trailing slashes and spaces are trimmed so the prefix in Replace matches the
-                ' enumerated paths.
-                Dim sourcePath As String = source.TrimEnd("\"c, " "c)
+                ' The full path (separators as the enumerated paths have them) without trailing slashes
+                ' and spaces, so the prefix in Replace matches the enumerated folders.
+                Dim sourcePath As String = IO.Path.GetFullPath(source).TrimEnd("\"c, "/"c, " "c)
                 Dim destinationPath As String = target.TrimEnd("\"c, " "c)
 
                 Dim files = System.IO.Directory.EnumerateFiles(sourcePath, "*", System.IO.SearchOption.AllDirectories). _

@@ -510,6 +510,20 @@ Partial Public Class frm_settings
         frm_discountRules_new._show(frm_discountRules_new.actions.discountRulesForBasketSumm)
     End Sub
 
+    Private Sub cmd_discountForTotalSumm_Click(sender As Object, e As EventArgs) Handles cmd_discountForTotalSumm.Click
+        ' The same server-only rule as the basket discount rules.
+        If netWork.state = netWorkState.client Then
+            MessageBox.Show("Данные настройки недоступны на 'Клиенте', изменить их можно только на 'Сервере'", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        frm_discountRules_new._show(frm_discountRules_new.actions.discountRulesForTotalSUmm)
+    End Sub
+
+    ''' <summary>The "Информация об организации" button (a Button despite its txt_ name).</summary>
+    Private Sub txt_firm_for_price_Click(sender As Object, e As EventArgs) Handles txt_firm_for_price.Click
+        frm_companyInfo.ShowDialog()
+    End Sub
+
     Private Sub cmd_depositRules_Click(sender As Object, e As EventArgs) Handles cmd_depositRules.Click
         ' Deposit rules have the same server-only rule as the basket discount rules.
         If netWork.state = netWorkState.client Then

@@ -97,7 +97,8 @@ Public Class CatalogTests
             import.num_name.Value = 1
             import.num_count.Value = 2
             import.num_inPrice.Value = 3
-            CallPrivate(import, "cmd_save_Click", Nothing, EventArgs.Empty)
+            ' No box may come up: an error shown by the loader fails the test instead of waiting.
+            Assert.Equal(0, Dialogs.Answer(DialogResult.No, Sub() CallPrivate(import, "cmd_save_Click", Nothing, EventArgs.Empty)))
 
             Dim lines = card.dg_goodsList.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList
             Assert.Equal(2, lines.Count)

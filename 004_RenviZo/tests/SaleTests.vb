@@ -9,14 +9,15 @@ Public Class SaleTests
     End Function
 
     <Fact>
-    Public Sub SellingABasketWritesTheSaleLowersStockAndRaisesCash()
+    Public Sub SellingABasketWritesTheSaleLowersStockAndKeepsThePaidCash()
         TestData.UseFreshDatabase()
         Dim cat = NewCategory("Напитки")
         Dim tea = NewGood("Чай", cat, 100, 10)
         Dim milk = NewGood("Молоко", cat, 50, 5)
         Dim cashBefore = Cash()
 
-        Dim saleId = Sell(250, {tea, 2, 100}, {milk, 1, 50})
+        ' 300 in cash for a 250 basket: the change goes back, so 250 is paid and kept.
+        Dim saleId = Sell(300, {tea, 2, 100}, {milk, 1, 50})
 
         Assert.True(saleId > 0)
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM sales WHERE id=@s", New SQLiteParameter("@s", saleId))))
