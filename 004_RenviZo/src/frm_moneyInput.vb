@@ -37,7 +37,7 @@ Public Class frm_moneyInput
                 MessageBox.Show("Внесение записано в программе, но не зафиксировано в ККМ.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
 
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
             Application.DoEvents()
 
             'обновим строку расчетов в панели и z-блокнот

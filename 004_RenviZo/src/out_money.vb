@@ -113,9 +113,9 @@ Public Class out_money
                 End If
             End If
 
-            ' The form is hidden rather than closed. DoEvents lets it vanish before the panel
-            ' refresh below.
-            Me.Hide()
+            ' The form is hidden rather than closed: DialogResult ends the dialog without disposing it
+            ' (under Mono, Hide() would leave the window beneath disabled).
+            Me.DialogResult = DialogResult.OK
             Application.DoEvents()
 
             'обновим строку расчетов в панели

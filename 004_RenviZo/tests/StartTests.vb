@@ -54,4 +54,19 @@ Public Class StartTests
         End Using
     End Sub
 
+    ''' <summary>The first start's cleanup of the work folder runs through although no backup was made yet.</summary>
+    <Fact>
+    Public Sub WorkFolderCleanupRunsOnAFreshDataFolder()
+        Dim dataPath = TestData.UseFreshDatabase()
+        CyvaZa.backUp.path = IO.Path.Combine(dataPath, "no-backup-yet")
+        Dim tempFile = IO.Path.Combine(dataPath, "temp", "old.xls")
+        IO.File.WriteAllText(tempFile, "x")
+        SQL.SQLInsertUpdateWithParams("INSERT INTO Mail (date_time, send_status) VALUES (@d, 1)", New Data.SQLite.SQLiteParameter("@d", Now.AddDays(-5).ToString("yyyy-MM-dd HH:mm:ss")))
+        Using m As New Main
+            m.Clear_work_directory()
+        End Using
+        Assert.False(IO.File.Exists(tempFile))
+        Assert.Equal(0L, CLng(SQL.SQLSelect("SELECT COUNT(*) FROM Mail").Tables(0).Rows(0)(0)))
+    End Sub
+
 End Class
