@@ -401,9 +401,6 @@ Public NotInheritable Class SplashScreen1
 
             Thread.Sleep(500)
             BackupUpdate.Backup()
-            ' The script runs after the backup, so the backup holds the data as it was before the
-            ' script changed it.
-            doSQLscript()
             lbl_starInfo.Text = locate.getStr(locate.strs.проверкаНаличияОбновления)
             Application.DoEvents()
 
@@ -512,6 +509,9 @@ Public NotInheritable Class SplashScreen1
                     Return 500
                 End If
             End If
+            ' The script runs after the backup, so the backup holds the data as it was before the
+            ' script changed it, and once the database is open (its authorisation reads the users).
+            doSQLscript()
 
             'logger:
             '----------------------------------------------

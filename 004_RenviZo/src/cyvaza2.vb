@@ -164,7 +164,7 @@ Public Class cyvaza2
     End Structure
 
     Public Structure Other
-        Private Shared ReadOnly sRunScriptWithoutAuth
+        Private Shared ReadOnly sRunScriptWithoutAuth As String = "runScriptWithoutAuth"
         Public Shared Property runScriptWithoutAuth As Boolean
             Get
                 ' Same pattern as enable, so unparsable text reads as False.

@@ -120,8 +120,10 @@ Public Class frm_goodsSearch
                 End If
             Next
         End If
-        ' Rows.Add(Integer) would add that many empty rows, so the id goes in an array.
-        _target.Rows.Add(New Object() {goodId})
+        ' The row gets its id before it is added: the caller's RowsAdded reads it, and under Mono
+        ' Rows.Add(values) raises RowsAdded before the values are set.
+        Dim newRow As DataGridViewRow = CType(_target.RowTemplate.Clone, DataGridViewRow) : newRow.CreateCells(_target, goodId)
+        _target.Rows.Add(newRow)
     End Sub
 
     Private Sub cmd_add_Click() Handles cmd_add.Click, dg_goods.CellDoubleClick

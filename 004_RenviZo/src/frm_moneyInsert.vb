@@ -20,7 +20,7 @@ Public Class frm_moneyInsert
         If checkNumericFields(New TextBox() {Me.txt_InSumm}, True) = True Then
             newSumm = CType(txt_InSumm.Text, Decimal)
             succes = True
-            Me.Enabled = False
+            Me.DialogResult = DialogResult.OK
             Me.Close()
         End If
     End Sub
@@ -31,7 +31,7 @@ Public Class frm_moneyInsert
 
     Private Sub cmd_cancel_Click() Handles cmd_cancel.Click
         newSumm = oldSumm
-        Me.Enabled = False
+        Me.DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub
 

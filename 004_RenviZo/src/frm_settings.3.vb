@@ -22,9 +22,10 @@ Partial Public Class frm_settings
     Private Sub frm_settings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' First: the loaders below then set the EGAIS group and panel from the saved values.
         setEnableControls()
-        ' The side menu gets a row for every tab but the café one, which follows the work mode.
+        ' The side menu gets a row for every tab but the café one, which follows the work mode; once,
+        ' as the default instance keeps its rows when it is shown again.
         For Each page As TabPage In TabControl1.TabPages
-            If page IsNot p_cafe Then dg_paramList.Rows(dg_paramList.Rows.Add(page.Text)).Tag = page.Name
+            If page IsNot p_cafe AndAlso Not dg_paramList.Rows.Cast(Of DataGridViewRow).Any(Function(r) page.Name.Equals(r.Tag)) Then dg_paramList.Rows(dg_paramList.Rows.Add(page.Text)).Tag = page.Name
         Next
         ' The options that no LoadSettings function fills; chk_printDocAllways must be set before
         ' LoadSettings.devices reads it. Work mode n is item n-1, as save.newWorkMode reads it.

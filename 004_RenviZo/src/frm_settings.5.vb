@@ -301,11 +301,14 @@ Partial Public Class frm_settings
                 DeletePasswordDB.Close()
 
                 '2. делаем Ddump
-                Dim cmdText As String = "cd " & AppPaths & vbNewLine & "sqlite3.exe main.db .dump>>0.sql"
+                ' Windows runs recovery.bat itself (sqlite3.exe); elsewhere the system shell runs it with
+                ' the system's sqlite3. The database file is Main.db, as Creat_db names it.
+                Dim unix As Boolean = Environment.OSVersion.Platform = PlatformID.Unix
+                Dim cmdText As String = "cd " & AppPaths & vbNewLine & If(unix, "sqlite3", "sqlite3.exe") & " Main.db .dump>>0.sql"
                 'Записываем батник в файл
                 File.WriteAllText(AppPaths & "\recovery.bat", cmdText)
 
-                Dim startInfo As New ProcessStartInfo(AppPaths & "\recovery.bat") With {
+                Dim startInfo As New ProcessStartInfo(If(unix, "/bin/sh", AppPaths & "\recovery.bat"), If(unix, "recovery.bat", "")) With {
                     .WorkingDirectory = AppPaths,
                     .WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal}
                 Dim proc As Process = Process.Start(startInfo)
@@ -324,11 +327,11 @@ Partial Public Class frm_settings
 
                 '4. создаем новую БД и передаем ей основные таблицы
                 'Пишем команду для батника
-                cmdText = "cd " & AppPaths & vbNewLine & "sqlite3.exe main-recovered.db <0.sql"
+                cmdText = "cd " & AppPaths & vbNewLine & If(unix, "sqlite3", "sqlite3.exe") & " main-recovered.db <0.sql"
                 'Записываем батник в файл
                 File.WriteAllText(AppPaths & "\recovery.bat", cmdText)
 
-                startInfo = New ProcessStartInfo(AppPaths & "\recovery.bat") With {
+                startInfo = New ProcessStartInfo(If(unix, "/bin/sh", AppPaths & "\recovery.bat"), If(unix, "recovery.bat", "")) With {
                     .WorkingDirectory = AppPaths,
                     .WindowStyle = System.Diagnostics.ProcessWindowStyle.Normal}
                 proc = Process.Start(startInfo)
@@ -411,6 +414,18 @@ Partial Public Class frm_settings
     Private Sub cmd_salary_Click(sender As Object, e As EventArgs) Handles cmd_salary.Click
         Dim ss As New frm_salaryConfig
         ss.ShowDialog()
+    End Sub
+
+    Private Sub cmd_user_Click(sender As Object, e As EventArgs) Handles cmd_user.Click
+        frm_users.ShowDialog()
+    End Sub
+
+    Private Sub cmd_usersRules_Click(sender As Object, e As EventArgs) Handles cmd_usersRules.Click
+        frm_usersRules.ShowDialog()
+    End Sub
+
+    Private Sub cmd_out_types_Click(sender As Object, e As EventArgs) Handles cmd_out_types.Click
+        frm_outMoneyCategories.ShowDialog()
     End Sub
 
     Private Sub cmd_mobileSyncPath_Click(sender As Object, e As EventArgs) Handles cmd_mobileSyncPath.Click

@@ -1,0 +1,166 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+''' <summary>
+''' Exchange jobs: the database export on a schedule, the 1C/XML exchange, the home/office delta
+''' files, the report mail and the upload to the online service. The mail and the upload go to
+''' sinks on this machine that the settings point at.
+''' </summary>
+<Collection("database")>
+Public Class ExchangeTests
+
+    Private Shared Function tempFolder(name As String) As String
+        Return Path.Combine(Path.GetTempPath(), "market-" & name & "-" & Guid.NewGuid().ToString("N"))
+    End Function
+
+    Private Shared Function freePort() As Integer
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        Dim port = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        Return port
+    End Function
+
+    <Fact>
+    Public Sub ScheduledDbExportWritesTheTablesToTheFile()
+        TestData.UseFreshDatabase()
+        NewGood("Чай зеленый", NewCategory("Напитки"), 100, 10)
+        Dim folder = tempFolder("export")
+        CyvaZa.exportImport.dbExportToFile.filePath = folder
+        CyvaZa.exportImport.dbExportToFile.fileFormat = exportData.dataSetExportFormats.json
+        Using m As New Main
+            Assert.True(CBool(CallPrivate(m, "exportDbToFile")))
+        End Using
+        Dim json = Newtonsoft.Json.Linq.JObject.Parse(File.ReadAllText(Path.Combine(folder, "TELLAVEL-Market Export.json")))
+        Assert.Contains(json("goods"), Function(g) g("name").ToString() = "Чай зеленый")
+        Assert.All(json("Users"), Sub(u) Assert.Equal("xxxx", u("pass").ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub CatalogComesInFromXmlAndTheSaleGoesOutAsXml()
+        TestData.UseFreshDatabase()
+        Dim exchange = tempFolder("xml")
+        CyvaZa.remoteControl.syncXMLpath = exchange
+        Dim inFolder = Path.Combine(exchange, "in", KEY.getTellavelID("key.tellavel"))
+        Directory.CreateDirectory(inFolder)
+        File.WriteAllText(Path.Combine(inFolder, "catalog.xml"),
+            "<goods><good><uid>g-1</uid><name>Кофе</name><barcode>4600000000017</barcode><group_uid>c-1</group_uid>" &
+            "<group_name>Напитки</group_name><price>150.50</price><stock>10</stock></good></goods>")
+
+        Assert.True(syncXml.loadCatalog(confirm:=False))
+        Dim goodId = CInt(Scalar("SELECT id FROM goods WHERE uid='g-1' AND is_deleted=0"))
+        Assert.Equal(10D, Stock(goodId))
+        Assert.True(Sell(301, {goodId, 2, 150.5D}) > 0)
+        Assert.True(syncXml.uploadSales("", Now, Now))
+
+        Dim sales As New Xml.XmlDocument
+        sales.Load(Path.Combine(exchange, "out", KEY.getTellavelID("key.tellavel"), "sales_" & Now.ToString("yyyy-MM-dd") & ".xml"))
+        Assert.Equal("g-1", sales.SelectSingleNode("/document/sales/sale/items/item/good_uid").InnerText)
+        Assert.Equal("2", sales.SelectSingleNode("/document/sales/sale/items/item/count").InnerText.TrimEnd("0"c).TrimEnd("."c))
+    End Sub
+
+    <Fact>
+    Public Sub DeltaWrittenAtHomeIsAppliedInTheShop()
+        Dim exchange = tempFolder("delta")
+        Dim shopData = TestData.UseFreshDatabase()
+        Dim shopId = KEY.getTellavelID("key.tellavel")
+        Dim groupId = NewCategory("Напитки")
+
+        ' At home (another data folder) the shop is the selected point.
+        TestData.UseFreshDatabase()
+        CyvaZa.remoteControl.dataPath = exchange
+        Main.selectedPoint.id = shopId
+        Assert.True(tellavelHome.newGood("Сок", "4600000000024", groupId, 80, 0, 0, 0, 0, "", "", "", "", "", 7, 0, ""))
+
+        ' Back in the shop's folder, as SalePoint reconnects the database.
+        Main.mainBaseConnection.Close()
+        Funcs.Paths.AppDataPath = shopData
+        Main.mainBaseConnection = SQL.ConnectSQL(Path.Combine(shopData, "Main.db"), True)
+        CyvaZa.remoteControl.dataPath = exchange
+        Assert.True(tellavelShop.checkDeltas())
+
+        Assert.Equal(7D, Stock(CInt(Scalar("SELECT id FROM goods WHERE name='Сок'"))))
+        Assert.Empty(Directory.GetFiles(Path.Combine(exchange, "Delta_v3", shopId)))
+    End Sub
+
+    <Fact>
+    Public Sub ReportMailIsQueuedAndSentToTheSmtpServer()
+        TestData.UseFreshDatabase()
+        Dim port = freePort()
+        CyvaZa.setSetup("email", "smtpHost", "127.0.0.1", "Local Config.xml")
+        CyvaZa.setSetup("email", "smtpPort", port.ToString, "Local Config.xml")
+        CyvaZa.remoteControl.emailAddress = "owner@shop.test"
+        Dim received As String = Nothing
+        Dim sink As New Thread(Sub() received = smtpSink(port))
+        sink.Start()
+
+        E_mail.SendReport()
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Mail WHERE send_status=0 AND mail_to='owner@shop.test'")))
+        E_mail.Mail_sender()
+
+        Assert.True(sink.Join(10000))
+        Assert.Contains("RCPT TO:<owner@shop.test>", received)
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM Mail WHERE send_status=0")))
+    End Sub
+
+    ''' <summary>A one-message SMTP server: answers each command, returns the whole dialogue.</summary>
+    Private Shared Function smtpSink(port As Integer) As String
+        Dim listener As New TcpListener(IPAddress.Loopback, port)
+        listener.Start()
+        Dim log As New Text.StringBuilder
+        Using client = listener.AcceptTcpClient(), stream = client.GetStream(),
+              reader As New StreamReader(stream), writer As New StreamWriter(stream) With {.AutoFlush = True, .NewLine = vbCrLf}
+            writer.WriteLine("220 sink")
+            Dim inData = False
+            Do
+                Dim line = reader.ReadLine()
+                If line Is Nothing Then Exit Do
+                log.AppendLine(line)
+                If inData Then
+                    If line = "." Then inData = False : writer.WriteLine("250 queued")
+                ElseIf line.StartsWith("DATA") Then
+                    inData = True : writer.WriteLine("354 go on")
+                ElseIf line.StartsWith("QUIT") Then
+                    writer.WriteLine("221 bye") : Exit Do
+                Else
+                    writer.WriteLine("250 ok")
+                End If
+            Loop
+        End Using
+        listener.Stop()
+        Return log.ToString()
+    End Function
+
+    <Fact>
+    Public Sub ArchiveIsUploadedToTheOnlineService()
+        Dim dataPath = TestData.UseFreshDatabase()
+        Dim port = freePort()
+        CyvaZa.setSetup("httpPOST", "tellavel_online", "http://127.0.0.1:" & port, "Local Config.xml")
+        Dim id = KEY.getTellavelID("key.tellavel")
+        Directory.CreateDirectory(Path.Combine(dataPath, "tellavel.online"))
+        File.WriteAllBytes(Path.Combine(dataPath, "tellavel.online", id & ".7z"), {55, 122, 1, 2, 3})
+        Dim listener As New HttpListener
+        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        listener.Start()
+        Dim body As String = Nothing, url As String = Nothing
+        Dim sink As New Thread(Sub()
+                                   Dim ctx = listener.GetContext()
+                                   url = ctx.Request.Url.AbsolutePath
+                                   body = New StreamReader(ctx.Request.InputStream, Text.Encoding.UTF8).ReadToEnd()
+                                   Dim ok = Text.Encoding.UTF8.GetBytes("OK")
+                                   ctx.Response.OutputStream.Write(ok, 0, ok.Length)
+                                   ctx.Response.Close()
+                               End Sub)
+        sink.Start()
+
+        Assert.True(Funcs.uploadToTellavelOnline())
+        Assert.True(sink.Join(10000))
+        listener.Stop()
+        Assert.Equal("/handler.php", url)
+        Assert.Contains("filename=""" & id & ".7z""", body)
+        Assert.Contains("7z" & ChrW(1) & ChrW(2) & ChrW(3), body)
+    End Sub
+
+End Class
