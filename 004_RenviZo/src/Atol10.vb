@@ -446,7 +446,10 @@ Public Class Atol10
     End Function
 
     Public Function printBarcode(code As String, type As tellavel.devices.kkm.IKkm.barcodeTypes) As Boolean Implements tellavel.devices.kkm.IKkm.printBarcode
-        Return True
+        ' qrCode is the only barcode type.
+        tellavel.devices.kkm.mainKkmDriver.setParam(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_BARCODE, code)
+        tellavel.devices.kkm.mainKkmDriver.setParam(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_BARCODE_TYPE, tellavel.devices.kkm.mainKkmDriver.LIBFPTR_BT_QR)
+        Return tellavel.devices.kkm.mainKkmDriver.printBarcode() = 0
     End Function
 
     Public Function sendDigitalCheque(address As String) As tellavel.devices.kkm.actionResult Implements tellavel.devices.kkm.IKkm.sendDigitalCheque

@@ -61,6 +61,8 @@ Partial Public Class Main
             Funcs.fileSystem.exitsOrCreateDirectory(nonPassDBpath)
             'копируем файл общей базы данных
             If Not Directory.Exists(Paths.AppDataPath & "\tellavel.online") Then Directory.CreateDirectory(Paths.AppDataPath & "\tellavel.online")
+            ' Committed transactions go from main.db-wal into main.db first, so the copy holds them.
+            SQLInsertUpdate("pragma wal_checkpoint(full);", True)
             File.Copy(Paths.AppDataPath & "\main.db", nonPassDBpath & "\nc.db", True)
             'создаем подключение с паролем к копии основной бд
             Dim con As SQLite.SQLiteConnection
@@ -567,6 +569,7 @@ Partial Public Class Main
                 ' restriction from the search.
                 frm_goodsSearch._showMe(dg_basket, Txt_nulling, True, False, True, True, True, False, -1, If(allTovars, Nothing, {5}))
                 deleteUnvisibleRowsInBasket()
+                basket.reCalc()
             Else
                 _clientId = clientId
                 getClient(_clientId)

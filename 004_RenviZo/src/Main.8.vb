@@ -154,7 +154,7 @@ Partial Public Class Main
             Nlogger.Debug("sign: " + egaisSign)
             ' The ATOL slip is printed whatever the network setting. If the connection fails here,
             ' printing is skipped silently and the method still returns True.
-            If CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.atolKKM Then
+            If CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.atolKKM Or CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.atol10Kkm Then
                 Using kkm As New tellavel.devices.kkm.baseKkm(tellavel.devices.kkm.baseKkm.kkmTypes.notSet)
                     If kkm.connect(False).result = tellavel.devices.kkm.actionResult.results.done Then
                         ' Cutting before and after keeps the slip separate from the fiscal

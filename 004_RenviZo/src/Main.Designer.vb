@@ -706,7 +706,6 @@ Partial Class Main
         Me.ДругиеДействияToolStripMenuItem.Name = "ДругиеДействияToolStripMenuItem"
         Me.ДругиеДействияToolStripMenuItem.Size = New System.Drawing.Size(232, 22)
         Me.ДругиеДействияToolStripMenuItem.Text = "Другие действия"
-        Me.ДругиеДействияToolStripMenuItem.Visible = False
         '
         'ЖурналДействийToolStripMenuItem
         '

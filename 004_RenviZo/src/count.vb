@@ -45,9 +45,9 @@ Public Class count
             lbl_price2.Text = If(price2Title.Length > 0, price2Title, "Розничная цена")
             If _priceCol <> -1 Then txt_price.Text = showNumber(first.Cells(_priceCol).Value)
             If _price2Col <> -1 Then txt_price2.Text = showNumber(first.Cells(_price2Col).Value)
-            lbl_price.Visible = _priceCol <> -1 : txt_price.Visible = lbl_price.Visible : txt_price.ReadOnly = Not priceEditable
-            lbl_price2.Visible = _price2Col <> -1 : txt_price2.Visible = lbl_price2.Visible : txt_price2.ReadOnly = Not price2Editable
-            lbl_summText.Visible = _priceCol <> -1 : lbl_summ.Visible = lbl_summText.Visible
+            lbl_price.Visible = _priceCol <> -1 : txt_price.Visible = _priceCol <> -1 : txt_price.ReadOnly = Not priceEditable
+            lbl_price2.Visible = _price2Col <> -1 : txt_price2.Visible = _price2Col <> -1 : txt_price2.ReadOnly = Not price2Editable
+            lbl_summText.Visible = _priceCol <> -1 : lbl_summ.Visible = _priceCol <> -1
             cmd_weight.Visible = _useScale
             reCalcSumm()
 

@@ -392,7 +392,7 @@ Partial Public Class frm_waybillCard
 
                 ' Every grid row, visible or not, must have a uid present in egaisWaybill.goods. A
                 ' missing uid or empty cell throws, and the function returns result False.
-                egaisWaybill.goods.First(Function(x) x.identity = uid).realQuantity = count
+                egaisWaybill.goods.First(Function(x) x.uid = uid).realQuantity = count
             Next
 
             sendActToEGAIS = egais.sendWaybillAct(egaisWaybill, isAccept)

@@ -133,6 +133,22 @@ Public Class ExchangeTests
         Return log.ToString()
     End Function
 
+    ''' <summary>The copy without password that goes online and to the mobile app, in WAL mode as the start sets it.</summary>
+    <Fact>
+    Public Sub UnencryptedCopyHoldsTheLastChanges()
+        TestData.UseFreshDatabase()
+        SQL.SQLInsertUpdate("PRAGMA journal_mode = WAL;", True)
+        NewGood("Сок", NewCategory("Напитки"), 80, 3)
+        Dim folder = tempFolder("nc")
+        Using m As New Main
+            Assert.True(CBool(CallPrivate(m, "uploadNonCryptDataBase", folder)))
+        End Using
+        Using copy As New Data.SQLite.SQLiteConnection("Data Source=" & Path.Combine(folder, "nc.db"))
+            copy.Open()
+            Assert.Equal(1L, CLng(New Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM goods WHERE name='Сок'", copy).ExecuteScalar()))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ArchiveIsUploadedToTheOnlineService()
         Dim dataPath = TestData.UseFreshDatabase()

@@ -75,6 +75,10 @@ namespace DeviceStubs
         public int LIBFPTR_PARAM_SHIFT_STATE => 65552;
         public int LIBFPTR_PARAM_RECEIPT_SUM => 65553;
         public int LIBFPTR_PARAM_DOCUMENT_CLOSED => 65554;
+        public int LIBFPTR_PARAM_BARCODE => 65555;
+        public int LIBFPTR_PARAM_BARCODE_TYPE => 65556;
+        // Barcode types (LIBFPTR_PARAM_BARCODE_TYPE)
+        public int LIBFPTR_BT_QR => 11;
         // Receipt types (LIBFPTR_PARAM_RECEIPT_TYPE)
         public int LIBFPTR_RT_CLOSED => 0;
         public int LIBFPTR_RT_SELL => 1;
@@ -116,6 +120,7 @@ namespace DeviceStubs
             {9, "Оплаты недостаточно для закрытия чека"},
             {10, "Сумма безналичных оплат превышает сумму чека"},
             {11, "Открыт чек - операция невозможна"},
+            {12, "Неверный тип штрих-кода или пустые данные"},
         };
 
         private static FptrState S
@@ -441,6 +446,17 @@ namespace DeviceStubs
                 if (align == 1) text = text.PadLeft((w + text.Length) / 2);
                 else if (align == 2) text = text.PadLeft(w);
                 Journal.Write(Device, text);
+                return 0;
+            });
+        }
+
+        // A QR code on the tape: the journal keeps the text it encodes.
+        public int printBarcode()
+        {
+            return command(() =>
+            {
+                if (inInt(LIBFPTR_PARAM_BARCODE_TYPE, -1) != LIBFPTR_BT_QR || inStr(LIBFPTR_PARAM_BARCODE).Length == 0) return 12;
+                Journal.Write(Device, "[QR-код: " + inStr(LIBFPTR_PARAM_BARCODE) + "]");
                 return 0;
             });
         }
