@@ -412,6 +412,7 @@ Partial Public Class Main
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Main_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        lastAccessTime = Now
         Dim btn_pressed As Boolean = True 'Любая клавиша нажата
         ' Keys are ignored for searchDelay ms after the last barcode typing. For example, with
         ' searchDelay 100, a key 40 ms after _downTime is dropped. The > 0 test lets a _downTime

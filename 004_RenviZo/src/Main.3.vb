@@ -198,6 +198,7 @@ Partial Public Class Main
 
         ' Set in milliseconds, so 30000 is 30 seconds.
         idleTimer.Interval = 30000
+        lastAccessTime = Now
         idleTimer.Start()
 
         ' Starts a year ahead so the first Enter after loading is not suppressed.

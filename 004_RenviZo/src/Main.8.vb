@@ -529,6 +529,7 @@ Partial Public Class Main
                 LogOn.exitAllUsers(False)
                 LogOn.canClose = False
                 LogOn.ShowDialog()
+                lastAccessTime = Now
             End If
         End If
     End Sub

@@ -295,14 +295,15 @@ Partial Public Class frm_settings
                 File.Copy(AppPaths + "\main.db", AppPaths + "\main.db-old")
 
                 'удаляем пароль для перестраховки
-                Dim DeletePasswordDB = New System.Data.SQLite.SQLiteConnection("Data Source = " & AppPaths & "\main.db; Password='" & KEY.key_ArchPass() & "';", True)
+                Dim DeletePasswordDB = New System.Data.SQLite.SQLiteConnection("Data Source = " & AppPaths & "\Main.db; Password='" & KEY.key_ArchPass() & "';", True)
                 DeletePasswordDB.Open()
                 DeletePasswordDB.ChangePassword("")
                 DeletePasswordDB.Close()
 
                 '2. делаем Ddump
                 ' Windows runs recovery.bat itself (sqlite3.exe); elsewhere the system shell runs it with
-                ' the system's sqlite3. The database file is Main.db, as Creat_db names it.
+                ' the system's sqlite3. The database file is Main.db, as Creat_db names it (the name matters
+                ' where file names are case-sensitive, as in every path of this repair).
                 Dim unix As Boolean = Environment.OSVersion.Platform = PlatformID.Unix
                 Dim cmdText As String = "cd " & AppPaths & vbNewLine & If(unix, "sqlite3", "sqlite3.exe") & " Main.db .dump>>0.sql"
                 'Записываем батник в файл
@@ -341,7 +342,7 @@ Partial Public Class frm_settings
                 Threading.Thread.Sleep(300)
 
                 'переносим восстановленную БД в основную папку с заменой
-                My.Computer.FileSystem.MoveFile(AppPaths + "\main-recovered.db", AppPaths + "\main.db", True)
+                My.Computer.FileSystem.MoveFile(AppPaths + "\main-recovered.db", AppPaths + "\Main.db", True)
 
                 'cтираем временные файлы
                 File.Delete(AppPaths & "\0.sql")
@@ -351,7 +352,7 @@ Partial Public Class frm_settings
                 ' The rebuilt database is written by sqlite3.exe without a key. The archive
                 ' password is set on it again so the file goes back to the same key it had before
                 ' the repair.
-                Dim PasswordDb = New System.Data.SQLite.SQLiteConnection("Data Source = " & AppPaths & "\main.db;", True)
+                Dim PasswordDb = New System.Data.SQLite.SQLiteConnection("Data Source = " & AppPaths & "\Main.db;", True)
                 PasswordDb.Open()
                 PasswordDb.ChangePassword(KEY.key_ArchPass())
                 PasswordDb.Close()
@@ -362,7 +363,7 @@ Partial Public Class frm_settings
                 GC.Collect()
 
                 'объявляем коммандный текст снова
-                Main.mainBaseConnection = SQL.ConnectSQL(AppPaths & "\main.db", True)
+                Main.mainBaseConnection = SQL.ConnectSQL(AppPaths & "\Main.db", True)
                 Main.mainBaseCommandStr = Main.mainBaseConnection.CreateCommand
 
                 MessageBox.Show("Восстановление целостности базы данных завершено!" & vbNewLine & vbNewLine &
