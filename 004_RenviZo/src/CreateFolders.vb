@@ -4,7 +4,7 @@ Public Module CreateFolders
     ''' <summary>
     ''' Рабочие папки в папке данных, в которые программа пишет, не создавая их сама
     ''' </summary>
-    Private ReadOnly workFolders As String() = {"configs", "log", "temp", "cache\me", "MailOrders",
+    Private ReadOnly workFolders As String() = {"configs", "log", "temp", "cache\me\configs", "MailOrders",
                                                 "egais\to_send", "send", "update", "Goods\images", "Lang"}
 
     ''' <summary>

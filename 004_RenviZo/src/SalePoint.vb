@@ -204,7 +204,7 @@ Public Class SalePoint
                     ' Overwrites the working database. config.xml is optional and is copied only
                     ' when the archive contained it.
                     File.Copy(cachePath & "\main.db", Paths.AppDataPath & "\main.db", True)
-                    If File.Exists(cachePath & "\config.xml") Then File.Copy(cachePath & "\config.xml", Paths.AppDataPath & "\Configs\config.xml", True)
+                    If File.Exists(cachePath & "\config.xml") Then File.Copy(cachePath & "\config.xml", Paths.AppDataPath & "\configs\config.xml", True)
                 Catch ex As Exception
                     showNotification("TELLAVEL.Market - ошибка загрузки данных", "При загрузки данных из торговой точки произошла ошибка. Не все данные удалось обновить.", 10, False)
                     Nlogger.Error(ex, "Ошибка загрузки данных из точки: Не удалось скопировать main.db или config.xml в рабочую папку")

@@ -70,4 +70,29 @@ Public Class CashTests
         Assert.Equal(120D, CDec(Row("SELECT need_summ FROM NalCheck_log")(0)))
     End Sub
 
+    ''' <summary>The cash/balance edit of the summary report (frm_moneyInsert): confirming ends the dialog with
+    ''' the typed sum, cancelling ends it and leaves the sum as it was.</summary>
+    <Fact>
+    Public Sub MoneyInsertDialogGivesTheConfirmedSum()
+        Dim sum As Decimal = 290D
+
+        Assert.True(AnswerMoneyInsert("350", True, sum))
+        Assert.Equal(350D, sum)
+        Assert.False(AnswerMoneyInsert("999", False, sum))
+        Assert.Equal(350D, sum)
+    End Sub
+
+    Private Shared Function AnswerMoneyInsert(typed As String, ok As Boolean, ByRef summ As Decimal) As Boolean
+        Using t As New Windows.Forms.Timer With {.Interval = 200}, f As New frm_moneyInsert
+            AddHandler t.Tick, Sub()
+                                   If Not f.Visible Then Return
+                                   t.Stop()
+                                   f.txt_InSumm.Text = typed
+                                   If ok Then f.cmd_ok.PerformClick() Else f.cmd_cancel.PerformClick()
+                               End Sub
+            t.Start()
+            Return f._show(summ)
+        End Using
+    End Function
+
 End Class

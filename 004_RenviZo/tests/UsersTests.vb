@@ -35,4 +35,44 @@ Public Class UsersTests
         Assert.Equal(-1L, journal.Rows(1)("user_id"))
     End Sub
 
+    ''' <summary>Idle logout: a key on the main window restarts the idle period, and after the forced logon
+    ''' the period counts from the moment the logon window closes.</summary>
+    <Fact>
+    Public Sub IdleLogoutCountsFromTheLastKey()
+        TestData.UseFreshDatabase()
+        SQL.SQLInsertUpdate("INSERT INTO Clients (name) VALUES ('Kassir A')")
+        SQL.SQLInsertUpdate("INSERT INTO users (client_id, pass, rules, status, alias, is_kicked, is_deleted, tellavel_id) SELECT max(id), '1234', 100, 1, 'A', 0, 0, '" & KEY.getTellavelID("key.tellavel") & "' FROM Clients")
+        Dim userId = CInt(SQL.SQLSelect("SELECT max(id) FROM users").Tables(0).Rows(0)(0))
+        CyvaZa.users.idlePeriod = 1
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using m As New Main
+            ' Runs one idle tick; a logon window it opens ends as a cashier ends it (someone logs in, then
+            ' the window closes). Gives the number of logon windows shown.
+            Dim tick = Function() As Integer
+                           Dim shown = 0
+                           Using t As New Windows.Forms.Timer With {.Interval = 200}
+                               AddHandler t.Tick, Sub()
+                                                      For Each box In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(x) x.Modal).ToList
+                                                          PublicSub.logon_write(userId, True, KEY.getTellavelID("key.tellavel"))
+                                                          box.DialogResult = Windows.Forms.DialogResult.OK
+                                                          shown += 1
+                                                      Next
+                                                  End Sub
+                               t.Start()
+                               GetType(Windows.Forms.Timer).GetMethod("OnTick", flags).Invoke(m.idleTimer, {EventArgs.Empty})
+                           End Using
+                           Return shown
+                       End Function
+
+            m.lastAccessTime = Now.AddMinutes(-5)
+            GetType(Windows.Forms.Control).GetMethod("OnKeyDown", flags).Invoke(m, {New Windows.Forms.KeyEventArgs(Windows.Forms.Keys.ShiftKey)})
+            Assert.Equal(0, tick())
+
+            m.lastAccessTime = Now.AddMinutes(-2)
+            Assert.Equal(1, tick())
+            Assert.Equal(1, SQL.SQLSelect("SELECT id FROM InOut_log WHERE status=0 AND user_id=" & userId).Tables(0).Rows.Count)
+            Assert.True(Math.Abs((Now - m.lastAccessTime).TotalMinutes) < 1)
+        End Using
+    End Sub
+
 End Class
