@@ -271,7 +271,6 @@ Partial Class frm_goodsListForActions
         '
         'Panel1
         '
-        Me.Panel1.AutoSize = True
         Me.Panel1.Controls.Add(Me.cmd_add)
         Me.Panel1.Controls.Add(Me.cmd_edit)
         Me.Panel1.Controls.Add(Me.cmd_delete)
