@@ -10,10 +10,6 @@ Public Class frm_goodComment
     Private _selectOld As Boolean
     Private result As String = String.Empty
 
-    ' The keys of the Russian layout and the Latin characters the same keys give in the English one.
-    Private Const ruKeys As String = "йцукенгшщзхъфывапролджэячсмитьбюёЙЦУКЕНГШЩЗХЪФЫВАПРОЛДЖЭЯЧСМИТЬБЮЁ№"
-    Private Const enKeys As String = "qwertyuiop[]asdfghjkl;'zxcvbnm,.`QWERTYUIOP{}ASDFGHJKL:""ZXCVBNM<>~#"
-
     ''' <summary>
     ''' selectOld выделяет прежний текст, чтобы новый ввод (сканер) заменил его; maxLength - предел
     ''' длины (-1 - без предела); needEnglish - код вводится латиницей: символы русской раскладки
@@ -56,8 +52,7 @@ Public Class frm_goodComment
 
     Private Sub txt_comment_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txt_comment.KeyPress
         If Not _needEnglish Then Exit Sub
-        Dim i As Integer = ruKeys.IndexOf(e.KeyChar)
-        If i >= 0 Then e.KeyChar = enKeys(i)
+        e.KeyChar = reTranslit.ConvertRuToEnByKBL(e.KeyChar)(0)
     End Sub
 
     Private Sub cmd_keyboard_Click(sender As Object, e As EventArgs) Handles cmd_keyboard.Click

@@ -141,7 +141,7 @@ Partial Public Class frm_waybillAddFromExcel
                         If gr = -1 Then gr = If(r_groupAddToBaseIfNew.Checked, frm_goodsAddToCatalogFromExcel.createGoodGroup(groupName.ToString, 0), sGroupSetIfNew)
                     End If
                 End If
-                If Not categories.ContainsKey(gr) Then categories(gr) = SQLSelect("SELECT name, digits, goods_type FROM goodsCategories WHERE id=" & gr).Tables(0).AsEnumerable.FirstOrDefault
+                If Not categories.ContainsKey(gr) Then categories(gr) = SQLSelectWithParams("SELECT name, digits, goods_type FROM goodsCategories WHERE id=@id", New System.Data.SQLite.SQLiteParameter("@id", gr)).Tables(0).AsEnumerable.FirstOrDefault
                 Dim cat As DataRow = categories(gr)
                 If IsNothing(cat) Then Continue For
 

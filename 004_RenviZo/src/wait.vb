@@ -19,10 +19,6 @@ Public Class wait
         SplashScreenThreaded.SplashScreen.UdpateStatusText(Text)
     End Sub
 
-    Public Shared Sub UdpateStatusTextWithStatus(ByVal Text As String, ByVal tom As SplashScreenThreaded.TypeOfMessage)
-        SplashScreenThreaded.SplashScreen.UdpateStatusTextWithStatus(Text, tom)
-    End Sub
-
     Private ReadOnly stateLock As New Object
     Private closeRequested As Boolean = False
     Private pendingText As String = Nothing

@@ -23,7 +23,7 @@ Public Class BarcodesTests
         ' An 11-digit prefix leaves ten codes: eight in goods, one taken, one free.
         Dim all = Enumerable.Range(0, 10).Select(Function(d) "20123456789" & d & barcodes.controlSumEAN13("20123456789" & d)).ToList()
         For Each code In all.Take(8)
-            SQL.SQLInsertUpdate("INSERT INTO goods (barcode, name) VALUES ('" & code & "', 'g')")
+            SQL.SQLInsertUpdateWithParams("INSERT INTO goods (barcode, name) VALUES (@code, 'g')", New System.Data.SQLite.SQLiteParameter("@code", code))
         Next
         Assert.Equal(all(9), barcodes.randomShtrihCode("20123456789", True, {all(8)}))
     End Sub

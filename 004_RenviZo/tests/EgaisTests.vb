@@ -97,7 +97,8 @@ Public Class EgaisTests
         Assert.Equal(ConclusionType.Accepted, t.Result.Conclusion)
 
         ' As the waybill card records the accepted act; the next load reads its ticket.
-        SQL.SQLInsertUpdate("INSERT INTO egaisTTN (waybillId, regBid, replyId, is_Accepted) VALUES (1, '" & wb.form2.regId & "', '" & sent.answer & "', 1)")
+        SQL.SQLInsertUpdateWithParams("INSERT INTO egaisTTN (waybillId, regBid, replyId, is_Accepted) VALUES (1, @regId, @replyId, 1)",
+                                      New System.Data.SQLite.SQLiteParameter("@regId", wb.form2.regId), New System.Data.SQLite.SQLiteParameter("@replyId", sent.answer))
         Dim again = egais.getEgaisWaybills_new().Single(Function(w) w.form2.regId = wb.form2.regId)
         Assert.Equal(entity.egais.waybillStatuses.old, again.status)
         Assert.Equal(entity.egais.waybillActeptStatuses.accept, again.acceptStatus)

@@ -30,7 +30,7 @@ Public Class ReportTemplateTests
         Dim lines = text.Substring(text.IndexOf("Чай"))
         Assert.Matches("^Чай\n2 шт +x " & n(100) & " += " & n(180) & "\nскидка " & n(20) & "\nКружка\n1 шт +x " & n(20) & " += " & n(20) & "\nскидка " & n(0) & "\n", lines)
         Assert.Contains("Скидка на чек: " & n(10), text)
-        Assert.Contains("ИТОГО: " & n(190), text)
+        Assert.Contains("Оплачено: " & n(190), text)
         Assert.Contains("Наличными: " & n(150), text)
         Assert.Contains("Картой: " & n(40), text)
         Assert.Contains("goods: строк 2", text)

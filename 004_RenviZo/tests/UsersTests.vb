@@ -9,7 +9,7 @@ Public Class UsersTests
 
         PublicSub.logon_write(userId, True, "PC-1")
 
-        Dim user = SQL.SQLSelect("SELECT status, tellavel_id FROM users WHERE id=" & userId).Tables(0).Rows(0)
+        Dim user = SQL.SQLSelectWithParams("SELECT status, tellavel_id FROM users WHERE id=@id", New System.Data.SQLite.SQLiteParameter("@id", userId)).Tables(0).Rows(0)
         Assert.Equal(1L, user("status"))
         Assert.Equal("PC-1", user("tellavel_id"))
         Dim journal = SQL.SQLSelect("SELECT user_id, status, tellavel_id FROM InOut_log").Tables(0)
@@ -28,7 +28,7 @@ Public Class UsersTests
         PublicSub.logon_write(userId, False, "PC-1")
         PublicSub.logon_write(-1, True, "PC-1")
 
-        Assert.Equal(0L, SQL.SQLSelect("SELECT status FROM users WHERE id=" & userId).Tables(0).Rows(0)(0))
+        Assert.Equal(0L, SQL.SQLSelectWithParams("SELECT status FROM users WHERE id=@id", New System.Data.SQLite.SQLiteParameter("@id", userId)).Tables(0).Rows(0)(0))
         Dim journal = SQL.SQLSelect("SELECT user_id, status FROM InOut_log ORDER BY id").Tables(0)
         Assert.Equal(2, journal.Rows.Count)
         Assert.Equal(0L, journal.Rows(0)("status"))
@@ -41,7 +41,7 @@ Public Class UsersTests
     Public Sub IdleLogoutCountsFromTheLastKey()
         TestData.UseFreshDatabase()
         SQL.SQLInsertUpdate("INSERT INTO Clients (name) VALUES ('Kassir A')")
-        SQL.SQLInsertUpdate("INSERT INTO users (client_id, pass, rules, status, alias, is_kicked, is_deleted, tellavel_id) SELECT max(id), '1234', 100, 1, 'A', 0, 0, '" & KEY.getTellavelID("key.tellavel") & "' FROM Clients")
+        SQL.SQLInsertUpdateWithParams("INSERT INTO users (client_id, pass, rules, status, alias, is_kicked, is_deleted, tellavel_id) SELECT max(id), '1234', 100, 1, 'A', 0, 0, @t FROM Clients", New System.Data.SQLite.SQLiteParameter("@t", KEY.getTellavelID("key.tellavel")))
         Dim userId = CInt(SQL.SQLSelect("SELECT max(id) FROM users").Tables(0).Rows(0)(0))
         CyvaZa.users.idlePeriod = 1
         Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
@@ -70,7 +70,7 @@ Public Class UsersTests
 
             m.lastAccessTime = Now.AddMinutes(-2)
             Assert.Equal(1, tick())
-            Assert.Equal(1, SQL.SQLSelect("SELECT id FROM InOut_log WHERE status=0 AND user_id=" & userId).Tables(0).Rows.Count)
+            Assert.Equal(1, SQL.SQLSelectWithParams("SELECT id FROM InOut_log WHERE status=0 AND user_id=@id", New System.Data.SQLite.SQLiteParameter("@id", userId)).Tables(0).Rows.Count)
             Assert.True(Math.Abs((Now - m.lastAccessTime).TotalMinutes) < 1)
         End Using
     End Sub

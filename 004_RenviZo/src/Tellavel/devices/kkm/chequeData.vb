@@ -12,13 +12,6 @@ Namespace RenviZo.tellavel.devices.kkm
         End Enum
     End Class
 
-    ''' <summary>
-    ''' Результат подключения в старом написании (frm_Credits): success то же, что actionResult.results.done.
-    ''' </summary>
-    Public Enum sresult
-        success = actionResult.results.done
-    End Enum
-
     Public Enum textPosition
         left
         center
