@@ -594,8 +594,9 @@ Public Class frm_revision
 
     Private Sub dg_goodsList_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dg_goodsList.CellValueChanged
         Try
-            ' Header row, which has no data.
-            If e.RowIndex < 0 Then
+            ' Header row, which has no data, and the difference cell, which this handler writes
+            ' itself (its change would raise this event again without end).
+            If e.RowIndex < 0 OrElse e.ColumnIndex = cGoodSumm.Index Then
                 Exit Sub
             End If
             Dim r As DataGridViewRow = dg_goodsList.Rows(e.RowIndex)

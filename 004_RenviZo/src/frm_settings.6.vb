@@ -29,7 +29,7 @@ Partial Public Class frm_settings
         Try
 
             ' Enabled is set first because the add-or-remove step below depends on it.
-            p_cafe.Enabled = cmo_mode.SelectedIndex = CyvaZa.workModes.cafe
+            p_cafe.Enabled = cmo_mode.SelectedIndex + 1 = CyvaZa.workModes.cafe ' work mode n is item n-1
 
             'проверка на существование строки для кафе
             Dim existRowIndex As Integer = -1

@@ -337,8 +337,10 @@ Partial Public Class frm_waybillCard
                     If setStatus = 1 Or setStatus = 2 Then
                         MessageBox.Show("Товар добавлен в каталог, но не может быть добавлен в накладную, т.к. это составной товар.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Else
-                        ' Only the id is filled; the other cells stay empty.
-                        dg_goodsList.Rows.Add(lastGoodId2, Nothing, Nothing)
+                        ' Only the id is filled; RowsAdded fills the rest. The row gets the id before it is
+                        ' added, as under Mono Rows.Add(values) raises RowsAdded before setting the values.
+                        Dim newRow As DataGridViewRow = CType(dg_goodsList.RowTemplate.Clone, DataGridViewRow) : newRow.CreateCells(dg_goodsList, lastGoodId2)
+                        dg_goodsList.Rows.Add(newRow)
                     End If
 
                 Else
