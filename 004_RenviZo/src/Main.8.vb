@@ -610,7 +610,11 @@ Partial Public Class Main
                 tool_favorites.OverflowButton.ShowDropDown()
             Else
                 ' Only the good id cell is filled. The other cells start as Nothing.
-                dg_basket.Rows.Add(New Object() {gId, Nothing, Nothing, Nothing})
+                ' The row gets its values before it is added: RowsAdded reads them, and under Mono
+                ' Rows.Add(values) raises RowsAdded before the values are set.
+                Dim known As DataGridViewRow = CType(dg_basket.RowTemplate.Clone, DataGridViewRow)
+                known.CreateCells(dg_basket, gId, Nothing, Nothing, Nothing)
+                dg_basket.Rows.Add(known)
                 basket.reCalc()
                 basket.selectLastRow()
             End If
