@@ -86,7 +86,8 @@ Public Class CatalogTests
         End Using
 
         Using card As New frm_waybillCard, import As New frm_waybillAddFromExcel
-            ' As _show(card) does before it shows the window.
+            ' As the card's "from Excel" item does around _show(card), and _show before it shows the window.
+            SetPrivate(card, "notFromCatalog", True)
             SetPrivate(import, "waybillForm", card)
             Directory.CreateDirectory(Path.Combine(dataPath, "Templates", "ExcelImportToWaybill"))
             CallPrivate(import, "frm_waybillAddFromExcel_Load", Nothing, EventArgs.Empty)
