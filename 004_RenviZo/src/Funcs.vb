@@ -707,6 +707,18 @@ Public Class Funcs
         End Try
     End Function
 
+
+    ''' <summary>
+    ''' Добавляет в таблицу строку, уже заполненную значениями, и возвращает ее индекс. Обработчики
+    ''' RowsAdded читают значения новой строки, а под Mono Rows.Add(values) вызывает RowsAdded раньше,
+    ''' чем записывает значения.
+    ''' </summary>
+    Public Shared Function addFilledRow(dg As System.Windows.Forms.DataGridView, ParamArray values() As Object) As Integer
+        Dim row As System.Windows.Forms.DataGridViewRow = CType(dg.RowTemplate.Clone, System.Windows.Forms.DataGridViewRow)
+        row.CreateCells(dg, values)
+        Return dg.Rows.Add(row)
+    End Function
+
     Public Shared Sub selectRowInDG(DGView As DataGridView, e As Object, goUp As Boolean)
 
         Dim selectedIndex As Integer

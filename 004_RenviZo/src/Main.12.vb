@@ -303,11 +303,7 @@ Partial Public Class Main
                         Dim good_id As Integer = obj(0)
                         Dim cnt As Decimal = CDec(obj(1)) * If(setCount = 0, 1, setCount)
                         Dim dis As Decimal = obj(2)
-                        ' The row gets its values before it is added: RowsAdded reads them, and under Mono
-                        ' Rows.Add(values) raises RowsAdded before the values are set.
-                        Dim known As DataGridViewRow = CType(Main.dg_basket.RowTemplate.Clone, DataGridViewRow)
-                        known.CreateCells(Main.dg_basket, good_id, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cnt, dis)
-                        Main.dg_basket.Rows.Add(known)
+                        Funcs.addFilledRow(Main.dg_basket, good_id, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cnt, dis)
                     Next
                 Else
                     If ps = 3 Then

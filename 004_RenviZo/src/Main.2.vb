@@ -90,11 +90,7 @@ Partial Public Class Main
 				' Only the good id (first cell) and the count (twelfth cell) are filled here. The
 				' price is filled below only for some rows, and basket.reCalc runs after all rows
 				' are added.
-				' The row gets its values before it is added: RowsAdded reads them, and under Mono
-				' Rows.Add(values) raises RowsAdded before the values are set.
-				Dim known As DataGridViewRow = CType(dg_basket.RowTemplate.Clone, DataGridViewRow)
-				known.CreateCells(dg_basket, goodId, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, goodCount)
-				dg_basket.Rows.Add(known)
+				Funcs.addFilledRow(dg_basket, goodId, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, goodCount)
 				' The order's price is kept only for orders that save prices, goods type 2 or
 				' free-price categories. Only these rows get the price cell and its "true" tag.
 				If savePriceFromOrder Or goodsType = 2 Or isFreePrice = 1 Then

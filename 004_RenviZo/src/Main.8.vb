@@ -610,11 +610,7 @@ Partial Public Class Main
                 tool_favorites.OverflowButton.ShowDropDown()
             Else
                 ' Only the good id cell is filled. The other cells start as Nothing.
-                ' The row gets its values before it is added: RowsAdded reads them, and under Mono
-                ' Rows.Add(values) raises RowsAdded before the values are set.
-                Dim known As DataGridViewRow = CType(dg_basket.RowTemplate.Clone, DataGridViewRow)
-                known.CreateCells(dg_basket, gId, Nothing, Nothing, Nothing)
-                dg_basket.Rows.Add(known)
+                Funcs.addFilledRow(dg_basket, gId, Nothing, Nothing, Nothing)
                 basket.reCalc()
                 basket.selectLastRow()
             End If

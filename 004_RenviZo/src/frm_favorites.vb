@@ -123,11 +123,7 @@ Public Class frm_favorites
             ' Cell 0 holds the good id, not the favourite id, and only that id goes into the
             ' basket.
             ID = CInt(Me.dg_favs.SelectedRows(0).Cells(0).Value)
-            ' The row gets its values before it is added: RowsAdded reads them, and under Mono
-            ' Rows.Add(values) raises RowsAdded before the values are set.
-            Dim known As DataGridViewRow = CType(My.Forms.Main.dg_basket.RowTemplate.Clone, DataGridViewRow)
-            known.CreateCells(My.Forms.Main.dg_basket, CObj(ID), Nothing, Nothing, Nothing)
-            My.Forms.Main.dg_basket.Rows.Add(known)
+            Funcs.addFilledRow(My.Forms.Main.dg_basket, CObj(ID), Nothing, Nothing, Nothing)
             Main.basket.reCalc()
             Main.basket.selectLastRow()
             Me.Close()

@@ -388,11 +388,7 @@ Public Class frm_goodsListForActions
                             ' count below is set. That inner call defaults the count to 1, and the
                             ' next line then overwrites it with the quantity from good_sets. A
                             ' component that is itself a kit is expanded the same way.
-                            ' The row gets its values before it is added: RowsAdded reads them, and under Mono
-                            ' Rows.Add(values) raises RowsAdded before the values are set.
-                            Dim known As DataGridViewRow = CType(dg_goodsList.RowTemplate.Clone, DataGridViewRow)
-                            known.CreateCells(dg_goodsList, setGoodId, Nothing, Nothing)
-                            Dim setRowIndex As Integer = dg_goodsList.Rows.Add(known)
+                            Dim setRowIndex As Integer = Funcs.addFilledRow(dg_goodsList, setGoodId, Nothing, Nothing)
                             dg_goodsList.Rows(setRowIndex).Cells(cGoodCount.Index).Value = setGoodCount
                         Next
                     ElseIf setStatus = 3 Then

@@ -120,10 +120,7 @@ Public Class frm_goodsSearch
                 End If
             Next
         End If
-        ' The row gets its id before it is added: the caller's RowsAdded reads it, and under Mono
-        ' Rows.Add(values) raises RowsAdded before the values are set.
-        Dim newRow As DataGridViewRow = CType(_target.RowTemplate.Clone, DataGridViewRow) : newRow.CreateCells(_target, goodId)
-        _target.Rows.Add(newRow)
+        Funcs.addFilledRow(_target, goodId)
     End Sub
 
     Private Sub cmd_add_Click() Handles cmd_add.Click, dg_goods.CellDoubleClick

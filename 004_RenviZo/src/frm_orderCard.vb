@@ -347,11 +347,7 @@ result:
 
                 ' The price is left empty, so the RowsAdded handler fills the current catalogue
                 ' price during this call. The stored price below replaces it afterwards.
-                ' The row gets its values before it is added: RowsAdded reads them, and under Mono
-                ' Rows.Add(values) raises RowsAdded before the values are set.
-                Dim known As DataGridViewRow = CType(dg_goodsList.RowTemplate.Clone, DataGridViewRow)
-                known.CreateCells(dg_goodsList, gid, ioid, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, gcount, oDiscount)
-                dg_goodsList.Rows.Add(known) 'добавляем строкув грид-заказ
+                Funcs.addFilledRow(dg_goodsList, gid, ioid, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, gcount, oDiscount) 'добавляем строкув грид-заказ
 
                 ' The saved price is kept only when the order keeps prices, the category has a
                 ' free price, or the goods type is 2. Otherwise the catalogue price stays.
@@ -554,11 +550,7 @@ result:
                         ' as one set.
                         Dim itemCount As Decimal = CDec(setItem(1)) * If(setCount <> 0, setCount, 1D)
                         Dim itemDiscount As Decimal = setItem(2)
-                        ' The row gets its values before it is added: RowsAdded reads them, and under Mono
-                        ' Rows.Add(values) raises RowsAdded before the values are set.
-                        Dim known As DataGridViewRow = CType(dg_goodsList.RowTemplate.Clone, DataGridViewRow)
-                        known.CreateCells(dg_goodsList, itemId, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, itemCount, itemDiscount)
-                        dg_goodsList.Rows.Add(known)
+                        Funcs.addFilledRow(dg_goodsList, itemId, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, itemCount, itemDiscount)
                         Debug.WriteLine("discount: " & itemDiscount)
                         Debug.WriteLine("dis:" & dg_goodsList.Rows(dg_goodsList.RowCount - 1).Cells(cGoodDiscount.Index).Value)
                     Next

@@ -346,12 +346,9 @@ Partial Public Class frm_sales
 
         For Each row As DataGridViewRow In dg_Sales.SelectedRows
             ' Cell 0 holds the sale item id. The return form receives only these ids, with the
-            ' other two columns left empty. The row gets its cells before it is added: the
-            ' return form's RowsAdded reads the id, and under Mono Rows.Add(values) raises
-            ' RowsAdded before the values are set.
+            ' other two columns left empty.
             Dim saleItemId As Int32 = row.Cells(0).Value
-            Dim newRow As DataGridViewRow = CType(frm_GoodsReturn.dg_goodsList.RowTemplate.Clone, DataGridViewRow) : newRow.CreateCells(frm_GoodsReturn.dg_goodsList, saleItemId, Nothing, Nothing)
-            frm_GoodsReturn.dg_goodsList.Rows.Add(newRow)
+            Funcs.addFilledRow(frm_GoodsReturn.dg_goodsList, saleItemId, Nothing, Nothing)
         Next
         ' All selected rows belong to one sale at this point, so the first row gives the sale id.
         frm_GoodsReturn.SaleId = CInt(dg_Sales.SelectedRows(0).Cells(1).Value)

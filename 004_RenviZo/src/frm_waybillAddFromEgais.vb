@@ -134,11 +134,7 @@ Public Class frm_waybillAddFromEgais
                 End If
 
                 ' Values are positional and must follow the column order of dg_goodsList.
-                ' The row gets its values before it is added: RowsAdded reads them, and under Mono
-                ' Rows.Add(values) raises RowsAdded before the values are set.
-                Dim known As DataGridViewRow = CType(waybillForm.dg_goodsList.RowTemplate.Clone, DataGridViewRow)
-                known.CreateCells(waybillForm.dg_goodsList, goodIdCell, Nothing, addedGood_Barcode, addedGood_CategoryName, good.name, Nothing, Nothing, Nothing, Nothing, Nothing, good.price, good.quantity)
-                waybillForm.dg_goodsList.Rows.Add(known)
+                Funcs.addFilledRow(waybillForm.dg_goodsList, goodIdCell, Nothing, addedGood_Barcode, addedGood_CategoryName, good.name, Nothing, Nothing, Nothing, Nothing, Nothing, good.price, good.quantity)
 
                 Dim addedRow As DataGridViewRow = waybillForm.dg_goodsList.Rows(waybillForm.dg_goodsList.Rows.Count - 1)
                 addedRow.Cells(waybillForm.cGoodCategory.Index).Tag = addedGood_CategoryId

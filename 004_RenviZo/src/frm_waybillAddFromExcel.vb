@@ -115,11 +115,8 @@ Partial Public Class frm_waybillAddFromExcel
                 ' An empty price or purchase price of a catalog good is filled from the catalog.
                 If Not IsNothing(good) Then
                     If chk_forOldGoodsUseOldPrice.Checked Then price = Nothing
-                    ' The row gets its values before it is added, so that the card's RowsAdded sees the id
-                    ' and fills the line from the catalog (under Mono Rows.Add(values) raises it first).
-                    Dim known As DataGridViewRow = CType(dg.RowTemplate.Clone, DataGridViewRow)
-                    known.CreateCells(dg, good("id"), Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, inPrice, count, Nothing, Nothing, Nothing, price)
-                    dg.Rows.Add(known)
+                    ' The card's RowsAdded sees the id and fills the line from the catalog.
+                    Funcs.addFilledRow(dg, good("id"), Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, inPrice, count, Nothing, Nothing, Nothing, price)
                     importCount += 1
                     Continue For
                 End If

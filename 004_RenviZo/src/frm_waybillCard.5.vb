@@ -337,10 +337,8 @@ Partial Public Class frm_waybillCard
                     If setStatus = 1 Or setStatus = 2 Then
                         MessageBox.Show("Товар добавлен в каталог, но не может быть добавлен в накладную, т.к. это составной товар.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Else
-                        ' Only the id is filled; RowsAdded fills the rest. The row gets the id before it is
-                        ' added, as under Mono Rows.Add(values) raises RowsAdded before setting the values.
-                        Dim newRow As DataGridViewRow = CType(dg_goodsList.RowTemplate.Clone, DataGridViewRow) : newRow.CreateCells(dg_goodsList, lastGoodId2)
-                        dg_goodsList.Rows.Add(newRow)
+                        ' Only the id is filled; RowsAdded fills the rest.
+                        Funcs.addFilledRow(dg_goodsList, lastGoodId2)
                     End If
 
                 Else
