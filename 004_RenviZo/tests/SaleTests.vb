@@ -74,7 +74,8 @@ Public Class SaleTests
         Dim cashBefore = Cash()
 
         Using journal As New frm_sales
-            journal._loadSalesList()
+            ' The journal counts working days from the start-of-work time: yesterday to today holds a sale made now at any hour.
+            journal._loadSalesList(Now.AddDays(-1), Now)
             Dim row = journal.dg_Sales.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(journal.cNum.Index).Value) = saleId)
             row.Selected = True
             ' Both confirmations of the handler are answered Yes.
