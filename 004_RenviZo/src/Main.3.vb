@@ -346,6 +346,8 @@ Partial Public Class Main
                 Nlogger.debug("Проверка наличности на старте")
                 Check_money.reCalcMoney(False)
             End If
+            ' The check is done for today: the next start of the same day skips it.
+            CyvaZa.main.lastRun = Now.Date
 
         Catch ex As Exception
             Dim errorMsg1 As String = "Ошибка при запуске пересчета наличных"

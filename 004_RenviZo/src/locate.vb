@@ -62,11 +62,13 @@ Public Class locate
         Else
             fName = Paths.AppDataPath & "\Lang\" & langName & ".xml"
         End If
-        ' The file being compared must already exist. FileMode.Open throws when it is missing, and
-        ' no output is written.
-        Dim fStrm As New FileStream(fName, FileMode.Open, FileAccess.Read)
+        ' A language with no file has no translations yet: it is compared with an empty document, so
+        ' every entry goes into the diff.
         Dim currXmlDoc As New XmlDocument
-        currXmlDoc.Load(fStrm)
+        If File.Exists(fName) Then
+            Dim fStrm As New FileStream(fName, FileMode.Open, FileAccess.Read)
+            currXmlDoc.Load(fStrm)
+        End If
         For Each f As Form In forms
             ' objects is a 501-row work list with indices 0 to 500. Column 0 holds a control, menu
             ' item, status label, tab page or grid column. Column 1 is 0 until that entry's

@@ -21,4 +21,16 @@ Public Class SettingsTests
         Assert.Equal("D:\Фото", CyvaZa.main.goodsPhotosPath)
     End Sub
 
+    ''' <summary>"Создать файл языка" for a language with no file yet (русский, whose file the start
+    ''' deletes) writes the base file and a diff that holds every entry.</summary>
+    <Fact>
+    Public Sub LanguageFileIsMadeForALanguageWithNoFile()
+        Dim dataPath = TestData.UseFreshDatabase()
+        Dialogs.Answer(Windows.Forms.DialogResult.OK, Sub() locate.creatLanguageFile("", "русский"))
+        Assert.True(IO.File.Exists(IO.Path.Combine(dataPath, "base_lang.xml")))
+        Dim diff As New Xml.XmlDocument
+        diff.Load(IO.Path.Combine(dataPath, "diff_lang.xml"))
+        Assert.NotNull(diff.SelectSingleNode("translate/interfaceStrs/" & locate.strs.продавец.ToString))
+    End Sub
+
 End Class

@@ -69,4 +69,28 @@ Public Class StartTests
         Assert.Equal(0L, CLng(SQL.SQLSelect("SELECT COUNT(*) FROM Mail").Tables(0).Rows(0)(0)))
     End Sub
 
+    ''' <summary>With the daily recount on, the start's cash check opens the recount window the first
+    ''' time of the day only.</summary>
+    <Fact>
+    Public Sub CashRecountAtStartRunsOnceADay()
+        TestData.UseFreshDatabase()
+        CyvaZa.main.workMode = CyvaZa.workModes.shop
+        CyvaZa.main.recalcSummInBox = True
+        Dim recounts = 0
+        Using m As New Main, t As New System.Windows.Forms.Timer With {.Interval = 200}
+            ' The window can't be cancelled at start: the cashier enters the sum and confirms.
+            AddHandler t.Tick, Sub()
+                                   For Each box In Application.OpenForms.OfType(Of Check_money).ToList
+                                       box.txt_realSumm.Text = "0"
+                                       box.cmd_ok.PerformClick()
+                                       recounts += 1
+                                   Next
+                               End Sub
+            t.Start()
+            m.Nal_check()
+            m.Nal_check()
+        End Using
+        Assert.Equal(1, recounts)
+    End Sub
+
 End Class

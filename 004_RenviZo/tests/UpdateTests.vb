@@ -1,7 +1,5 @@
 Imports System.IO
 Imports System.IO.Compression
-Imports System.Reflection
-Imports System.Reflection.Emit
 
 ''' <summary>
 ''' The check at start for an update waiting in the updater's folder, and the backup of the data
@@ -33,7 +31,7 @@ Public Class UpdateTests
             ElseIf File.Exists(Path.Combine(updatesFolder, "info.json")) Then
                 File.Delete(Path.Combine(updatesFolder, "info.json"))
             End If
-            Return updateAtStartInOwnDomain()
+            Return CBool(TestData.InOwnDomain(AddressOf updateAtStartHere))
         Finally
             For i = 0 To names.Length - 1
                 Dim p = Path.Combine(updatesFolder, names(i))
@@ -44,33 +42,7 @@ Public Class UpdateTests
         End Try
     End Function
 
-    ''' <summary>
-    ''' update_at_start compares with Market.exe in Funcs.Paths.AppPath, the entry assembly's folder,
-    ''' and the test runner has no entry assembly. So the check runs in a domain of its own whose
-    ''' entry assembly is a do-nothing program emitted beside Market.exe, as Market.exe is when it runs.
-    ''' </summary>
-    Private Shared Function updateAtStartInOwnDomain() As Boolean
-        Dim folder = Path.GetDirectoryName(GetType(UpdateTests).Assembly.Location)
-        Dim name = "entry-" & Guid.NewGuid().ToString("N")
-        Dim builder = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName(name), AssemblyBuilderAccess.Save, folder)
-        Dim entryType = builder.DefineDynamicModule(name, name & ".exe").DefineType("Entry")
-        Dim entry = entryType.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
-        entry.GetILGenerator().Emit(OpCodes.Ret)
-        entryType.CreateType()
-        builder.SetEntryPoint(entry)
-        builder.Save(name & ".exe")
-        Dim domain = AppDomain.CreateDomain(name, Nothing, New AppDomainSetup With {.ApplicationBase = folder})
-        Try
-            domain.ExecuteAssembly(Path.Combine(folder, name & ".exe"))
-            domain.SetData("dataPath", Funcs.Paths.AppDataPath)
-            domain.DoCallBack(AddressOf updateAtStartHere)
-            Return CBool(domain.GetData("result"))
-        Finally
-            AppDomain.Unload(domain)
-            File.Delete(Path.Combine(folder, name & ".exe"))
-        End Try
-    End Function
-
+    ''' <summary>update_at_start compares with Market.exe in Funcs.Paths.AppPath, the entry assembly's folder.</summary>
     Private Shared Sub updateAtStartHere()
         Funcs.Paths.AppDataPath = CStr(AppDomain.CurrentDomain.GetData("dataPath"))
         AppDomain.CurrentDomain.SetData("result", BackupUpdate.update_at_start())

@@ -75,4 +75,45 @@ Public Class UsersTests
         End Using
     End Sub
 
+    ''' <summary>The settings window asks for a PIN at the level of the rule "Настройки программы"
+    ''' (super-administrator): a seller's PIN is refused and the window does not open, the
+    ''' super-administrator's PIN opens it.</summary>
+    <Fact>
+    Public Sub SettingsAskForThePinOfTheirRule()
+        Assert.Equal("False True", TestData.InOwnDomain(AddressOf openSettingsAsSellerThenSuperAdmin))
+    End Sub
+
+    ''' <summary>In a domain of its own: frm_settings reads Funcs.Paths.AppPath when it is made.</summary>
+    Private Shared Sub openSettingsAsSellerThenSuperAdmin()
+        TestData.UseFreshDatabase()
+        CyvaZa.main.workMode = CyvaZa.workModes.shop
+        SQL.SQLInsertUpdate("INSERT INTO Clients (name) VALUES ('Kassir')")
+        SQL.SQLInsertUpdate("INSERT INTO users (client_id, pass, rules, status, alias, is_kicked, is_deleted) VALUES (1, '1234', 100, 0, 'A', 0, 0), (1, '5678', 10, 0, 'B', 0, 0)")
+        SQL.SQLInsertUpdate("INSERT INTO config_usersRules (action, level) VALUES ('main_configs', 100)")
+        ' Opens the settings as the menu does: the PIN box gets pin, the refusal message is closed, and
+        ' the settings count as opened when they are still open after they were shown.
+        Dim opens = Function(pin As String) As Boolean
+                        Dim shown = False, opened = False
+                        Using t As New Windows.Forms.Timer With {.Interval = 200}, s As New frm_settings
+                            AddHandler s.Shown, Sub() shown = True
+                            AddHandler t.Tick, Sub()
+                                                   For Each box In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(x) x.Modal).ToList
+                                                       If box Is s Then
+                                                           If shown Then opened = True : s.Close()
+                                                       ElseIf TypeOf box Is GlobalPass Then
+                                                           CType(box, GlobalPass).txt_pass.Text = pin
+                                                       Else
+                                                           box.DialogResult = Windows.Forms.DialogResult.OK
+                                                       End If
+                                                   Next
+                                               End Sub
+                            t.Start()
+                            s.ShowDialog()
+                        End Using
+                        Return opened
+                    End Function
+
+        AppDomain.CurrentDomain.SetData("result", opens("5678") & " " & opens("1234"))
+    End Sub
+
 End Class
