@@ -108,7 +108,7 @@ Public Class frm_CategoryCard
         cmo_goodsType.Items.Clear()
         cmo_goodsType.Items.AddRange({locate.getStr(locate.strs.одиночныеИлиСоставныеТовары), locate.getStr(locate.strs.весовыеТовары),
                                       locate.getStr(locate.strs.услуги), locate.getStr(locate.strs.составныеЧасти),
-                                      "Алкогольная продукция", "Разливное пиво", "Табачная продукция", "Подарочные сертификаты"})
+                                      "Алкогольная продукция", "Разливное пиво", "Крепкий алкоголь", "Подарочные сертификаты"})
         cmo_marked.Items.Clear()
         cmo_marked.Items.AddRange({"Не маркируется", "Табачная продукция", "Шины", "Изделия из меха", "Лекарства", "Фототовары", "Никотинсодержащие жидкости"})
         cmo_taxType.Items.Clear()

@@ -146,14 +146,13 @@ Public Class frm_egaisActionsJournal
                 Nlogger.Debug("Ответ присвоен документу")
 
                 Dim nodes As XmlNodeList = xml.SelectNodes("/A/url[@replyId='" + replyId + "']")
+                Dim actionStatus As String = String.Empty
                 If nodes.Count = 1 Then
                     For Each n As XmlNode In nodes
                         Dim ticketAdress As String = n.InnerText
                         Nlogger.Debug("Запрашиваю тикет по адресу: " + ticketAdress)
 
                         Debug.WriteLine("ticket adress: " + ticketAdress)
-
-                        Dim actionStatus As String = String.Empty
 
                         If ticketAdress.ToLower() Like "*ticket*" Then
                             actionStatus += vbCrLf + "Получен тикет"
@@ -166,7 +165,7 @@ Public Class frm_egaisActionsJournal
                         End If
                     Next
                 End If
-                MessageBox.Show("", "TELLAVEL.Market", MessageBoxButtons.OK,
+                MessageBox.Show(actionStatus.Trim(), "TELLAVEL.Market", MessageBoxButtons.OK,
                                 MessageBoxIcon.Information)
 
             End If

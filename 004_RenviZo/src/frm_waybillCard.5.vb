@@ -382,7 +382,8 @@ Partial Public Class frm_waybillCard
     End Sub
 
     ''' <summary>
-    ''' Copies the grid counts into realQuantity of the matching EGAIS items, then sends the act.
+    ''' Copies the grid counts into realQuantity of the matching EGAIS items, notes in
+    ''' egaisActWithChanges whether an accepted count differs from the document's, then sends the act.
     ''' </summary>
     Private Function sendActToEGAIS(isAccept As Boolean) As egais.answerFromUtm
         Try
@@ -394,6 +395,7 @@ Partial Public Class frm_waybillCard
                 ' missing uid or empty cell throws, and the function returns result False.
                 egaisWaybill.goods.First(Function(x) x.uid = uid).realQuantity = count
             Next
+            egaisActWithChanges = isAccept AndAlso egaisWaybill.goods.Any(Function(x) x.quantity <> x.realQuantity)
 
             sendActToEGAIS = egais.sendWaybillAct(egaisWaybill, isAccept)
         Catch ex As Exception

@@ -152,6 +152,51 @@ Public Class EgaisTests
     End Sub
 
     <Fact>
+    Public Sub ClickOnAnActionsStatusShowsItsReply()
+        Assert.True(egais.getStock(1))
+        Dim shown As String = Nothing
+        Using journal As New frm_egaisActionsJournal, t As New Windows.Forms.Timer With {.Interval = 200}
+            journal.Show()
+            AddHandler t.Tick, Sub()
+                                   For Each box In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form).Where(Function(f) f.Modal).ToList
+                                       shown = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(box)
+                                       box.DialogResult = Windows.Forms.DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            CallPrivate(journal, "dg_actions_CellMouseClick", journal.dg_actions,
+                        New Windows.Forms.DataGridViewCellMouseEventArgs(journal.cActionStatus.Index, 0, 0, 0, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 0, 0, 0)))
+        End Using
+        Assert.Equal("Получены остатки по складу", shown)
+    End Sub
+
+    <Fact>
+    Public Sub WaybillAcceptedWithAChangedCountIsStoredAsAcceptedWithDifferences()
+        ' A stand-in of its own: the shared one may list the same sample waybill already.
+        Using own As New UtmFixture
+            CyvaZa.main.egais.utmUrl = own.Url
+            Directory.CreateDirectory(Path.Combine(own.DataDir, "incoming"))
+            File.Copy(Path.Combine(own.Project, "samples", "WayBill_v4.xml"), Path.Combine(own.DataDir, "incoming", "wb.xml"))
+            Dim wb = egais.getEgaisWaybills_new().Single(Function(w) w.status = entity.egais.waybillStatuses.new)
+            Dim cat = frm_CategoryCard.createUpdateCategory(-1, "Водка", -1, 6, "шт", 0, 100, False, 0, 1, False, 1, 0, -1, -1, 0, 0, False, "")
+
+            ' As the "new waybill" item opens the card and the card's "from EGAIS" item fills it.
+            Using card As New frm_waybillCard With {._autheredUserId = 1, ._waybillId = -1}, load As New frm_waybillAddFromEgais
+                CallPrivate(load, "Form1_Load", Nothing, EventArgs.Empty)
+                SetPrivate(load, "selectedWaybill", wb)
+                SetPrivate(load, "waybillForm", card)
+                SetPrivate(load, "selectedGroupId", cat)
+                CallPrivate(load, "loadWaybillFromEgais")
+                ' One bottle fewer arrived than the document says.
+                card.dg_goodsList.Rows(0).Cells(card.cGoodCount.Index).Value = wb.goods(0).quantity - 1
+                Dialogs.Answer(Windows.Forms.DialogResult.Yes, Sub() CallPrivate(card, "saveWaybill"))
+            End Using
+
+            Assert.Equal(2L, CLng(Scalar("SELECT is_Accepted FROM egaisTTN WHERE regBid=@regId", New System.Data.SQLite.SQLiteParameter("@regId", wb.form2.regId))))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AlcoholSaleChequeIsAcceptedWithALinkAndSign()
         CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.atol10Kkm
         CyvaZa.company.inn = "7700000002"
@@ -171,6 +216,33 @@ Public Class EgaisTests
             Single(Function(c) c.Element("Bottle")?.Attribute("barcode")?.Value = "22N0000158TOO6PHL9Q00M5K00000007")
         Assert.Equal("7700000002", kept.Attribute("inn").Value)
         Assert.Equal({"350.5", "4600000000017"}, {kept.Element("Bottle").Attribute("price").Value, kept.Element("Bottle").Attribute("ean").Value})
+    End Sub
+
+    <Fact>
+    Public Sub StrongAlcoholCategoryPickedInTheCardIsReportedWhenSold()
+        CyvaZa.main.egais.isOn = True
+        CyvaZa.main.egais.sendSales = True
+        CyvaZa.users.needAtuhOnSale = False
+        CyvaZa.company.inn = "7700000002"
+        IO.Compression.ZipFile.ExtractToDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.zip"), Funcs.Paths.AppDataPath)
+        Using card As New frm_CategoryCard
+            CallPrivate(card, "fillLists", -1)
+            card.txt_name.Text = "Водка"
+            card.cmo_goodsType.SelectedItem = "Крепкий алкоголь"
+            CallPrivate(card, "cmd_ok_Click", card.cmd_ok, EventArgs.Empty)
+        End Using
+        Dim vodka = NewGood("Водка Столичная", tellavel.db.goodsAndCategories.groups.getGroupsList().Single().id, 400, 5)
+        Dim basket As New DataTable
+        For Each c In {"id", "count", "price", "discount", "comment"}
+            basket.Columns.Add(c)
+        Next
+        basket.Rows.Add(vodka, 1, 400D, 0D, "22N0000158TOO6PHL9Q00M5K00000011")
+
+        Using m As New Main
+            Assert.True(m._salingGoods(basket) > 0)
+        End Using
+
+        Assert.Contains(Directory.GetFiles(Path.Combine(utm.DataDir, "cheques")), Function(f) XDocument.Load(f).Root.Element("Bottle")?.Attribute("barcode")?.Value = "22N0000158TOO6PHL9Q00M5K00000011")
     End Sub
 
 End Class

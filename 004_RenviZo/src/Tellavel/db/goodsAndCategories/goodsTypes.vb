@@ -16,8 +16,8 @@ Namespace RenviZo.tellavel.db.goodsAndCategories
         alcohol = 4
         ''' <summary>Разливное пиво (бар-товар)</summary>
         pivoRazliv = 5
-        ''' <summary>Табачная продукция, ввод кода марки обязателен</summary>
-        tobacco = 6
+        ''' <summary>Крепкий алкоголь: при продаже ввод кода акцизной марки, продажа фиксируется в ЕГАИС</summary>
+        strongAlcohol = 6
         ''' <summary>Подарочный сертификат</summary>
         certificates = 7
     End Enum
@@ -69,7 +69,7 @@ Namespace RenviZo
         service = tellavel.db.goodsAndCategories.goodsTypes.service
         alcohol = tellavel.db.goodsAndCategories.goodsTypes.alcohol
         beer = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv
-        tobacco = tellavel.db.goodsAndCategories.goodsTypes.tobacco
+        strongAlcohol = tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol
         certificate = tellavel.db.goodsAndCategories.goodsTypes.certificates
     End Enum
 
