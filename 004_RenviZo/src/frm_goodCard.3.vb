@@ -60,15 +60,15 @@ Partial Public Class frm_goodCard
         Select Case selectedGoodType
             Case GoodTypes.alcohol,
                  GoodTypes.beer,
-                 GoodTypes.strongAlcohol
+                 GoodTypes.tobacco
                 If cmo_alcoholType.SelectedIndex = -1 Then
                     MessageBox.Show("Необходимо выбрать тип алкогольной продукции", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     tab_goodParamets.SelectedTab = page_alcohol
                     Return False
                 Else
-                    ' Strong alcohol needs only the product type. Alcohol and beer also need a non-zero
+                    ' Type 6 (strong alcohol) needs only the product type. Alcohol and beer also need a non-zero
                     ' volume.
-                    If selectedGoodType <> GoodTypes.strongAlcohol Then
+                    If selectedGoodType <> GoodTypes.tobacco Then
                         If num_alcoholSize.Value = Nothing OrElse
                             num_alcoholSize.Value = 0 Then
                             MessageBox.Show("Необходимо указать объем алкогольной продукции", "", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -466,7 +466,7 @@ Partial Public Class frm_goodCard
 
                 Select Case selectedGoodType
                     Case GoodTypes.alcohol,
-                        GoodTypes.beer, GoodTypes.strongAlcohol
+                        GoodTypes.beer, GoodTypes.tobacco
                         loadAlcoholParametrs()
                 End Select
 

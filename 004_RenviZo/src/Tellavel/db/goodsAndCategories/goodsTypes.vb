@@ -69,7 +69,8 @@ Namespace RenviZo
         service = tellavel.db.goodsAndCategories.goodsTypes.service
         alcohol = tellavel.db.goodsAndCategories.goodsTypes.alcohol
         beer = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv
-        strongAlcohol = tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol
+        ''' <summary>Тип 6, крепкий алкоголь (имя карточки товара)</summary>
+        tobacco = tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol
         certificate = tellavel.db.goodsAndCategories.goodsTypes.certificates
     End Enum
 
