@@ -716,7 +716,7 @@ Public Class frm_waybillsJournal
             For Each row As DataRow In goodsList.Rows
                 With frm.dg_goodsList
 
-                    .Rows.Add(CInt(row(0)), Nothing, Nothing)
+                    Funcs.addFilledRow(frm.dg_goodsList, CInt(row(0)), Nothing, Nothing)
                     ' Labels get the received quantity. Price tags get one per item row.
                     .Rows(.RowCount - 1).Cells(frm.cGoodCount.Index).Value = If(isLables, CDec(row(1)), 1)
 
@@ -891,7 +891,7 @@ Public Class frm_waybillsJournal
                     Dim goodCount As Object = row("income")
                     ' Twelve values are passed: the good id first and the received quantity last.
                     ' The count must match the basket grid's columns.
-                    .Rows.Add(goodId, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, goodCount)
+                    Funcs.addFilledRow(Main.dg_basket, goodId, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, goodCount)
                 End With
             Next
 

@@ -5,7 +5,9 @@
 // its TextObjects from top to bottom (those at one height on one line, left to right), with each [Parameter] and
 // [Table.Column] in their Text filled in. A DataBand repeats for every row of its DataSource; a DataBand inside
 // another takes only the rows that a <Relation> of the template's Dictionary ties to the outer row. A TextObject
-// with Format="Number" (Format.DecimalDigits, default 2) or Format="Date" formats its values so. Below the text come
+// with Format="Number" (Format.DecimalDigits, default 2) or Format="Date" formats its values so. A <Total> of the
+// Dictionary sums its Expression over the rows of its Evaluator DataBand and prints as [TotalName]; an expression
+// [[a] - [b]] (bracketed terms joined by + and -) prints their sum. Below the text come
 // all parameter values and the row count of each registered table.
 // The text is written to <FASTREPORT_STUB_OUT>/<time>-<Show|Print>-<template>.txt, or to <temp>/FastReport/ when that
 // variable is not set. Only without the variable (someone at the screen) does Show open a preview window, and Print
@@ -34,6 +36,7 @@ namespace FastReport
         private string fileName = "";
         private readonly Dictionary<string, DataTable> data = new Dictionary<string, DataTable>();
         private readonly Dictionary<string, object> parameters = new Dictionary<string, object>();
+        private readonly Dictionary<string, decimal> totals = new Dictionary<string, decimal>();
 
         public PrintSettings PrintSettings { get; } = new PrintSettings();
 
@@ -110,6 +113,8 @@ namespace FastReport
             if (template == null) throw new InvalidOperationException("Шаблон отчета не загружен (Report.Load).");
             var text = new StringBuilder();
             var currentRows = new Dictionary<string, DataRow>();
+            totals.Clear();
+            foreach (var total in Totals()) totals[(string)total.Attribute("Name")] = 0;
             foreach (var page in template.Root.Elements("ReportPage"))
                 foreach (var band in page.Elements().Where(IsBand))
                     RenderBand(band, currentRows, text);
@@ -135,6 +140,8 @@ namespace FastReport
             foreach (var row in Rows(source, currentRows))
             {
                 currentRows[source] = row;
+                foreach (var total in Totals().Where(t => (string)t.Attribute("Evaluator") == (string)band.Attribute("Name")))
+                    totals[(string)total.Attribute("Name")] += Sum((string)total.Attribute("Expression"), currentRows) ?? 0;
                 RenderObjects(band, currentRows, text);
                 foreach (var child in band.Elements().Where(e => IsBand(e) && e.Name.LocalName != "DataHeaderBand" && e.Name.LocalName != "DataFooterBand"))
                     RenderBand(child, currentRows, text);
@@ -171,17 +178,42 @@ namespace FastReport
                 case "Number": format = "N" + ((string)textObject.Attribute("Format.DecimalDigits") ?? "2"); break;
                 case "Date": format = "d"; break;
             }
-            return Regex.Replace((string)textObject.Attribute("Text") ?? "", @"\[([^\[\]]+)\]", m =>
+            return Regex.Replace((string)textObject.Attribute("Text") ?? "", @"\[((?:[^\[\]]|\[[^\[\]]*\])+)\]", m =>
             {
                 string name = m.Groups[1].Value.Trim();
-                if (parameters.TryGetValue(name, out object value)) return Format(value, format);
-                int dot = name.IndexOf('.');
-                if (dot > 0 && currentRows.TryGetValue(name.Substring(0, dot), out DataRow row) && row.Table.Columns.Contains(name.Substring(dot + 1)))
-                    return Format(row[name.Substring(dot + 1)], format);
+                if (name.Contains("[")) return Sum(name, currentRows) is decimal sum ? Format(sum, format) : m.Value;
+                if (Lookup(name, currentRows, out object value)) return Format(value, format);
                 // A parameter the template declares but the program did not set prints empty; anything else stays as written.
                 bool declared = template.Root.Element("Dictionary")?.Elements("Parameter").Any(p => (string)p.Attribute("Name") == name) == true;
                 return declared ? "" : m.Value;
             });
+        }
+
+        private IEnumerable<XElement> Totals() => template.Root.Element("Dictionary")?.Elements("Total") ?? Enumerable.Empty<XElement>();
+
+        // A parameter, a total or a column of the current row of its table.
+        private bool Lookup(string name, Dictionary<string, DataRow> currentRows, out object value)
+        {
+            if (parameters.TryGetValue(name, out value)) return true;
+            if (totals.TryGetValue(name, out decimal total)) { value = total; return true; }
+            int dot = name.IndexOf('.');
+            if (dot <= 0 || !currentRows.TryGetValue(name.Substring(0, dot), out DataRow row) || !row.Table.Columns.Contains(name.Substring(dot + 1))) return false;
+            value = row[name.Substring(dot + 1)];
+            return true;
+        }
+
+        // "[a] - [b] + [c]": the bracketed terms added up with their signs; null when the expression is anything else.
+        private decimal? Sum(string expression, Dictionary<string, DataRow> currentRows)
+        {
+            var terms = Regex.Matches(expression, @"\s*([+-]?)\s*\[([^\[\]]+)\]\s*").Cast<Match>().ToList();
+            if (terms.Sum(t => t.Length) != expression.Length) return null;
+            decimal sum = 0;
+            foreach (var term in terms)
+            {
+                if (!Lookup(term.Groups[2].Value.Trim(), currentRows, out object value)) return null;
+                sum += (term.Groups[1].Value == "-" ? -1 : 1) * Convert.ToDecimal(value is DBNull ? null : value, CultureInfo.CurrentCulture);
+            }
+            return sum;
         }
 
         private static string Format(object value, string format)
