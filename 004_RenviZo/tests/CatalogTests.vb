@@ -68,6 +68,31 @@ Public Class CatalogTests
     End Sub
 
     <Fact>
+    Public Sub LabelsFromTheWaybillsJournalListItsGoodsWithTheReceivedCounts()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+        Dim tea = NewGood("Чай", cat, 100, 0), milk = NewGood("Молоко", cat, 300, 0)
+        Dim goods As New DataTable
+        For Each c In {"id", "count", "inPrice", "modId"}
+            goods.Columns.Add(c)
+        Next
+        goods.Rows.Add(tea, 5, 60, -1)
+        goods.Rows.Add(milk, 3, 200, -1)
+        Dim id = frm_waybillCard.createNewWaybill("Н-15", -1, Now, False, "поставка", goods)
+
+        Using journal As New frm_waybillsJournal
+            journal.dg_waybillsList.Rows(Funcs.addFilledRow(journal.dg_waybillsList, id)).Selected = True
+            ' No box may come up: an error shown while adding a row fails the test.
+            Assert.Equal(0, Dialogs.Answer(DialogResult.No, Sub() CallPrivate(journal, "miPrintLabels_Click", Nothing, EventArgs.Empty)))
+        End Using
+
+        Using labels = Application.OpenForms.OfType(Of frm_goodsListForActions).Single()
+            Dim lines = labels.dg_goodsList.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Tuple.Create(CStr(r.Cells(labels.cGoodName.Index).Value), CDec(r.Cells(labels.cGoodCount.Index).Value))).ToList
+            Assert.Equal({Tuple.Create("Чай", 5D), Tuple.Create("Молоко", 3D)}, lines)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WaybillLinesAreLoadedFromATwoRowWorkbook()
         Dim dataPath = TestData.UseFreshDatabase()
         Dim cat = NewCategory("Напитки")

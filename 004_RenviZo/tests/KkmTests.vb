@@ -131,4 +131,26 @@ Public Class KkmTests
         Assert.Equal(180D, kkmPrinters.getSummInKKM())
     End Sub
 
+    <Fact>
+    Public Sub SaleToACustomerWithAnEmailSendsTheReceiptToThatAddress()
+        Dim tea = AddGood("Чай", 100)
+        Dim buyer As New tellavel.db.clientsAndGroups.client With {.name = "Петров", .email = "petrov@shop.example", .groupId = 1}
+        Assert.True(buyer.save())
+        Dim offered As String = Nothing
+        ' The send form opens modal during the sale; it is confirmed with the address it offers.
+        Using t As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each form In Windows.Forms.Application.OpenForms.OfType(Of frm_sendChequeToClient).ToList
+                                       offered = form.txt_addressToSend.Text
+                                       form.cmd_send.PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            Assert.True(New printDocs With {.clientId = buyer.id}.printShopCheck(Goods({tea, 1, 100, 0, ""}), 7, {0D, 100D, 0D, 0D, 0D, 0D}, 0))
+        End Using
+
+        Assert.Equal("petrov@shop.example", offered)
+        Assert.Contains("Адрес покупателя (1008): petrov@shop.example", Journal.Substring(Journal.IndexOf("КАССОВЫЙ ЧЕК. ПРИХОД")))
+    End Sub
+
 End Class

@@ -36,4 +36,27 @@ Public Class ReportTemplateTests
         Assert.Contains("goods: строк 2", text)
     End Sub
 
+    <Fact>
+    Public Sub InvoiceTotalIsItsGoodsLinesLessTheBasketDiscount()
+        Dim dataPath = TestData.UseFreshDatabase()
+        Dim outDir = Path.Combine(Path.GetTempPath(), "fr-tests-" & Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("FASTREPORT_STUB_OUT", outDir)
+        Dim folder = Path.Combine(dataPath, "TemplatesFR", "SaleDocs")
+        Directory.CreateDirectory(folder)
+        Using zip = ZipFile.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data.zip"))
+            zip.GetEntry("TemplatesFR/SaleDocs/Счет на оплату.frx").ExtractToFile(Path.Combine(folder, "Счет на оплату.frx"), True)
+        End Using
+        Dim tea = KkmTests.AddGood("Чай", 100), kettle = KkmTests.AddGood("Чайник", 300)
+
+        ' As the basket's "Печатать доп. документ" prints it: no payments, 20 off the basket; the template is chosen in the list.
+        Using t As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub() Windows.Forms.Application.OpenForms.OfType(Of frm_selectFRtemplate).ToList.ForEach(Sub(form) form.cmd_saveSettings.PerformClick())
+            t.Start()
+            Assert.True(New printDocs().printShopCheck(KkmTests.Goods({tea, 1, 100, 0, ""}, {kettle, 1, 300, 0, ""}), -1, New Decimal(5) {}, 0, 20, 0, -1, True))
+        End Using
+
+        Dim text = File.ReadAllText(Directory.GetFiles(outDir, "*-Счет на оплату.txt").Single())
+        Assert.Contains("Итого к оплате: " & 380D.ToString("N2"), text)
+    End Sub
+
 End Class

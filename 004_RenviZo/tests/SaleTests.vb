@@ -87,4 +87,30 @@ Public Class SaleTests
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM sales_payments WHERE is_deleted=0 and sale_id=@s", New SQLiteParameter("@s", saleId))))
     End Sub
 
+    <Fact>
+    Public Sub WaybillGoodsGoIntoTheBasketWithTheReceivedCounts()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+        Dim tea = NewGood("Чай", cat, 100, 0), milk = NewGood("Молоко", cat, 300, 0)
+        Dim goods As New DataTable
+        For Each c In {"id", "count", "inPrice", "modId"}
+            goods.Columns.Add(c)
+        Next
+        goods.Rows.Add(tea, 5, 60, -1)
+        goods.Rows.Add(milk, 3, 200, -1)
+        Dim id = frm_waybillCard.createNewWaybill("Н-15", -1, Now, False, "поставка", goods)
+        ' The main window's default instance (My.Forms.Main), whose basket the handler fills.
+        Dim main As Main = GetType(Main).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing).Main
+        main.dg_basket.Rows.Clear()
+
+        Using journal As New frm_waybillsJournal
+            ' The waybill selected in the loaded list; the question is answered Yes.
+            journal.dg_waybillsList.Rows(Funcs.addFilledRow(journal.dg_waybillsList, id)).Selected = True
+            Assert.Equal(1, Dialogs.Answer(DialogResult.Yes, Sub() CallPrivate(journal, "miWaybillToSale_Click", Nothing, EventArgs.Empty)))
+        End Using
+
+        Dim lines = main.dg_basket.Rows.Cast(Of DataGridViewRow).Select(Function(r) Tuple.Create(CInt(r.Cells(main.cGoodId.Index).Value), CDec(r.Cells(main.cGoodCount.Index).Value))).ToList
+        Assert.Equal({Tuple.Create(tea, 5D), Tuple.Create(milk, 3D)}, lines)
+    End Sub
+
 End Class
