@@ -17,6 +17,19 @@ Public Class StartTests
         Next
     End Sub
 
+    ''' <summary>Under Mono the busy window is not put up on a second thread: there two threads of windows draw at once and break X11 and GDI+.</summary>
+    <Fact>
+    Public Sub BusyWindowStaysOffTheSecondThreadUnderMono()
+        TestData.UseFreshDatabase()
+        Dim t As New Thread(AddressOf wait.ShowSplashScreen) With {.IsBackground = True}
+        t.Start()
+        Thread.Sleep(1500)
+        Dim shown = Application.OpenForms.OfType(Of wait)().Any()
+        wait.CloseSplashScreen()
+        Assert.True(t.Join(10000))
+        Assert.NotEqual(Environment.OSVersion.Platform = PlatformID.Unix, shown)
+    End Sub
+
     ''' <summary>A dialog closes itself while the busy window is up (frm_FirstSetup's last step).</summary>
     <Fact>
     Public Sub DialogClosesWhileTheBusyWindowIsUp()

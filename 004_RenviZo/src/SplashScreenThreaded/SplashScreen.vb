@@ -17,6 +17,8 @@ Namespace RenviZo.SplashScreenThreaded
         ' для запуска заставки.
         Public Shared Sub ShowSplashScreen()
 
+            ' Под Mono окна второго потока небезопасны (X11 и GDI+ рисуют из двух потоков сразу): заставка не показывается
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Return
             ' Проверка, не запущена ли заставка
             Dim w As wait = Nothing
             SyncLock lk
