@@ -617,7 +617,11 @@ Partial Public Class Main
             If Not withoutLogs Then
                 endOfExit()
             End If
-            If reboot Then
+            If reboot And Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' Under Mono the batch file can't run: Market.exe is started again through the same runtime.
+                Process.Start(Process.GetCurrentProcess().MainModule.FileName, """" & IO.Path.Combine(Paths.AppPath, "Market.exe") & """")
+                Nlogger.Debug("===========КОМАНДА ПЕРЕЗАГРУЗКИ===========")
+            ElseIf reboot Then
                 File.WriteAllText(bat_updating, "ping -n 5 127.0.0.1 > nul" & vbCrLf & "start ""TELLAVEL.Market"" """ & Paths.AppPath & "\Market.exe""", System.Text.Encoding.GetEncoding(866))
                 Shell(bat_updating, AppWinStyle.Hide)
                 Nlogger.Debug("===========КОМАНДА ПЕРЕЗАГРУЗКИ===========")
