@@ -102,9 +102,8 @@ Public Class frm_LicenceInfo
 
     'горячая клавиша в этом окне, перегенерирует tellavel.id на случайный, при нажатии ctrl+shift+F5
     Private Sub frm_LicenceInfo_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' KeyValue 116 is F5. KeyPreview is set on the form, so this runs even when the text box
-        ' has focus.
-        If (e.Control) And (e.Shift) And (e.KeyValue = 116) Then
+        ' KeyPreview is set on the form, so this runs even when the text box has focus.
+        If (e.Control) And (e.Shift) And (e.KeyCode = Keys.F5) Then
             Dim msg = "Перегенерировать TELLAVEL.ID?"
             Dim answ = MessageBox.Show(msg, "TELLAVEL.Market - информация о лицензии", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If answ = DialogResult.Yes Then

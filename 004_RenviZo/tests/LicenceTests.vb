@@ -56,6 +56,16 @@ Public Class LicenceTests
         Assert.Equal(String.Empty, KEY.key_User())
     End Sub
 
+    ''' <summary>Ctrl+Shift+F5 in the licence information asks whether to regenerate the TELLAVEL.ID.</summary>
+    <Fact>
+    Public Sub CtrlShiftF5AsksToRegenerateTheId()
+        newDataFolder()
+        Using form As New frm_LicenceInfo
+            Dim keys = Windows.Forms.Keys.Control Or Windows.Forms.Keys.Shift Or Windows.Forms.Keys.F5
+            Assert.Equal(1, Dialogs.Answer(Windows.Forms.DialogResult.No, Sub() CallPrivate(form, "OnKeyDown", New Windows.Forms.KeyEventArgs(keys))))
+        End Using
+    End Sub
+
     Private Shared ReadOnly staff As New List(Of entity.user) From {
         New entity.user With {.id = 1, .password = "1111", .accessLevel = 10},
         New entity.user With {.id = 2, .password = "2222", .accessLevel = 100},
