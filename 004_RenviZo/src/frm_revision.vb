@@ -575,8 +575,9 @@ Public Class frm_revision
 
             If revision_choice.dg_goodsList.Rows.Count = 0 Then 'если таких товаров не нашлось 
                 ' WaitToComplete blocks until the sound ends, so it plays before the message
-                ' appears.
-                My.Computer.Audio.Play(My.Resources.break_ignored, AudioPlayMode.WaitToComplete)
+                ' appears. Under Mono with no sound device (no /dev/snd) the player never ends, so
+                ' there it is skipped.
+                If Environment.OSVersion.Platform <> PlatformID.Unix OrElse IO.Directory.Exists("/dev/snd") Then My.Computer.Audio.Play(My.Resources.break_ignored, AudioPlayMode.WaitToComplete)
                 MessageBox.Show($"Товар со штрих-кодом {findedBarcode} не найден в списке.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Else 'если таки найдены подходящие товары то открываем формочку выбора товара

@@ -67,6 +67,23 @@ Public Class CatalogTests
         Assert.Equal(Tuple.Create(tea, 5D, 60D), Tuple.Create(line.goodId, line.quantity, line.incomePrice))
     End Sub
 
+    ''' <summary>A valid barcode that is not in the stock-taking list gives the program's message and the scan ends (no sound device here).</summary>
+    <Fact>
+    Public Sub UnknownBarcodeInStockTakingGivesTheMessage()
+        TestData.UseFreshDatabase()
+        Dim answered = 0
+        Dim t As New Threading.Thread(Sub()
+                                          Using form As New frm_revision
+                                              form.txt_barcode.Text = "4600000000008"
+                                              answered = Dialogs.Answer(DialogResult.OK, Sub() CallPrivate(form, "checkBarcode"))
+                                          End Using
+                                      End Sub) With {.IsBackground = True}
+        t.SetApartmentState(Threading.ApartmentState.STA)
+        t.Start()
+        Assert.True(t.Join(20000), "the scan does not end")
+        Assert.Equal(1, answered)
+    End Sub
+
     <Fact>
     Public Sub WaybillLinesAreLoadedFromATwoRowWorkbook()
         Dim dataPath = TestData.UseFreshDatabase()
