@@ -89,13 +89,7 @@ Public Class CatalogTests
         TestData.UseFreshDatabase()
         Dim cat = NewCategory("Напитки")
         Dim tea = NewGood("Чай", cat, 100, 0), milk = NewGood("Молоко", cat, 300, 0)
-        Dim goods As New DataTable
-        For Each c In {"id", "count", "inPrice", "modId"}
-            goods.Columns.Add(c)
-        Next
-        goods.Rows.Add(tea, 5, 60, -1)
-        goods.Rows.Add(milk, 3, 200, -1)
-        Dim id = frm_waybillCard.createNewWaybill("Н-15", -1, Now, False, "поставка", goods)
+        Dim id = NewWaybill({tea, 5, 60}, {milk, 3, 200})
 
         Using journal As New frm_waybillsJournal
             journal.dg_waybillsList.Rows(Funcs.addFilledRow(journal.dg_waybillsList, id)).Selected = True

@@ -43,6 +43,20 @@ Public Module Shop
         Return New Main.sale With {.data = data}.save()
     End Function
 
+    ''' <summary>
+    ''' A received waybill made with the waybill card's own method: lines are {good, count, in-price}.
+    ''' </summary>
+    Public Function NewWaybill(ParamArray lines() As IList) As Integer
+        Dim goods As New DataTable
+        For Each c In {"id", "count", "inPrice", "modId"}
+            goods.Columns.Add(c)
+        Next
+        For Each l In lines
+            goods.Rows.Add(l(0), l(1), l(2), -1)
+        Next
+        Return frm_waybillCard.createNewWaybill("Н-15", -1, Now, False, "поставка", goods)
+    End Function
+
     Public Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
     End Function
