@@ -88,7 +88,7 @@ Public Class locate
                         ' Only these container types are descended into. Children of any other
                         ' control are neither exported nor translated. SplitContainer's Controls
                         ' are its two panels, which are then walked as Panel.
-                        If TypeOf (objects(snc, 0)) Is GroupBox Or TypeOf (objects(snc, 0)) Is Panel Or TypeOf (objects(snc, 0)) Is TabPage Or TypeOf (objects(snc, 0)) Is SplitContainer Or TypeOf (objects(snc, 0)) Is TableLayoutPanel Then
+                        If TypeOf (objects(snc, 0)) Is GroupBox Or TypeOf (objects(snc, 0)) Is System.Windows.Forms.Panel Or TypeOf (objects(snc, 0)) Is TabPage Or TypeOf (objects(snc, 0)) Is SplitContainer Or TypeOf (objects(snc, 0)) Is TableLayoutPanel Then
                             If CType(objects(snc, 0), Control).Controls.Count > 0 Then
                                 Dim iAdd As Integer = 0
                                 For Each ctrl As Control In CType(objects(snc, 0), Control).Controls
@@ -523,7 +523,7 @@ Public Class locate
                         ' This container list matches the one in creatLanguageFile. Both lists
                         ' must change together, or the generated file and the translation walk
                         ' will cover different controls.
-                        If TypeOf (objects(snc, 0)) Is GroupBox Or TypeOf (objects(snc, 0)) Is Panel Or TypeOf (objects(snc, 0)) Is TabPage Or TypeOf (objects(snc, 0)) Is SplitContainer Or TypeOf (objects(snc, 0)) Is TableLayoutPanel Then
+                        If TypeOf (objects(snc, 0)) Is GroupBox Or TypeOf (objects(snc, 0)) Is System.Windows.Forms.Panel Or TypeOf (objects(snc, 0)) Is TabPage Or TypeOf (objects(snc, 0)) Is SplitContainer Or TypeOf (objects(snc, 0)) Is TableLayoutPanel Then
                             iAdd = 0
                             ' Nested controls take their text at the moment they are queued, so
                             ' each one is translated exactly once. An excluded child is still

@@ -22,7 +22,8 @@ Public Class SettingsTests
     End Sub
 
     ''' <summary>"Создать файл языка" for a language with no file yet (русский, whose file the start
-    ''' deletes) writes the base file and a diff that holds every entry.</summary>
+    ''' deletes) writes the base file and a diff that holds every entry, controls inside a Panel
+    ''' included.</summary>
     <Fact>
     Public Sub LanguageFileIsMadeForALanguageWithNoFile()
         Dim dataPath = TestData.UseFreshDatabase()
@@ -31,6 +32,7 @@ Public Class SettingsTests
         Dim diff As New Xml.XmlDocument
         diff.Load(IO.Path.Combine(dataPath, "diff_lang.xml"))
         Assert.NotNull(diff.SelectSingleNode("translate/interfaceStrs/" & locate.strs.продавец.ToString))
+        Assert.NotNull(diff.SelectSingleNode("translate/Main/lbl_creditSum"))
     End Sub
 
 End Class
