@@ -246,6 +246,8 @@ Public Class printDocs
             End With
 
             Dim printOk As Boolean = False
+            ' A cheque printed here for a LAN client (fromClient) offers no electronic receipt.
+            Dim receiptOffered As Boolean = fromClient
             Do
                 ' A new device object is created and connected on every attempt, so a retry also
                 ' reconnects.
@@ -254,6 +256,9 @@ Public Class printDocs
 
                     'Печатаем чек
                     If connectResult.result = tellavel.devices.kkm.actionResult.results.done Then
+                        ' On an online register the customer of a sale is offered an electronic receipt (tag 1008), once per receipt.
+                        If Not receiptOffered AndAlso kkm.isOnlineKkm AndAlso chequeToPrint.chequeType = tellavel.devices.kkm.chequeTypes.saleCheque Then chequeToPrint.sendAddress = New frm_sendChequeToClient()._show(clientId)
+                        receiptOffered = True
                         printOk = kkm.printCheque(chequeToPrint)
                     Else
                         ' A failed connection returns at once, without offering a retry.

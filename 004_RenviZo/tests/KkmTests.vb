@@ -153,4 +153,27 @@ Public Class KkmTests
         Assert.Contains("Адрес покупателя (1008): petrov@shop.example", Journal.Substring(Journal.IndexOf("КАССОВЫЙ ЧЕК. ПРИХОД")))
     End Sub
 
+    ''' <summary>The server prints a LAN client's sale (fromClient) with no receipt window: nobody at
+    ''' the server would answer it.</summary>
+    <Fact>
+    Public Sub ChequePrintedForALanClientOffersNoElectronicReceipt()
+        Dim tea = AddGood("Чай", 100)
+        Dim buyer As New tellavel.db.clientsAndGroups.client With {.name = "Петров", .email = "petrov@shop.example", .groupId = 1}
+        Assert.True(buyer.save())
+        Dim opened As Boolean = False
+        Using t As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each form In Windows.Forms.Application.OpenForms.OfType(Of frm_sendChequeToClient).ToList
+                                       opened = True
+                                       form.Close()
+                                   Next
+                               End Sub
+            t.Start()
+            Assert.True(New printDocs With {.clientId = buyer.id, .fromClient = True}.printShopCheck(Goods({tea, 1, 100, 0, ""}), 8, {0D, 100D, 0D, 0D, 0D, 0D}, 0))
+        End Using
+
+        Assert.False(opened)
+        Assert.DoesNotContain("(1008)", Journal)
+    End Sub
+
 End Class

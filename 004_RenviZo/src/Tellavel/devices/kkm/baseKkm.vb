@@ -94,9 +94,6 @@ Namespace RenviZo.tellavel.devices.kkm
                     If systems.Count = 1 Then data.taxSystem = systems(0)
                 End If
 
-                ' On an online register the customer of a sale is offered an electronic receipt (tag 1008).
-                If drv.isOnlineKkm AndAlso data.chequeType = chequeTypes.saleCheque Then data.sendAddress = New frm_sendChequeToClient()._show(data.clientId)
-
                 If Not isDone(drv.openCheque(data)) Then Return False
 
                 Dim chequeSumm As Decimal = 0
