@@ -131,23 +131,31 @@ Public Class KkmTests
         Assert.Equal(180D, kkmPrinters.getSummInKKM())
     End Sub
 
-    <Fact>
-    Public Sub SaleToACustomerWithAnEmailSendsTheReceiptToThatAddress()
+    ''' <summary>Sells one tea for 100 to a customer with an e-mail; each electronic-receipt window that
+    ''' opens modal during the sale is handed to answer.</summary>
+    Private Sub SellToACustomerWithAnEmail(fromClient As Boolean, answer As Action(Of frm_sendChequeToClient))
         Dim tea = AddGood("Чай", 100)
         Dim buyer As New tellavel.db.clientsAndGroups.client With {.name = "Петров", .email = "petrov@shop.example", .groupId = 1}
         Assert.True(buyer.save())
-        Dim offered As String = Nothing
-        ' The send form opens modal during the sale; it is confirmed with the address it offers.
         Using t As New Windows.Forms.Timer With {.Interval = 200}
             AddHandler t.Tick, Sub()
                                    For Each form In Windows.Forms.Application.OpenForms.OfType(Of frm_sendChequeToClient).ToList
-                                       offered = form.txt_addressToSend.Text
-                                       form.cmd_send.PerformClick()
+                                       answer(form)
                                    Next
                                End Sub
             t.Start()
-            Assert.True(New printDocs With {.clientId = buyer.id}.printShopCheck(Goods({tea, 1, 100, 0, ""}), 7, {0D, 100D, 0D, 0D, 0D, 0D}, 0))
+            Assert.True(New printDocs With {.clientId = buyer.id, .fromClient = fromClient}.printShopCheck(Goods({tea, 1, 100, 0, ""}), 7, {0D, 100D, 0D, 0D, 0D, 0D}, 0))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaleToACustomerWithAnEmailSendsTheReceiptToThatAddress()
+        Dim offered As String = Nothing
+        ' The send form is confirmed with the address it offers.
+        SellToACustomerWithAnEmail(False, Sub(form)
+                                              offered = form.txt_addressToSend.Text
+                                              form.cmd_send.PerformClick()
+                                          End Sub)
 
         Assert.Equal("petrov@shop.example", offered)
         Assert.Contains("Адрес покупателя (1008): petrov@shop.example", Journal.Substring(Journal.IndexOf("КАССОВЫЙ ЧЕК. ПРИХОД")))
@@ -157,20 +165,11 @@ Public Class KkmTests
     ''' the server would answer it.</summary>
     <Fact>
     Public Sub ChequePrintedForALanClientOffersNoElectronicReceipt()
-        Dim tea = AddGood("Чай", 100)
-        Dim buyer As New tellavel.db.clientsAndGroups.client With {.name = "Петров", .email = "petrov@shop.example", .groupId = 1}
-        Assert.True(buyer.save())
         Dim opened As Boolean = False
-        Using t As New Windows.Forms.Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each form In Windows.Forms.Application.OpenForms.OfType(Of frm_sendChequeToClient).ToList
-                                       opened = True
-                                       form.Close()
-                                   Next
-                               End Sub
-            t.Start()
-            Assert.True(New printDocs With {.clientId = buyer.id, .fromClient = True}.printShopCheck(Goods({tea, 1, 100, 0, ""}), 8, {0D, 100D, 0D, 0D, 0D, 0D}, 0))
-        End Using
+        SellToACustomerWithAnEmail(True, Sub(form)
+                                             opened = True
+                                             form.Close()
+                                         End Sub)
 
         Assert.False(opened)
         Assert.DoesNotContain("(1008)", Journal)
