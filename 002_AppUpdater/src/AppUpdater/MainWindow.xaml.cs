@@ -142,6 +142,7 @@ namespace AppUpdater
                     var files = tempFolderInfo.GetFiles("*.*", SearchOption.AllDirectories)
                         .Where(f => f.DirectoryName?.EndsWith(@"\Updater") == false &&
                                     !f.DirectoryName.EndsWith(@"\Restarter")).ToList();
+                    var filesFree = false;
                     for (var i = 0; i < 3; i++)
                     {
                         if (!CheckAppPathToWritable(files, tempFolder))
@@ -152,7 +153,19 @@ namespace AppUpdater
                         }
 
                         LogHelper.WriteLog("All files is free");
+                        filesFree = true;
                         break;
+                    }
+
+                    if (!filesFree)
+                    {
+                        SetText("Some files in destination folder are locked. Update aborted");
+                        LogHelper.WriteLog("Some files in destination folder not free. Exiting...");
+                        archive.Dispose();
+                        tempFolderInfo.Delete(true);
+                        Thread.Sleep(2000);
+                        Environment.Exit(0);
+                        return;
                     }
 
 
