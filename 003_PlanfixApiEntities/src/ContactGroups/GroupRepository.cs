@@ -45,7 +45,7 @@ namespace Planfix.Api.Entities.ContactGroups
 				return (answer, new List<Group>());
 			}
 			// contactGroups or its list can be null if the elements are missing.
-			var entities = ((ContactGroupArrayResponse)tuple.Item1).contactGroups.EntitiesList;
+			var entities = ((ContactGroupArrayResponse)tuple.Item1).contactGroups?.EntitiesList ?? new List<Group>();
 			return (answer, entities);
 		}
 
