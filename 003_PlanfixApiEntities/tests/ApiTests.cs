@@ -203,5 +203,9 @@ public class ApiTests : IClassFixture<StubFixture>
         var (groupsAnswer, groups) = new GroupRepository().GetList();
         Assert.Equal((Error, Answer.ErrorCodes.WrongApiKey), (groupsAnswer.Result, groupsAnswer.ErrorCode));
         Assert.Empty(groups);
+        Assert.Null(new ContactRepository().GetList());
+        var (contacts, contactsAnswer) = new ContactRepository().GetByEmail("anna@example.com");
+        Assert.Equal((Error, Answer.ErrorCodes.WrongApiKey), (contactsAnswer.Result, contactsAnswer.ErrorCode));
+        Assert.Empty(contacts);
     }
 }

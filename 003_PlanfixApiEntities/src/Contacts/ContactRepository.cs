@@ -165,8 +165,8 @@ namespace Planfix.Api.Entities.Contacts
 				return null;
 			}
 
-			// If contacts is missing this throws NullReferenceException.
-			return ((ContactsArrayResponse)tuple.Item1).contacts.EntitiesList;
+			// If contacts is missing this returns null.
+			return ((ContactsArrayResponse)tuple.Item1).contacts?.EntitiesList;
 		}
 
 
@@ -197,8 +197,8 @@ namespace Planfix.Api.Entities.Contacts
 				return (new List<Contact>(), new Answer(tuple.Item1));
 			}
 
-			// The answer's status is not checked before contacts is read.
-			var entities = ((ContactsArrayResponse)tuple.Item1).contacts.EntitiesList;
+			// An error answer has no contacts element and gives an empty list.
+			var entities = ((ContactsArrayResponse)tuple.Item1).contacts?.EntitiesList ?? new List<Contact>();
 			var result = new Answer(tuple.Item1);
 
 			return (entities, result);
