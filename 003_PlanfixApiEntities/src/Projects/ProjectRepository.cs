@@ -47,7 +47,7 @@ namespace Planfix.Api.Entities.Projects
 
 			// Projects can be null if the answer has no projects element, and the list can be null
 			// when that element is empty.
-			List<Project> entities = response.Projects.Project;
+			List<Project> entities = response.Projects?.Project ?? new List<Project>();
 			return (answer, entities);
 		}
 	}
