@@ -116,8 +116,8 @@ namespace Planfix.Api.Entities.Task
             if (answer.Result != Answer.ResultTypes.Ok)
                 return (answer, new List<Task>());
 
-            // Throws if the reply has no tasks element or the element is empty of task entries.
-            List<Task> answerTasks = ((ResponseGetList)response).Tasks.Task.ToList();
+            // Missing tasks element or task entries give an empty list.
+            List<Task> answerTasks = ((ResponseGetList)response).Tasks?.Task?.ToList() ?? new List<Task>();
             return (answer, answerTasks);
         }
 
