@@ -38,7 +38,7 @@ namespace Planfix.Api.Entities.Process
 			// The cast depends on responseType in RequestProcessGetList. TaskStatusSets or its
 			// list may be null if the elements are missing.
 			var response = (Process.TaskStatusSetsResponse)tuple.Item1;
-			List<TaskStatusSet> taskStatusSets = response.TaskStatusSets.TaskStatusSet;
+			List<TaskStatusSet> taskStatusSets = response.TaskStatusSets?.TaskStatusSet ?? new List<TaskStatusSet>();
 			return (answer, taskStatusSets);
 		}
 
