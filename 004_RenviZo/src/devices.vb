@@ -2,7 +2,7 @@ Namespace RenviZo
 Partial Public Class Main
 
     ''' <summary>
-    ''' Driver holders (Main.12.vb) and the magnetic card reader types.
+    ''' Driver holders (Main.Sale.vb) and the magnetic card reader types.
     ''' </summary>
     Partial Public Structure devices
         Public Structure modMagnitCardReader

@@ -1,6 +1,6 @@
 // Stand-in for the Shtrih-M fiscal register driver (COM class "AddIn.DrvFR"), held by Market.exe in
 // Main.ShtrihMkkm: a register emulator with the members the program calls (the ShtrihM driver class,
-// printDocs, kkmPrinters, Main.8). Properties carry the arguments, methods return ResultCode
+// printDocs, kkmPrinters, Main.EgaisAndMenu). Properties carry the arguments, methods return ResultCode
 // (0 = success). Shift, open receipt, cash in the drawer and counters are kept in
 // kkm-shtrihm.state.xml; every document goes to kkm-shtrihm.journal.txt (folder: see Journal.cs).
 using System;

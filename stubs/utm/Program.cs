@@ -1,5 +1,5 @@
 // Stand-in for the EGAIS transport module (UTM): the local HTTP server through which Market.exe
-// exchanges XML documents with the state alcohol register (egais.vb, Main.8.vb,
+// exchanges XML documents with the state alcohol register (egais.vb, Main.EgaisAndMenu.vb,
 // frm_selectEGAISwaybill.vb, frm_egaisActionsJournal.vb, frm_goodsListForActions.vb). The real
 // module signs with a hardware crypto key and forwards to the register; neither can be had here,
 // so this server keeps what it is sent and makes the register's replies from it:

@@ -3,7 +3,7 @@ Namespace RenviZo.tellavel.devices.kkm
     ''' <summary>
     ''' Implements IKkm over the Shtrih-M driver object Main.ShtrihMkkm (late bound, AddIn.DrvFR).
     ''' connect creates the object once; it stays in Main.ShtrihMkkm after disconnect, because
-    ''' printDocs, kkmPrinters and Main.8 call it directly. Every command reports through
+    ''' printDocs, kkmPrinters and Main.EgaisAndMenu call it directly. Every command reports through
     ''' ResultCode (0 = success).
     ''' </summary>
     Public Class ShtrihM

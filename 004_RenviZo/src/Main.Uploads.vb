@@ -235,7 +235,7 @@ Partial Public Class Main
             ' once per such tick.
             If currentTime.Second = Nothing Then
 
-                ' LastLicenseCheckTime starts at Now (Main.2.vb) and check_key sets it on each
+                ' LastLicenseCheckTime starts at Now (Main.Activation.vb) and check_key sets it on each
                 ' check, so the licence is checked again every 12 hours.
                 If currentTime.AddHours(-12) > LastLicenseCheckTime Then
                     check_key()
