@@ -52,23 +52,23 @@ namespace Planfix.Api.Entities.Contacts
 				}
 				var response = (RequestContactAdd.ContactAddResponse)tuple.Item1;
 
-				var resultTuple = (new Answer(response));
-				if (resultTuple.Result != Answer.ResultTypes.Ok)
+				var answer = new Answer(response);
+				if (answer.Result != Answer.ResultTypes.Ok)
 				{
-					if (resultTuple.ErrorCode == Answer.ErrorCodes.NonUniqueEmail)
+					if (answer.ErrorCode == Answer.ErrorCodes.NonUniqueEmail)
 					{
 						entity.email = string.Empty;
 						continue;
 					}
 
-					return resultTuple;
+					return answer;
 				}
 				// Only on success are the ids the server gave copied back into the ref entity.
 				entity.id = response.contact.id;
 				entity.userid = response.contact.userid;
 				entity.general = response.contact.general;
 
-				return resultTuple;
+				return answer;
 			}
 
 			// Reached only when all 3 tries got NonUniqueEmail, which cannot really happen once

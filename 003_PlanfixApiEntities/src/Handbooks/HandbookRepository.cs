@@ -69,8 +69,8 @@ namespace Planfix.Api.Entities.Handbooks
 			}
 
 			// This can still be null when the answer is not Ok, because the result is not checked.
-			Handbook entities = ((HandbookStructureResponse)tuple.Item1).Handbook;
-			return (new Answer(tuple.Item1), entities);
+			Handbook structure = ((HandbookStructureResponse)tuple.Item1).Handbook;
+			return (new Answer(tuple.Item1), structure);
 		}
 
 

@@ -17,11 +17,11 @@ namespace Planfix.Api.Entities.Process
 		/// </summary>
 		public (Answer, List<TaskStatusSet>) GetList()
 		{
-			var requestTasksList = new RequestProcessGetList();
+			var requestTaskStatusSets = new RequestProcessGetList();
 						
 			var repository = new RequestRepository();
 						
-			var tuple = repository.DoRequest(requestTasksList);
+			var tuple = repository.DoRequest(requestTaskStatusSets);
 						
 			if (!tuple.Item2)
 			{

@@ -44,21 +44,21 @@ namespace Planfix.Api
                 {
                     // The serializer follows the request's runtime type, so its XmlRoot and
                     // attributes decide the element names sent.
-                    var xml = new XmlSerializer(request.GetType());
+                    var requestSerializer = new XmlSerializer(request.GetType());
                     // Serializing through a StringWriter would declare UTF-16 in the XML header;
                     // this writer makes it declare UTF-8.
-                    var who = new Utf8StringWriter();
-                    xml.Serialize(who, request);
-                    var json = who.ToString();
+                    var writer = new Utf8StringWriter();
+                    requestSerializer.Serialize(writer, request);
+                    var requestXml = writer.ToString();
                     // Request and reply bodies, including the account name, are written to the
                     // console.
-                    Console.WriteLine(json);
-                    streamWriter.Write(json);
+                    Console.WriteLine(requestXml);
+                    streamWriter.Write(requestXml);
                 }
 
                 string result;
-                var responseS = (HttpWebResponse)webRequest.GetResponse();
-                using (var streamReader = new StreamReader(responseS.GetResponseStream() ??
+                var webResponse = (HttpWebResponse)webRequest.GetResponse();
+                using (var streamReader = new StreamReader(webResponse.GetResponseStream() ??
                                                            throw new InvalidOperationException()))
                 {
                     result = streamReader.ReadToEnd();
