@@ -72,9 +72,8 @@ namespace Planfix.Api.Entities.Analitics
             var res = new Answer(response);
             // Either node may be missing from the XML when the account has no analytics. The
             // null-conditionals keep that case from throwing.
-            var r = ((AnaliticArrayResponse) response).Analitics?.Analitic?.ToList();
-            if (r == null) r = new List<AnaliticInfo>();
-            return (res, r);
+            var analitics = ((AnaliticArrayResponse) response).Analitics?.Analitic?.ToList() ?? new List<AnaliticInfo>();
+            return (res, analitics);
         }
 
         public Answer Add(ref Analitic entity)

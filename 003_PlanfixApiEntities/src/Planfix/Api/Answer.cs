@@ -29,11 +29,11 @@ public class Answer
 
     /// <summary>
     /// A null response becomes Error with code 0 and an empty message, since null status is not
-    /// equal to 0.
+    /// equal to ok.
     /// </summary>
     public Answer(IResponse response)
     {
-        Result = response?.status == 0 ? ResultTypes.Ok : ResultTypes.Error;
+        Result = response?.status == statuses.ok ? ResultTypes.Ok : ResultTypes.Error;
         // Codes outside the listed members are still cast and kept as plain numbers.
         ErrorCode = (ErrorCodes)(response?.code ?? 0);
         Message = response?.message ?? string.Empty;
