@@ -222,8 +222,8 @@ Public Class Atol10
     End Property
 
     Public Function registerGood(good As tellavel.devices.kkm.chequeGood, chequeType As tellavel.devices.kkm.chequeTypes) As tellavel.devices.kkm.actionResult Implements tellavel.devices.kkm.IKkm.registerGood
-        Dim gtinHex As String
-        Dim serialHex As String
+        Dim gtin As String
+        Dim serial As String
         Dim codeHex As String
         tellavel.devices.kkm.mainKkmDriver.setParam(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_TAX_TYPE, tellavel.devices.kkm.mainKkmDriver.LIBFPTR_TAX_NO)
 
@@ -262,8 +262,8 @@ Public Class Atol10
                 ' 25-character code is used up exactly by these two parts.
                 Select Case good.comment.Length
                     Case 29, 25
-                        gtinHex = good.comment.Substring(0, 14)
-                        serialHex = good.comment.Substring(14, 11) & "  "
+                        gtin = good.comment.Substring(0, 14)
+                        serial = good.comment.Substring(14, 11) & "  "
                         codeHex = "444d"
                     Case Else
                         nlogger.Debug("Длина кода товара не равна 29\25")
@@ -275,8 +275,8 @@ Public Class Atol10
                 ' 31-character code ends exactly at the end of the serial.
                 Select Case good.comment.Length
                     Case 127, 31 'полный и сокращенный вариант
-                        gtinHex = good.comment.Substring(2, 14)
-                        serialHex = good.comment.Substring(18, 13)
+                        gtin = good.comment.Substring(2, 14)
+                        serial = good.comment.Substring(18, 13)
                         codeHex = "444d"
                     Case Else
                         nlogger.Debug("Длина кода товара не равна 127 или 31")
@@ -286,8 +286,8 @@ Public Class Atol10
                 ' Same layout as the branch above, for codes of 83 or 31 characters.
                 Select Case good.comment.Length
                     Case 83, 31 'полный и сокращенный вариант
-                        gtinHex = good.comment.Substring(2, 14)
-                        serialHex = good.comment.Substring(18, 13)
+                        gtin = good.comment.Substring(2, 14)
+                        serial = good.comment.Substring(18, 13)
                         codeHex = "444d"
                     Case Else
                         nlogger.Debug("Длина кода товара не равна 83 или 31")
@@ -298,22 +298,22 @@ Public Class Atol10
         ' Only a marking code whose length matched its branch sets codeHex. Any other length
         ' leaves it Nothing, so the good is still registered, but without attribute 1162.
         If codeHex IsNot Nothing AndAlso codeHex.Length > 0 Then
-            Dim MAC As String
+            Dim markingCodeHex As String
             ' The 14-digit GTIN string is converted as a number to hexadecimal and left-padded
             ' with zeros to at least 12 hex digits.
-            MAC = Hex(gtinHex).PadLeft(12, "0")
+            markingCodeHex = Hex(gtin).PadLeft(12, "0")
             ' Each serial character becomes two hex digits of its character code, so "A" gives
             ' "41" and a padding space gives "20".
-            For Each s As Char In serialHex
-                MAC &= Hex(Asc(s)).ToString.PadLeft(2, "0")
+            For Each s As Char In serial
+                markingCodeHex &= Hex(Asc(s)).ToString.PadLeft(2, "0")
             Next
             ' The final value is codeHex, then the GTIN digits, then the serial bytes.
-            MAC = codeHex & MAC
+            markingCodeHex = codeHex & markingCodeHex
             ' A space goes after every two hex digits and the trailing one is trimmed, so "0A1B2C"
             ' becomes "0A 1B 2C"; this spaced form is what setParamStrHex receives.
-            MAC = System.Text.RegularExpressions.Regex.Replace(MAC, ".{2}", "$0 ").Trim
-            Dim attributeResult = tellavel.devices.kkm.mainKkmDriver.setParamStrHex(1162, MAC)
-            nlogger.Debug("Значение реквизита 1162: " & MAC & "result code: " & attributeResult)
+            markingCodeHex = System.Text.RegularExpressions.Regex.Replace(markingCodeHex, ".{2}", "$0 ").Trim
+            Dim attributeResult = tellavel.devices.kkm.mainKkmDriver.setParamStrHex(1162, markingCodeHex)
+            nlogger.Debug("Значение реквизита 1162: " & markingCodeHex & "result code: " & attributeResult)
         End If
 
         ' Every parameter for this position has to be set before this call, since it is the one

@@ -358,16 +358,16 @@ Module Creat_db
                     vbTab & "                    ) as c2 on c2.client_id = id" & vbCrLf &
                     "                    ", True)
 
-            Dim spgiXclause As String = ""
+            Dim inPriceExpr As String = ""
             ' The rule is written into the view text when the view is created, so a changed
             ' inpriceRule takes effect only when createViews runs again. With avg, receipts of 10
             ' at 5.00 and 30 at 6.00 give (50 + 180) / 40 = 5.75. If all incomes for a good total
             ' 0, SQLite returns NULL for the division.
             Select Case CyvaZa.ext.inpriceRule
                 Case CyvaZa.ext.inpriceTypes.avg
-                    spgiXclause = "(total(wbi.in_price*wbi.income)/total(wbi.income))"
+                    inPriceExpr = "(total(wbi.in_price*wbi.income)/total(wbi.income))"
                 Case Else
-                    spgiXclause = "wbi.in_price"
+                    inPriceExpr = "wbi.in_price"
             End Select
 
             s = "CREATE VIEW IF Not EXISTS {0} AS " &
@@ -387,7 +387,7 @@ Module Creat_db
             ' in_price × count × (100 − discount) / 100; for example, in_price 40, count 2,
             ' discount 25 gives 60. Other goods use their own waybill price. TOTAL turns a good
             ' that never appeared on a live waybill into 0.0.
-            SQLInsertUpdate(String.Format(s, "active_goods_with_inPrice", spgiXclause), True)
+            SQLInsertUpdate(String.Format(s, "active_goods_with_inPrice", inPriceExpr), True)
             SQLInsertUpdate(String.Format(s, "active_goods_with_lastInPrice", "wbi.in_price"), True)
 
             ' returnCount is 0.0 for items never returned, because TOTAL, unlike SUM, never
@@ -663,14 +663,14 @@ Module Creat_db
                     Create_new_DB()
                     ' ######## ПЕРЕНОСИМ СТРОКОВУЮ ТАБЛИЦУ
                     Dim _table As DataTable = SQL.SQLSelect("SELECT parameter as parameter, value as value FROM configs_old").Tables(0)
-                    Dim clientName As String
-                    Dim phone As String
+                    Dim parameter As String
+                    Dim value As String
                     SQL.SQLbegin()
                     For Each row As DataRow In _table.Rows
-                        clientName = row("parameter").ToString
-                        phone = row("value").ToString
+                        parameter = row("parameter").ToString
+                        value = row("value").ToString
                         ' Only parameter and value are copied; the new table assigns fresh ids.
-                        SQLInsertUpdate("INSERT INTO configs (parameter, value) VALUES ('" & TextSQL(clientName) & "', '" & TextSQL(phone) & "')", True)
+                        SQLInsertUpdate("INSERT INTO configs (parameter, value) VALUES ('" & TextSQL(parameter) & "', '" & TextSQL(value) & "')", True)
                     Next
                     SQL.SQlcommit()
                 End If

@@ -196,8 +196,8 @@ Partial Public Class Main
                     Dim isFreePrice As Boolean = False
                     'проверяем, разрешено ли вводить свободную цену в этой группе
                     If Main.dg_basket.SelectedRows.Count = 1 Then
-                        Dim gcId As Integer = CInt(Main.dg_basket.SelectedRows(0).Cells(Main.cGoodId.Index).Value)
-                        Dim ds = SQLSelect("SELECT gc.is_freePrice FROM goods as g, goodscategories as gc WHERE g.group_id=gc.id and g.id = " & gcId)
+                        Dim goodId As Integer = CInt(Main.dg_basket.SelectedRows(0).Cells(Main.cGoodId.Index).Value)
+                        Dim ds = SQLSelect("SELECT gc.is_freePrice FROM goods as g, goodscategories as gc WHERE g.group_id=gc.id and g.id = " & goodId)
                         If IsNothing(ds) Then
                             Nlogger.Error("Не удалось получить значение опции ""свободная цена"" для категории, т.к. получены пустые данные")
                         Else

@@ -77,7 +77,7 @@ Partial Public Class Main
                 Dim countOfTooBigDisount = 0
                 Dim allowSales As Boolean = CyvaZa.main.allowSalesWithZero
                 Dim maxDiscount As Decimal = CyvaZa.discount.maxDiscount
-                Dim kgOrGrammsAlert As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
+                Dim stockDraftBeerInDal As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
                 Dim isKkmForGrammsAlert As Boolean = CyvaZa.devices.receiptPrinter.isKKm
 
                 Dim chequeDiscountMaxDiscount = getChequeDiscount()
@@ -253,7 +253,7 @@ Partial Public Class Main
 
                             ' For type 5 with the draft beer flag set, stock is multiplied by 10
                             ' before it is compared with the quantity.
-                            If goodsType = 5 And kgOrGrammsAlert Then
+                            If goodsType = 5 And stockDraftBeerInDal Then
                                 stock *= 10
                             End If
 

@@ -23,7 +23,7 @@ Partial Public Class Main
     ''' <summary>
     ''' Reports a sale of alcohol goods to the state tracking service (ЕГАИС) through the local УТМ,
     ''' then prints a slip with the returned link as a QR code. goodsT is read by position: column 0
-    ''' as Integer, 1 as the product code, 2 as Decimal price, 3 as volume text. Returns False when
+    ''' as Integer, 1 as the product code, 2 as Decimal price, 3 as the EAN text. Returns False when
     ''' the template is missing, the ККМ cannot be reached, the send fails or anything throws (shown
     ''' through frm_errorMsg).
     ''' </summary>
@@ -35,16 +35,16 @@ Partial Public Class Main
             For Each cRow As DataRow In goodsT.Rows
                 'Цена в формате 146405.90
                 'Считываем номер бутылки
-                Dim barcode As Integer = cRow(0)
+                Dim goodId As Integer = cRow(0)
                 'Считываем штрих-код продукции
-                Dim ean As String = cRow(1).ToString
+                Dim alcBarcode As String = cRow(1).ToString
                 ' A DBNull price makes this conversion throw, so the whole sale is refused through
                 ' the outer Catch.
                 Dim price As Decimal = CType(cRow(2), Decimal)
-                Dim volume As String = Trim(cRow(3).ToString)
+                Dim ean As String = Trim(cRow(3).ToString)
                 Dim alcPrecent As Decimal = 0
                 'Подготавливем запись с бутылками
-                bottlesXml += "<Bottle price=""" + xmlHelper.decToXml(price) + """ barcode=""" + ean + """ ean=""" + volume + """ volume="""" />" + vbCrLf
+                bottlesXml += "<Bottle price=""" + xmlHelper.decToXml(price) + """ barcode=""" + alcBarcode + """ ean=""" + ean + """ volume="""" />" + vbCrLf
             Next
             Nlogger.Debug("Разбор таблицы товаров для фиксации продажи в ЕГАИС завершен, начинаю подготовку шаблона")
             'Подготавливаем файл

@@ -62,12 +62,12 @@ Partial Public Class Main
 
             scaleMercury31x = Nothing
 
-            Dim A8 As New tellavel.db.actionsHystory.actionHystory
-            A8.actionType = actionsHystory.action.actionsTypes.close '  - закрыли программу
-            A8.subjectType = actionsHystory.action.subjectTypes.application
-            A8.userId = -1
-            A8.comment = "Завершение работы программы"
-            A8.save()
+            Dim exitRecord As New tellavel.db.actionsHystory.actionHystory
+            exitRecord.actionType = actionsHystory.action.actionsTypes.close '  - закрыли программу
+            exitRecord.subjectType = actionsHystory.action.subjectTypes.application
+            exitRecord.userId = -1
+            exitRecord.comment = "Завершение работы программы"
+            exitRecord.save()
             ' The icon is hidden before it is disposed, so it does not stay in the tray after the
             ' program ends.
             SplashScreen1.trayIcon.Visible = False  ' убираем иконку из трея
@@ -688,31 +688,31 @@ Partial Public Class Main
                 docDt.Columns.Add(addCol.ToString)
             Next
 
-            Dim totalDiscount As Decimal
+            Dim linesTotal As Decimal
             For Each itRow As DataGridViewRow In dg_basket.Rows
                 ' Hidden rows are skipped, so the document matches the visible basket.
                 If (itRow.Visible) Then
                     Dim id As Integer = itRow.Cells(0).Value
-                    Dim summ As Decimal = itRow.Cells(10).Value
+                    Dim price As Decimal = itRow.Cells(10).Value
                     Dim count As Decimal = itRow.Cells(11).Value
                     Dim discount As Decimal = itRow.Cells(12).Value
                     Dim comment As String = itRow.Cells(cComment.Index).Value.ToString
-                    docDt.Rows.Add(id, count, summ, discount, comment) 'считаем сумму без скидки (товар - скидка) 15.08.2018
+                    docDt.Rows.Add(id, count, price, discount, comment) 'считаем сумму без скидки (товар - скидка) 15.08.2018
 
                     ' Each visible row is rounded the same way a check line would be: the discount
                     ' amount and the gross amount are rounded separately to 2 places, away from
                     ' zero. For example, price 100, count 3 and 10 % give a discount of 30.00 and
                     ' a line value of 270.00.
-                    Dim discountSumm As Decimal = Math.Round(summ * count * discount / 100, 2, MidpointRounding.AwayFromZero)
-                    Dim valueInCheck As Decimal = Math.Round(summ * count, 2, MidpointRounding.AwayFromZero) - discountSumm
-                    totalDiscount += valueInCheck
+                    Dim discountSumm As Decimal = Math.Round(price * count * discount / 100, 2, MidpointRounding.AwayFromZero)
+                    Dim valueInCheck As Decimal = Math.Round(price * count, 2, MidpointRounding.AwayFromZero) - discountSumm
+                    linesTotal += valueInCheck
                 End If
             Next
 
             ' The summed line values minus the displayed basket total gives the extra discount
             ' passed to the printer. When the displayed total equals the summed line values, this
             ' is 0.
-            Dim summDiscount As Decimal = totalDiscount - CType(lbl_total_summ.Text, Decimal)
+            Dim summDiscount As Decimal = linesTotal - CType(lbl_total_summ.Text, Decimal)
 
             ' The printed document is attributed to the user authorised here.
             Auth_user.doAuth(0, "unknown")

@@ -114,9 +114,9 @@ Partial Public Class Main
 
                     Nlogger.Debug("Делаю запись в таблицу платежей по предоплатам заказа")
                     For i = 0 To 2
-                        Dim persent = data.prePayments(i)
-                        If persent = 0 Then Continue For
-                        SQLInsertUpdate("INSERT INTO sales_payments (sale_id, date_time, summ, method, user_id, is_deleted, comment, section_id) VALUES (" & saleId & ", " & dateSQL(Now) & ", " & SummSQL(persent) & ", " & i & ", " & data.userId & ", 0, 'Предоплата заказа', " & data.sectionId & ")", True)
+                        Dim prePaymentSumm = data.prePayments(i)
+                        If prePaymentSumm = 0 Then Continue For
+                        SQLInsertUpdate("INSERT INTO sales_payments (sale_id, date_time, summ, method, user_id, is_deleted, comment, section_id) VALUES (" & saleId & ", " & dateSQL(Now) & ", " & SummSQL(prePaymentSumm) & ", " & i & ", " & data.userId & ", 0, 'Предоплата заказа', " & data.sectionId & ")", True)
                     Next
 
                     Nlogger.Debug("Делаю запись в таблицу платежей по продаже")
@@ -262,12 +262,12 @@ Partial Public Class Main
                 Dim Discount As Decimal = 0
                 Dim digits As Integer = dr(10)
                 Dim goodType As Integer = dr(11)
-                Dim set_status As Boolean = CInt(dr(13)) = 1
+                Dim needComment As Boolean = CInt(dr(13)) = 1
                 Dim CommentValue As String = String.Empty
                 Dim isMarked As Boolean = CInt(dr("is_marked")) > 0
                 Dim isUkrExcise As Boolean = CInt(dr("is_ukr_excise")) = 1
-                If isMarked Then set_status = True
-                If isUkrExcise Then set_status = True
+                If isMarked Then needComment = True
+                If isUkrExcise Then needComment = True
                 Dim stock As Decimal = dr("stock")
                 If goodType = 1 Then count = 0
 
@@ -282,7 +282,7 @@ Partial Public Class Main
                     Discount = dgr.Cells(Main.cGoodDiscount.Index).Value
                 End If
 
-                Dim ps As Integer = dr(12)
+                Dim setStatus As Integer = dr(12)
 
                 If Main.cGoodImage.Visible Then
                     Try
@@ -293,7 +293,7 @@ Partial Public Class Main
                 End If
 
                 dgr.Cells(Main.cModId.Index).Value = -1
-                If ps = 2 Then
+                If setStatus = 2 Then
                     'Добавление состава набора
                     dgr.Visible = False
 
@@ -306,7 +306,7 @@ Partial Public Class Main
                         Funcs.addFilledRow(Main.dg_basket, good_id, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cnt, dis)
                     Next
                 Else
-                    If ps = 3 Then
+                    If setStatus = 3 Then
                         'добавление модификаторов
                         Dim frmSelectMdList As New frm_selecModificators
                         Dim selectedmodificator = frmSelectMdList._show(goodId)
@@ -318,7 +318,7 @@ Partial Public Class Main
                         End If
                     End If
 
-                    If set_status Then
+                    If needComment Then
                         count = 1
                         Do
                             CommentValue = frm_goodComment._show("", goodName, True, -1, goodType = 6 OrElse isMarked OrElse isUkrExcise, False)
@@ -370,7 +370,7 @@ Partial Public Class Main
                     dgr.Cells(15).Value = digits
 
                     dgr.Cells(Main.cComment.Index).Value = CommentValue
-                    dgr.Cells(Main.cComment.Index).Tag = set_status
+                    dgr.Cells(Main.cComment.Index).Tag = needComment
 
                     dgr.Cells(11).Style.Format = countFormat(digits)
                     dgr.Cells(Main.cStock.Index).Value = stock
@@ -378,7 +378,7 @@ Partial Public Class Main
                     Main.dg_basket.ClearSelection()
                     dgr.Selected = True
 
-                    If (goodType = 1 Or CyvaZa.main.requestCountForAllGoods) And Not set_status And Not Main.notRequestCount Then
+                    If (goodType = 1 Or CyvaZa.main.requestCountForAllGoods) And Not needComment And Not Main.notRequestCount Then
                         Main.curBarcodeField = Nothing
                         Beep()
 

@@ -46,17 +46,17 @@ Partial Public Class Main
             Dim useEgais As Boolean = CyvaZa.main.egais.isOn
             Dim taxSysemInTheCheck As Integer = -1
             Dim different_taxSysem As Boolean = False
-            Dim ariphOplOrders As String = String.Empty
+            Dim goodIdsCsv As String = String.Empty
             ' Column 0 of each row is the goods id. The ids are joined into the list for the IN
             ' clause.
             For Each dr As DataRow In dt_goodsToSale.Rows
-                If ariphOplOrders.Length > 0 Then ariphOplOrders += ","
+                If goodIdsCsv.Length > 0 Then goodIdsCsv += ","
 
-                ariphOplOrders += dr(0).ToString
+                goodIdsCsv += dr(0).ToString
 
             Next
 
-            Dim adp As DataSet = SQLSelect("SELECT gc.goods_type, g.barcode, gc.taxSystem, g.id as id FROM goods as g, goodscategories as gc WHERE g.group_id=gc.id  and g.id IN (" & ariphOplOrders & ")")
+            Dim adp As DataSet = SQLSelect("SELECT gc.goods_type, g.barcode, gc.taxSystem, g.id as id FROM goods as g, goodscategories as gc WHERE g.group_id=gc.id  and g.id IN (" & goodIdsCsv & ")")
             If IsNothing(adp) Then
                 Nlogger.Error("Получены пустые данные в ответе на запрос информации о товарах, отменяем продажу")
                 Return -1
@@ -82,11 +82,11 @@ Partial Public Class Main
                     different_goods_types = True
                 End If
                 If useEgais Then
-                    Dim acdGroupbarcode As String = adp.Tables(0).Select("id='" & goodid & "'")(0)(1).ToString
+                    Dim goodBarcode As String = adp.Tables(0).Select("id='" & goodid & "'")(0)(1).ToString
                     If goods_type = 6 Then
                         ' The unit price goes in after the row discount, so 200 with 10% is sent
                         ' as 180. Volume is left empty.
-                        dtAlcgooods.Rows.Add(goodid, datas, amount * (100 - discount) / 100, acdGroupbarcode)
+                        dtAlcgooods.Rows.Add(goodid, datas, amount * (100 - discount) / 100, goodBarcode)
                     End If
                 End If
                 Dim taxSysem As Integer = adp.Tables(0).Select("id='" & goodid & "'")(0)(2)
@@ -223,9 +223,9 @@ Partial Public Class Main
                 Next
             End If
 
-            Dim auf As String = String.Format("Статус оплаты:{0}, наличные: {1}, карта:  {2}, безнал: {3}, бонусы: {4}. Всего внесено: {5}",
+            Dim paymentLog As String = String.Format("Статус оплаты:{0}, наличные: {1}, карта:  {2}, безнал: {3}, бонусы: {4}. Всего внесено: {5}",
                      If(paymentSumm(0) = 1, "OK", "отказ"), paymentSumm(1), paymentSumm(2), paymentSumm(3), paymentSumm(4), payedSumm)
-            Nlogger.Debug(auf)
+            Nlogger.Debug(paymentLog)
 
 
             Dim userId As Integer = -1
@@ -296,8 +296,8 @@ Partial Public Class Main
             ' before anything is written.
             If dtAlcgooods.Rows.Count > 0 And CyvaZa.main.egais.sendSales Then
                 Nlogger.Debug("Отправляю информацию о продаже алкоголя в ЕГАИС")
-                Dim uiu As Boolean = sendSaleToEgais(dtAlcgooods)
-                If Not uiu Then
+                Dim egaisSent As Boolean = sendSaleToEgais(dtAlcgooods)
+                If Not egaisSent Then
                     MessageBox.Show("Фиксация продажи алкогольной продукции через ЕГАИС не была завершена или завершилась с ошибкой. " & vbCrLf & vbCrLf & "Попробуйте еще раз или удалите алкогольную продукцию из чека.", "TELLAVEL.Market - ошибка", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Nlogger.Debug("Не удалось отправить данные о продаже в ЕГАИС")
                     Return -1

@@ -88,7 +88,7 @@ Partial Public Class Main
                 Dim salesGoods As New DataTable   'таблица с товарами для продажи
 
                 ' Columns added by name only are String columns, so the six values are stored as
-                ' text in this order: modId, cnt, price, nds, comment, itemModId.
+                ' text in this order: goodId, cnt, price, discount, comment, itemModId.
                 For i As Integer = 0 To 5
                     salesGoods.Columns.Add(i.ToString)
                 Next
@@ -97,21 +97,21 @@ Partial Public Class Main
                 PublicSub.Nlogger.Debug("Формирую таблицу товаров для продажи")
                 For Each row As DataGridViewRow In dg_basket.Rows
                     If row.Visible Then
-                        Dim modId As Integer = CType(row.Cells(0).Value, Integer)
+                        Dim goodId As Integer = CType(row.Cells(0).Value, Integer)
                         Dim price As Decimal = CType(row.Cells(10).Value, Decimal)
                         Dim cnt As Decimal = CType(row.Cells(11).Value, Decimal)
-                        Dim itemNds As Decimal = CType(row.Cells(12).Value, Decimal)
+                        Dim itemDiscount As Decimal = CType(row.Cells(12).Value, Decimal)
                         ' The comment cell must hold a value. A Nothing value throws here and ends
                         ' the sale in the Catch.
                         Dim itemComment As String = row.Cells(cComment.Index).Value.ToString
                         Dim itemModId As Integer = CType(row.Cells(cModId.Index).Value, Integer)
-                        salesGoods.Rows.Add(modId, cnt, price, itemNds, itemComment, itemModId)
-                        ' VAT is taken as a percentage of the gross line amount. Example: price
-                        ' 100, cnt 3, nds 20 gives 60.00 VAT and 240.00 without VAT. Price 99.99
+                        salesGoods.Rows.Add(goodId, cnt, price, itemDiscount, itemComment, itemModId)
+                        ' The discount is taken as a percentage of the gross line amount. Example: price
+                        ' 100, cnt 3, discount 20 gives 60.00 off and 240.00 after it. Price 99.99
                         ' at 20 gives 20.00 and 79.99.
-                        Dim itemNdsSumm As Decimal = Math.Round(price * cnt * itemNds / 100, 2, MidpointRounding.AwayFromZero)
-                        Dim itemSummWithoutNDS As Decimal = Math.Round(price * cnt, 2, MidpointRounding.AwayFromZero) - itemNdsSumm
-                        totalSumm += itemSummWithoutNDS
+                        Dim itemDiscountSumm As Decimal = Math.Round(price * cnt * itemDiscount / 100, 2, MidpointRounding.AwayFromZero)
+                        Dim itemSummWithDiscount As Decimal = Math.Round(price * cnt, 2, MidpointRounding.AwayFromZero) - itemDiscountSumm
+                        totalSumm += itemSummWithDiscount
                     End If
                 Next
 

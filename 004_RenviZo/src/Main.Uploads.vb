@@ -549,25 +549,25 @@ Partial Public Class Main
 
             Debug.WriteLine("search_goods.Main")
             isChangeBasket = False
-            Dim Txt_nulling As String = Trim(txt_shtrih.Text)
+            Dim searchText As String = Trim(txt_shtrih.Text)
             Debug.WriteLine("text len: " & txt_shtrih.Text.Length & "\" & txt_shtrih.Text)
             ' The substitute text skips the empty-input exit below.
             If searchWitEmpty Then
-                Txt_nulling = "%%%"
+                searchText = "%%%"
             Else
                 ' Empty trimmed text exits before the box is cleared.
-                If Txt_nulling.Length = Nothing Then Exit Sub
+                If searchText.Length = Nothing Then Exit Sub
             End If
 
             txt_shtrih.Clear()
 
-            Dim clientId As Integer = tellavel_clients.getClientIdFromBarcode(Txt_nulling)
+            Dim clientId As Integer = tellavel_clients.getClientIdFromBarcode(searchText)
             Dim allTovars As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
             ' -2 means the barcode does not belong to a client, so goods are searched instead.
             If clientId = -2 Then
                 ' Passing Nothing instead of {5} when stockDraftBeerInDal is set removes that
                 ' restriction from the search.
-                frm_goodsSearch._showMe(dg_basket, Txt_nulling, True, False, True, True, True, False, -1, If(allTovars, Nothing, {5}))
+                frm_goodsSearch._showMe(dg_basket, searchText, True, False, True, True, True, False, -1, If(allTovars, Nothing, {5}))
                 deleteUnvisibleRowsInBasket()
                 basket.reCalc()
             Else
