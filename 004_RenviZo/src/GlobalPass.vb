@@ -24,7 +24,7 @@ Public Class GlobalPass
         Me.BackColor = CyvaZa.design.backColor
         locate.translateForm(Me, lbl_user)
     End Sub
-    Private Sub pass_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
+    Private Sub GlobalPass_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
         txt_pass.Focus()
 
         ' On cafe touch screens the PIN is typed on the modal numboard instead of the keyboard.

@@ -316,7 +316,7 @@ Partial Public Class Main
         frm_salerReport.ShowDialog()
     End Sub
 
-    Private Sub txt_shtrih_GotFocus(sender As Object, e As EventArgs) Handles txt_shtrih.MouseHover
+    Private Sub txt_shtrih_MouseHover(sender As Object, e As EventArgs) Handles txt_shtrih.MouseHover
         showTip("Поиск товара (Home)",
           "Начните вводить название товара или отсканируйте его штрих-код.",
           txt_shtrih,
@@ -366,7 +366,7 @@ Partial Public Class Main
           ToolTipIcon.Info, True, Funcs.TipPosition.bottom)
     End Sub
 
-    Private Sub chk_print_CheckedChanged(sender As Object, e As EventArgs) Handles chk_print.MouseHover
+    Private Sub chk_print_MouseHover(sender As Object, e As EventArgs) Handles chk_print.MouseHover
         showTip("Печатать чек (Ctrl+P)",
            "Если включить опцию, то после нажатия ИТОГ, программа напечатает чек." + Chr(13) + Chr(10) + "Для печати необходимо, чтобы был настроен принтер чеков",
            chk_print,
