@@ -216,8 +216,7 @@ Public Class Atol10
             ' sum is read as Double and converted to Decimal.
             tellavel.devices.kkm.mainKkmDriver.setParam(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_DATA_TYPE, tellavel.devices.kkm.mainKkmDriver.LIBFPTR_DT_CASH_SUM)
             tellavel.devices.kkm.mainKkmDriver.queryData()
-            Dim res = tellavel.devices.kkm.mainKkmDriver.getParamDouble(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_SUM)
-            Return res
+            Return tellavel.devices.kkm.mainKkmDriver.getParamDouble(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_SUM)
         End Get
     End Property
 
@@ -305,7 +304,7 @@ Public Class Atol10
             ' Each serial character becomes two hex digits of its character code, so "A" gives
             ' "41" and a padding space gives "20".
             For Each s As Char In serial
-                markingCodeHex &= Hex(Asc(s)).ToString.PadLeft(2, "0")
+                markingCodeHex &= Hex(Asc(s)).PadLeft(2, "0")
             Next
             ' The final value is codeHex, then the GTIN digits, then the serial bytes.
             markingCodeHex = codeHex & markingCodeHex
@@ -371,7 +370,7 @@ Public Class Atol10
             nlogger.Debug("Объект драйвера не существует, создаю новый")
             tellavel.devices.kkm.mainKkmDriver = CreateObject("AddIn.Fptr10")
         Else
-            If TypeName(tellavel.devices.kkm.mainKkmDriver).ToLower <> "ifptr".ToLower Then
+            If TypeName(tellavel.devices.kkm.mainKkmDriver).ToLower <> "ifptr" Then
                 nlogger.Debug("Тип объекта драйвера не подходит. Тип: " & TypeName(tellavel.devices.kkm.mainKkmDriver).ToLower)
                 tellavel.devices.kkm.mainKkmDriver = CreateObject("AddIn.Fptr10")
             Else
@@ -528,8 +527,7 @@ Public Class Atol10
     Public ReadOnly Property checkReminder As Decimal Implements tellavel.devices.kkm.IKkm.checkReminder
         Get
             ' Unlike cashSumm, no queryData call precedes this read.
-            Dim res As Decimal = tellavel.devices.kkm.mainKkmDriver.getParamDouble(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_RECEIPT_SUM)
-            Return res
+            Return tellavel.devices.kkm.mainKkmDriver.getParamDouble(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_RECEIPT_SUM)
         End Get
     End Property
 

@@ -42,14 +42,13 @@ Public Class DatalogicComPort
     Public Shared Function ToDecimal(str As String) As Decimal
         ' Both "." and "," become the culture's separator, so "1.250" and "1,250" both give 1.25.
         str = {".", ","}.Aggregate(str, Function(current, s) current.Replace(s, Threading.Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator))
-        str = {" "}.Aggregate(str, Function(current, s) current.Replace(s, String.Empty))
+        str = str.Replace(" ", String.Empty)
         ' Removes only a single leading character that is not a digit.
         Dim regex = New Text.RegularExpressions.Regex("^\D")
         str = regex.Replace(str, String.Empty)
         Dim dec As Decimal
         ' Text that does not parse gives 0 instead of an exception.
-        Dim result = CDec(If(Decimal.TryParse(str, dec), dec, 0))
-        Return result
+        Return CDec(If(Decimal.TryParse(str, dec), dec, 0))
     End Function
 End Class
 End Namespace

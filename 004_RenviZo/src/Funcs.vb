@@ -42,8 +42,7 @@ Public Class Funcs
 
         ' Screen coordinates of the control's bottom-left corner, used to place popups just below
         ' it.
-        Dim needPoint As Point = New Point(cnt.PointToScreen(New Point(0, 0)).X, cnt.PointToScreen(New Point(0, 0)).Y + cnt.Height)
-        Return needPoint
+        Return New Point(cnt.PointToScreen(New Point(0, 0)).X, cnt.PointToScreen(New Point(0, 0)).Y + cnt.Height)
 
     End Function
 
@@ -1141,8 +1140,7 @@ Public Class Funcs
 
                 ' This is the average cost per unit. A goodCount of 0 gives 0, which avoids
                 ' dividing by zero.
-                Dim inPrice2 As Decimal = If(goodCount = 0, 0, spentSumm / goodCount)
-                Return inPrice2
+                Return If(goodCount = 0, 0, spentSumm / goodCount)
 
             End If
 
@@ -1493,7 +1491,7 @@ Public Class Funcs
 
         Public Shared ReadOnly Property AppPath As String
             Get
-                Return My.Computer.FileSystem.GetParentPath(System.Reflection.Assembly.GetEntryAssembly().Location).ToString
+                Return My.Computer.FileSystem.GetParentPath(System.Reflection.Assembly.GetEntryAssembly().Location)
             End Get
         End Property
 

@@ -129,7 +129,7 @@ Public Class LogOn
             Dim bckPath As String = Funcs.Paths.AppDataPath & "\login_background.jpg"
             If System.IO.File.Exists(bckPath) Then
                 Me.WindowState = FormWindowState.Maximized
-                Me.BackgroundImage = CType(Bitmap.FromFile(bckPath), Image)
+                Me.BackgroundImage = Image.FromFile(bckPath)
             End If
         Catch ex As Exception
             frm_errorMsg.error("Ошибка установки фонового изображения для формы входа", ex, False)

@@ -573,9 +573,8 @@ Partial Public Class Main
                    .TextAlign = ContentAlignment.MiddleLeft,
                    .Padding = New Padding(3, 0, 3, 0), .Size = New System.Drawing.Size(200, 50),
                    .Visible = True, .AutoToolTip = True, .ToolTipText = gName}
-                Dim button As Windows.Forms.ToolStripButton = newItem
 
-                tool_favorites.Items.Add(button)
+                tool_favorites.Items.Add(newItem)
 
                 ' A 3-pixel spacer follows each button. Clicking it reaches ItemClicked, where the
                 ' cast to ToolStripButton throws and the empty Catch absorbs it.

@@ -191,8 +191,7 @@ Partial Public Class Main
 
                     Return -1
                 End If
-                Dim saleId As Integer = answer(0)
-                Return saleId
+                Return CInt(answer(0))
             Catch ex As Exception
                 Nlogger.Error(ex, "Ошибка при отправке продажи на сервер")
                 ZidiumHelper.sendError(ex, "Ошибка при отправке продажи на сервер")

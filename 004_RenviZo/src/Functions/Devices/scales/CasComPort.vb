@@ -23,7 +23,7 @@ Public Class CasComPort
                 sPort.Open()
                 PublicSub.Nlogger.Debug("send 0x05")
 
-                Dim aWrite As Byte() = New Byte(0) {Convert.ToByte("0x05", 16)}
+                Dim aWrite As Byte() = New Byte(0) {&H5}
                 Dim aREAD As Byte() = New Byte(15) {}
 
                 sPort.Write(aWrite, 0, 1)
@@ -41,12 +41,12 @@ Public Class CasComPort
 
 
                 'ПЕРВЫЙ BYTE определяет ПРОТОКОЛ... 06 - ЭТО НОВЫЙ СТАНДАРТ
-                If aREAD(0) = Convert.ToByte("0x06", 16) Then
+                If aREAD(0) = &H6 Then
                     ' A leading 0x06 means the new protocol. The scale is asked again with 0x11,
                     ' and the reply overwrites the same buffer from the start.
                     PublicSub.Nlogger.Debug("Получент 0x06 байт. Новый протокол")
 
-                    Dim aWrite2 As Byte() = New Byte(0) {Convert.ToByte("0x11", 16)}
+                    Dim aWrite2 As Byte() = New Byte(0) {&H11}
 
                     sPort.Write(aWrite2, 0, 1)
 
