@@ -48,12 +48,12 @@ Module Creat_config
                 'Добавляем в БД начальное значение баланса
                 If CyvaZa.main.workMode <> workModes.home Then
                     Dim table As DataTable = SQLSelect("SELECT value FROM config_numeric WHERE parametr='balance'").Tables(0)
-                    ' The old INI value is copied only while no balance row exists. "ERROR" means
+                    ' The old INI value is copied only while no balance row exists. errValue means
                     ' the INI value is absent. Non-numeric text makes CType throw, and the outer
                     ' handler reports it.
                     If table.Rows.Count = 0 Then
                         Dim oldBalance As String = getSetup("Main", "minus_nal", "config.ini", True)
-                        If oldBalance <> "ERROR" Then
+                        If oldBalance <> CyvaZa.errValue Then
                             Dim balance As Decimal = CType(oldBalance, Decimal)
                             CyvaZa.main.balance(-1) = balance
                         End If

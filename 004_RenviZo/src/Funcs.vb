@@ -107,18 +107,18 @@ Public Class Funcs
 
             ' Goods types not listed here and type 2 leave stock untouched and still return True.
             Select Case goodType
-                Case 0, 1, 3, 4, 5, 6
+                Case tellavel.db.goodsAndCategories.goodsTypes.singleOrBundle, tellavel.db.goodsAndCategories.goodsTypes.weight, tellavel.db.goodsAndCategories.goodsTypes.parts, tellavel.db.goodsAndCategories.goodsTypes.alcohol, tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv, tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol
                     Select Case isSet
 
                         ' Only plain goods change their own goods.stock. A set changes its
                         ' components, and a good with modifications changes the modification row.
-                        Case 0 'Обычный товар
+                        Case tellavel.db.goodsAndCategories.goodsSetStatuses.single 'Обычный товар
                             If Not SQLInsertUpdate("UPDATE goods SET stock=stock+(" & SummSQL(count) & ") WHERE id=" & goodId, True) Then PublicSub.Nlogger.Error("Ошибка изменения остатка для обычного товара")
 
                         ' A set has no stock of its own. Each component moves by count times its
                         ' per-set quantity. Example: count -3 with 2 per set moves the component
                         ' by -6.
-                        Case 1 'Сборный товар
+                        Case tellavel.db.goodsAndCategories.goodsSetStatuses.Set 'Сборный товар
                             Dim ds = SQLSelect("SELECT gs.good_id, gs.count FROM good_sets as gs, goods as g, goodsCategories as gc WHERE gs.parent_id=" & goodId & " and gs.is_deleted=0" &
                                                 " and g.group_id=gc.id and gc.goods_type<>2 and gs.good_id=g.id").Tables(0)
                             For Each dr As DataRow In ds.Rows
@@ -134,10 +134,10 @@ Public Class Funcs
                                 End If
                             Next
 
-                        Case 2 'Товар из комплекта
+                        Case tellavel.db.goodsAndCategories.goodsSetStatuses.Bundle 'Товар из комплекта
                             PublicSub.Nlogger.Error("Списание товара типа 2 - не должно быть!")
 
-                        Case 3 'с модификациями
+                        Case tellavel.db.goodsAndCategories.goodsSetStatuses.Assortiment 'с модификациями
                             ' Goods with modifications need modId. Without it nothing changes and
                             ' only an error is logged.
                             If modId <> -1 Then 'если сделали отдельный вызов для модификаций
@@ -148,9 +148,9 @@ Public Class Funcs
 
                     End Select
 
-                Case 2
+                Case tellavel.db.goodsAndCategories.goodsTypes.service
 
-                Case 7 'сертификаты
+                Case tellavel.db.goodsAndCategories.goodsTypes.certificates 'сертификаты
                     If Not SQLInsertUpdate("UPDATE goods SET stock=stock+(" & SummSQL(count) & ") WHERE id=" & goodId, True) Then PublicSub.Nlogger.Error("Ошибка изменения остатка для обычного товара")
 
                     ' Selling a certificate marks every certificates row of this good with status
@@ -1041,7 +1041,7 @@ Public Class Funcs
             Dim goodStock As Decimal = t.Rows(0)("stock")
             Dim set_status As Integer = t.Rows(0)("set_status")
 
-            If set_status = 1 Then
+            If set_status = tellavel.db.goodsAndCategories.goodsSetStatuses.Set Then
                 'это набор\сборка. Нужно проходить по всем товарам в сборе
 
                 Dim set_items As DataTable = SQLSelect("SELECT good_id, count FROM good_sets WHERE parent_id=" & goodId & " and is_deleted=0").Tables(0)

@@ -93,7 +93,7 @@ Partial Public Class Main
 				Funcs.addFilledRow(dg_basket, goodId, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, goodCount)
 				' The order's price is kept only for orders that save prices, goods type 2 or
 				' free-price categories. Only these rows get the price cell and its "true" tag.
-				If savePriceFromOrder Or goodsType = 2 Or isFreePrice = 1 Then
+				If savePriceFromOrder Or goodsType = tellavel.db.goodsAndCategories.goodsTypes.service Or isFreePrice = 1 Then
 					dg_basket.Rows(dg_basket.RowCount - 1).Cells(cGoodPrice.Index).Value = goodPrice
 					dg_basket.Rows(dg_basket.RowCount - 1).Cells(cGoodPrice.Index).Tag = "true"
 				End If

@@ -178,7 +178,7 @@ Partial Public Class Main
         End Sub
         Public Shared Sub editItemDiscount()
             ' A result of -1 means access was refused. Nothing is changed in that case.
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_setDiscount, -1, True) = -1 Then
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_setDiscount, -1, True) = defs.authUserId_cancel Then
                 Debug.WriteLine("Отменена операции, недостаточно прав")
             Else
                 Nlogger.Debug("Начинаю изменение скидки")
@@ -229,7 +229,7 @@ Partial Public Class Main
                 Dim userAnswer As DialogResult = _
                     MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.выУвереныЧтоХотитеУдалить0Записей), selectedCount.ToString), "TELLAVEL.Market - " & Main.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
-                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_countDown, -1, True) = -1 Then Exit Sub
+                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_countDown, -1, True) = defs.authUserId_cancel Then Exit Sub
                 If userAnswer = DialogResult.Yes Then
                     Nlogger.Debug("Начинаю удаление позиции")
                     ' Deleted rows are removed outright rather than hidden.

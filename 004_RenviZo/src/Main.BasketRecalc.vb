@@ -152,7 +152,7 @@ Partial Public Class Main
                         Dim priceWithColumn As Decimal = If(clientPriceColumnId <= 0, 0, r("price" & clientPriceColumnId))
 
                         ' Goods type 2 and free-price categories keep whatever price the row has.
-                        If goodsType <> 2 And isFreePrice <> 1 Then
+                        If goodsType <> tellavel.db.goodsAndCategories.goodsTypes.service And isFreePrice <> 1 Then
 
                             If Not tagPriceChanged Then
                                 If priceWithColumn > 0 Then
@@ -189,7 +189,7 @@ Partial Public Class Main
                         ' Goods type 7 is looked up in the certificates table. Each branch that
                         ' hides the row calls reCalc again. That nested call runs a full pass of
                         ' its own, and this pass then carries on with the values set here.
-                        If goodsType = 7 Then
+                        If goodsType = tellavel.db.goodsAndCategories.goodsTypes.certificates Then
                             If Not IsNothing(Main.clientOrder) Then
                                 row.Visible = False
                                 MessageBox.Show("Продажа создана из заказа\резерва и не может быть оплачена подарочным сертификатом.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -253,11 +253,11 @@ Partial Public Class Main
 
                             ' For type 5 with the draft beer flag set, stock is multiplied by 10
                             ' before it is compared with the quantity.
-                            If goodsType = 5 And stockDraftBeerInDal Then
+                            If goodsType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv And stockDraftBeerInDal Then
                                 stock *= 10
                             End If
 
-                            If (itemsCount > stock) And goodsType <> 2 Then
+                            If (itemsCount > stock) And goodsType <> tellavel.db.goodsAndCategories.goodsTypes.service Then
                                 ' The array grows by one slot per entry. Each entry reads like
                                 ' "Name (5 -> 3)".
                                 ReDim Preserve zeroForSale(zeroForSale.Length)

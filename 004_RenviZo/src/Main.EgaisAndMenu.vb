@@ -227,7 +227,7 @@ Partial Public Class Main
                         'Отображение формы
                         newVal = frm_goodComment._show(gComment, gName, True, -1, False, False)
 
-                        If gType <> 6 Then Exit Do
+                        If gType <> tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol Then Exit Do
 
                         Dim checkResult = checkCommentForAlcohol(selRow, newVal)
                         Select Case checkResult
@@ -455,7 +455,7 @@ Partial Public Class Main
             If chk_discount.Checked Then
                 ' A result of -1 means access was refused: the box is cleared again and the
                 ' discount reset.
-                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_selectClient, -1, True) = -1 Then
+                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_selectClient, -1, True) = defs.authUserId_cancel Then
                     chk_discount.Checked = False
                     discount_reset()
                     Debug.WriteLine("Отменена операции, недостаточно прав")

@@ -22,9 +22,9 @@ Partial Public Class Main
                 If back Then
                     ' Five baskets wrap around: back from 0 goes to 4, and forward from 4 goes to
                     ' 0.
-                    basketindex = If(currentBasketIndex = 0, 4, currentBasketIndex - 1)
+                    basketindex = If(currentBasketIndex = 0, maxBasketIdnex, currentBasketIndex - 1)
                 Else
-                    basketindex = If(currentBasketIndex = 4, 0, currentBasketIndex + 1)
+                    basketindex = If(currentBasketIndex = maxBasketIdnex, 0, currentBasketIndex + 1)
                 End If
 
                 ' The rows must be copied out before Clear. The same row objects are re-added to
@@ -168,8 +168,8 @@ Partial Public Class Main
                 .SelectionLength = 0
             End With
         End If
-        ' Asc 8 is Backspace, which removes the last barcode character when focus is elsewhere.
-        If Asc(e.KeyChar) = 8 And txt_shtrih.TextLength > 0 Then
+        ' Backspace removes the last barcode character when focus is elsewhere.
+        If Asc(e.KeyChar) = Keys.Back And txt_shtrih.TextLength > 0 Then
             txt_shtrih.Text = txt_shtrih.Text.Remove(txt_shtrih.TextLength - 1, 1)
             _downTime = Now
         End If

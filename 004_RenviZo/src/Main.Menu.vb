@@ -154,7 +154,7 @@ Partial Public Class Main
     Private Sub lbl_client_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbl_client.LinkClicked
         ' doWithLevelAccess returns -1 when access is denied. In that case the current client and
         ' discount are dropped as well.
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_selectClient, -1, True) = -1 Then
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_selectClient, -1, True) = defs.authUserId_cancel Then
             chk_discount.Checked = False
             discount_reset()
             Debug.WriteLine("Отменена операции, недостаточно прав")
@@ -312,7 +312,7 @@ Partial Public Class Main
     Private Sub ОчиститьКорзинуToolStripMenuItem_Click()
         ' Clearing the basket needs the cancel-check right and a Yes answer. Any other answer
         ' leaves the basket unchanged.
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_cancelCheck, -1, True) = -1 Then Exit Sub
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_cancelCheck, -1, True) = defs.authUserId_cancel Then Exit Sub
         Select Case MsgBox(locate.getMsg(locate.stringsForMsgs.увереныЧтоХотитеОчиститьКорзину), MsgBoxStyle.Question Or vbYesNo, " Внимание!")
             Case MsgBoxResult.Yes
                 dg_basket.Rows.Clear()
@@ -535,7 +535,7 @@ Partial Public Class Main
 
     Private Sub СнятьНаличныеToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles СнятьНаличныеToolStripMenuItem.Click
         ' Cash withdrawal needs the out-money right. A result of -1 means access was denied.
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.actions_outMoney, -1, False) = -1 Then Exit Sub
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.actions_outMoney, -1, False) = defs.authUserId_cancel Then Exit Sub
 
         out_money.ShowDialog()
 
@@ -613,7 +613,7 @@ Partial Public Class Main
 
     Private Sub МастерОтчетовToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles МастерОтчетовToolStripMenuItem.Click
         ' The report master opens only for users with the reports right.
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_master, -1, False) = -1 Then Exit Sub
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_master, -1, False) = defs.authUserId_cancel Then Exit Sub
         Dim R As New frm_reportMaster
         R.Show()
     End Sub
@@ -800,7 +800,7 @@ Partial Public Class Main
         End If
         ' The code must be unique among visible basket rows of good type 6. This compares against
         ' every such row, including the current one if its comment already holds the code.
-        For Each iiRows As DataGridViewRow In (From iRows As DataGridViewRow In dg_basket.Rows Where (iRows.Visible And CInt(iRows.Cells(cGoodType.Index).Value) = 6))
+        For Each iiRows As DataGridViewRow In (From iRows As DataGridViewRow In dg_basket.Rows Where (iRows.Visible And CInt(iRows.Cells(cGoodType.Index).Value) = goodsAndCategories.goodsTypes.strongAlcohol))
             If (iiRows.Cells(cComment.Index).Value.ToString() = newComment) Then
                 Dim alertResult As DialogResult = MessageBox.Show(
                     "Для алкогольной продукции недопустимы 2 товара с одинаковым 2D штрих-кодом. " &

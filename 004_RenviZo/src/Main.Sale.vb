@@ -82,7 +82,7 @@ Partial Public Class Main
                         Dim stockCount As Decimal = obj.count
                         If stockDraftBeerInDal Then
                             Dim goodType As Integer = SQLSelect("SELECT goods_type FROM all_goods WHERE id=" & obj.id).Tables(0).Rows(0)("goods_type")
-                            If goodType = 5 Then
+                            If goodType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then
                                 stockCount = obj.count / 10
                             End If
                         End If
@@ -268,7 +268,7 @@ Partial Public Class Main
                 If isMarked Then needComment = True
                 If isUkrExcise Then needComment = True
                 Dim stock As Decimal = dr("stock")
-                If goodType = 1 Then count = 0
+                If goodType = tellavel.db.goodsAndCategories.goodsTypes.weight Then count = 0
 
 
                 Dim dgr As DataGridViewRow = Main.dg_basket.Rows(ind)
@@ -292,7 +292,7 @@ Partial Public Class Main
                 End If
 
                 dgr.Cells(Main.cModId.Index).Value = -1
-                If setStatus = 2 Then
+                If setStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.Bundle Then
                     'Добавление состава набора
                     dgr.Visible = False
 
@@ -305,7 +305,7 @@ Partial Public Class Main
                         Funcs.addFilledRow(Main.dg_basket, good_id, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, cnt, dis)
                     Next
                 Else
-                    If setStatus = 3 Then
+                    If setStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.Assortiment Then
                         'добавление модификаторов
                         Dim frmSelectMdList As New frm_selecModificators
                         Dim selectedmodificator = frmSelectMdList._show(goodId)
@@ -320,8 +320,8 @@ Partial Public Class Main
                     If needComment Then
                         count = 1
                         Do
-                            CommentValue = frm_goodComment._show("", goodName, True, -1, goodType = 6 OrElse isMarked OrElse isUkrExcise, False)
-                            If goodType = 6 Then
+                            CommentValue = frm_goodComment._show("", goodName, True, -1, goodType = tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol OrElse isMarked OrElse isUkrExcise, False)
+                            If goodType = tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol Then
                                 Select Case Main.checkCommentForAlcohol(dgr, CommentValue)
                                     Case 0
                                         dgr.Visible = False
@@ -377,7 +377,7 @@ Partial Public Class Main
                     Main.dg_basket.ClearSelection()
                     dgr.Selected = True
 
-                    If (goodType = 1 Or CyvaZa.main.requestCountForAllGoods) And Not needComment And Not Main.notRequestCount Then
+                    If (goodType = tellavel.db.goodsAndCategories.goodsTypes.weight Or CyvaZa.main.requestCountForAllGoods) And Not needComment And Not Main.notRequestCount Then
                         Main.curBarcodeField = Nothing
                         Beep()
 
@@ -392,7 +392,7 @@ Partial Public Class Main
 
                         Dim cs As New count
                         Dim needDoubleCommaAsPoint As Boolean = Not dgr.Cells(Main.cGoodBarcode.Index).Value.ToString.StartsWith(CyvaZa.devices.barcodeScaner.weightBarcodePrefix)
-                        If Not cs._setCount(Main.dg_basket, Main.cGoodName.Index, Main.cGoodCount.Index, Main.cGoodPrice.Index, Main.cDigits.Index, Main.cGoodType.Index, "", "", isFreePrice Or goodType = 2, "", False, -1, False, needDoubleCommaAsPoint) Then
+                        If Not cs._setCount(Main.dg_basket, Main.cGoodName.Index, Main.cGoodCount.Index, Main.cGoodPrice.Index, Main.cDigits.Index, Main.cGoodType.Index, "", "", isFreePrice Or goodType = tellavel.db.goodsAndCategories.goodsTypes.service, "", False, -1, False, needDoubleCommaAsPoint) Then
                             dgr.Cells(Main.cGoodCount.Index).Value = 0
                         End If
                         Main.curBarcodeField = Main.txt_shtrih

@@ -78,12 +78,12 @@ Partial Public Class Main
                     goodsTypeFromCheck = goods_type
                 End If
                 ' The flag is set only when a row of type 7 follows a first row of another type.
-                If goods_type <> goodsTypeFromCheck And goods_type = 7 Then 'coupon
+                If goods_type <> goodsTypeFromCheck And goods_type = tellavel.db.goodsAndCategories.goodsTypes.certificates Then 'coupon
                     different_goods_types = True
                 End If
                 If useEgais Then
                     Dim goodBarcode As String = adp.Tables(0).Select("id='" & goodid & "'")(0)(1).ToString
-                    If goods_type = 6 Then
+                    If goods_type = tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol Then
                         ' The unit price goes in after the row discount, so 200 with 10% is sent
                         ' as 180. Volume is left empty.
                         dtAlcgooods.Rows.Add(goodid, datas, amount * (100 - discount) / 100, goodBarcode)
@@ -195,7 +195,7 @@ Partial Public Class Main
                 End If
             End If
 
-            If KazanRepay Then
+            If KazanRepay <> KazanPay.none Then
                 Return -1
             End If
 

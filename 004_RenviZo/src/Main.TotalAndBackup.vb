@@ -148,7 +148,7 @@ Partial Public Class Main
                     PublicSub.Nlogger.Debug("От продажи получен ответ -1")
 
                     Me.cmd_total.Enabled = True
-                    If KazanRepay = Nothing Then Exit Sub
+                    If KazanRepay = KazanPay.none Then Exit Sub
                     Console.WriteLine("Повтор ИТОГа")
                 Else
                     Exit While
@@ -191,9 +191,9 @@ Partial Public Class Main
 
                 Dim updateVersion As String = GetINIsetup("Version5", If(CyvaZa.main.updateBetaChanel, "market_beta", "market_release"), "update\update_info.ini", True)
 
-                ' GetINIsetup returns "ERROR" when the value cannot be read, and that ends the
+                ' GetINIsetup returns errValue when the value cannot be read, and that ends the
                 ' check.
-                If updateVersion = "ERROR" Then
+                If updateVersion = CyvaZa.errValue Then
                     Exit Sub
                 End If
 

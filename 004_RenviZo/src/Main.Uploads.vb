@@ -443,7 +443,7 @@ Partial Public Class Main
     Public Sub cancelOfSale() Handles cmd_cancel.Click
         Try
             ' doWithLevelAccess returns -1 when the user lacks the right to cancel.
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_cancelCheck, -1) = -1 Then
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_cancelCheck, -1) = defs.authUserId_cancel Then
                 Debug.WriteLine("Отменена операции, недостаточно прав")
                 Exit Sub
             End If
@@ -565,9 +565,9 @@ Partial Public Class Main
             Dim allTovars As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
             ' -2 means the barcode does not belong to a client, so goods are searched instead.
             If clientId = -2 Then
-                ' Passing Nothing instead of {5} when stockDraftBeerInDal is set removes that
+                ' Passing Nothing instead of {pivoRazliv} when stockDraftBeerInDal is set removes that
                 ' restriction from the search.
-                frm_goodsSearch._showMe(dg_basket, searchText, True, False, True, True, True, False, -1, If(allTovars, Nothing, {5}))
+                frm_goodsSearch._showMe(dg_basket, searchText, True, False, True, True, True, False, -1, If(allTovars, Nothing, {CInt(tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv)}))
                 deleteUnvisibleRowsInBasket()
                 basket.reCalc()
             Else
