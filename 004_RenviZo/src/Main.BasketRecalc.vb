@@ -183,7 +183,7 @@ Partial Public Class Main
                             End If
                         End If
 
-                        ' User Story №16204: Счет №222        добавление продажи сертификата в корзину
+                        ' добавление продажи сертификата в корзину
                         Dim discount As Decimal = row.Cells(Main.cGoodDiscount.Index).Value
 
                         ' Goods type 7 is looked up in the certificates table. Each branch that
