@@ -119,8 +119,8 @@ Partial Public Class Sens_main
                         Dim tblSetItems = SQL.SQLSelect("SELECT good_id, count, discount FROM good_sets WHERE parent_id=" & good_id & " and is_deleted = 0").Tables(0)
                         For Each dr As DataRow In tblSetItems.Rows
                             Dim goodId = CInt(dr(0))
-                            Dim discount = CDec(dr(1))
-                            Dim stock = CDec(dr(2))
+                            Dim setItemCount = CDec(dr(1))
+                            Dim setItemDiscount = CDec(dr(2))
 
                             Dim qSetGoods = "SELECT  ag.name, ag.price, ag.digits, ag.goods_type FROM all_goods as ag WHERE ag.id=" & goodId
                             Dim tblSetGoods = SQL.SQLSelect(qSetGoods).Tables(0)
@@ -129,7 +129,7 @@ Partial Public Class Sens_main
                             Dim digits = CInt(tblSetGoods.Rows(0)(2))
                             Dim good_type = CInt(tblSetGoods.Rows(0)(3))
 
-                            dg_basket.Rows.Add(New Object() {goodId, goodName, goodPrice, discount, stock, 0, good_type, digits})
+                            dg_basket.Rows.Add(New Object() {goodId, goodName, goodPrice, setItemCount, setItemDiscount, 0, good_type, digits})
 
                             ' The grid is scrolled to the last row so each added set item stays
                             ' visible.
@@ -138,13 +138,13 @@ Partial Public Class Sens_main
                         txt_search.Select()
                         Order_recalc(False, False)
                     Else
-                        Dim tblSelectedSingleGood = data.Tables(0).Rows(0)
-                        Dim goodName = tblSelectedSingleGood(0).ToString()
-                        Dim price = CDec(tblSelectedSingleGood(1))
-                        Dim digits = CInt(tblSelectedSingleGood(3))
-                        Dim good_type = CInt(tblSelectedSingleGood(4))
-                        Dim isFreePrice As Integer = tblSelectedSingleGood("is_freePrice")
-                        Dim isUkrExcise = CInt(tblSelectedSingleGood("is_ukr_excise")) = 1
+                        Dim selectedGoodRow = data.Tables(0).Rows(0)
+                        Dim goodName = selectedGoodRow(0).ToString()
+                        Dim price = CDec(selectedGoodRow(1))
+                        Dim digits = CInt(selectedGoodRow(3))
+                        Dim good_type = CInt(selectedGoodRow(4))
+                        Dim isFreePrice As Integer = selectedGoodRow("is_freePrice")
+                        Dim isUkrExcise = CInt(selectedGoodRow("is_ukr_excise")) = 1
 
                         ' Type 1 goods start at count 0 unless a count was passed in, and they
                         ' always open the count dialog below. Other types start at 1.
@@ -297,15 +297,15 @@ Partial Public Class Sens_main
             End If
 
 
-            Dim whereOnlyFromName = "(lower(ag.name) like '%" & Funcs.TextSQL(searchPattern) & "%' or lower(ag.barcode) like '%" & Funcs.TextSQL(searchPattern) & "%'"
+            Dim searchWhere = "(lower(ag.name) like '%" & Funcs.TextSQL(searchPattern) & "%' or lower(ag.barcode) like '%" & Funcs.TextSQL(searchPattern) & "%'"
             If CyvaZa.cafe.searchInExtField Then
-                whereOnlyFromName &= " or lower(ag.ext1) like '%" & Funcs.TextSQL(searchPattern) & "%' or  " &
+                searchWhere &= " or lower(ag.ext1) like '%" & Funcs.TextSQL(searchPattern) & "%' or  " &
                                            "lower(ag.ext2) like '%" & Funcs.TextSQL(searchPattern) & "%' or  " &
                                            "lower(ag.ext3) like '%" & Funcs.TextSQL(searchPattern) & "%' or  " &
                                            "lower(ag.ext4) like '%" & Funcs.TextSQL(searchPattern) & "%' or  " &
                                            "lower(ag.ext5) like '%" & Funcs.TextSQL(searchPattern) & "%' "
             End If
-            whereOnlyFromName &= ")"
+            searchWhere &= ")"
 
 
             ' For a name search longer than 6 characters, three near-miss patterns are added per
@@ -317,21 +317,21 @@ Partial Public Class Sens_main
                 If searchPattern.Length > 6 Then
                     ' This opening parenthesis is closed after the loop, so the whole OR group
                     ' stays one condition.
-                    whereOnlyFromName = "( " & whereOnlyFromName
+                    searchWhere = "( " & searchWhere
 
                     For i = 1 To searchPattern.Length
                         Dim searchPattern1 = searchPattern.Remove(i - 1) & "_" & searchPattern.Remove(0, i)
-                        whereOnlyFromName &= " OR (lower(ag.name) Like '%" & Funcs.TextSQL(searchPattern1) & "%')"
+                        searchWhere &= " OR (lower(ag.name) Like '%" & Funcs.TextSQL(searchPattern1) & "%')"
 
                         searchPattern1 = searchPattern.Remove(i - 1) & searchPattern.Remove(0, i)
-                        whereOnlyFromName &= " OR (lower(ag.name) like '%" & Funcs.TextSQL(searchPattern1) & "%')"
+                        searchWhere &= " OR (lower(ag.name) like '%" & Funcs.TextSQL(searchPattern1) & "%')"
 
                         If i <> searchPattern.Length Then
                             searchPattern1 = searchPattern.Remove(i) & "_" & searchPattern.Remove(0, i)
-                            whereOnlyFromName &= " OR (lower(ag.name) like '%" & Funcs.TextSQL(searchPattern1) & "%')"
+                            searchWhere &= " OR (lower(ag.name) like '%" & Funcs.TextSQL(searchPattern1) & "%')"
                         End If
                     Next
-                    whereOnlyFromName &= ")"
+                    searchWhere &= ")"
                 End If
 
             End If
@@ -340,7 +340,7 @@ Partial Public Class Sens_main
             ' goods are not exempt from the stock filter here.
             Dim sqlSearch = "SELECT ag.id, ag.name, ag.price, ag.stock, ag.barcode as barcode FROM active_goods as ag " &
                             "WHERE ag.goods_type<>3 and ag.goods_type<>7 and ag.goods_type<>5 " & If(salesWithZero, "", " and ag.stock>0") &
-                            " and " & whereOnlyFromName & "  ORDER BY ag.name"
+                            " and " & searchWhere & "  ORDER BY ag.name"
 
 
             menu_list.Items.Clear()

@@ -184,17 +184,17 @@ Partial Public Class Sens_main
                 orderId = -1
             End If
 
-            'а это сам текущий заказ
-            Dim currenOrder As New DataTable
+            'а это уже сохранённые позиции заказа
+            Dim savedOrderItems As New DataTable
 
             If _isNewOrder = False Then
                 ' Snapshot of what was already saved for this order, taken before the save below
                 ' rewrites the items. The kitchen printout gets these earlier quantities per good.
                 ' A new order gets an empty table with the same column names instead.
-                currenOrder = SQL.SQLSelect("SELECT good_id as goodId, TOTAL(good_count) as count FROM cafe_order_items WHERE order_id=" & orderId & " GROUP by goodId").Tables(0)
+                savedOrderItems = SQL.SQLSelect("SELECT good_id as goodId, TOTAL(good_count) as count FROM cafe_order_items WHERE order_id=" & orderId & " GROUP by goodId").Tables(0)
             Else
-                currenOrder.Columns.Add("goodId", GetType(Integer))
-                currenOrder.Columns.Add("count", GetType(Decimal))
+                savedOrderItems.Columns.Add("goodId", GetType(Integer))
+                savedOrderItems.Columns.Add("count", GetType(Decimal))
             End If
 
             'это новый заказ, который сохраняем
@@ -238,7 +238,7 @@ Partial Public Class Sens_main
             End If
 
             ' This runs even when the save above did not succeed.
-            printCheckToKitchen(currenOrder, _isNewOrder)
+            printCheckToKitchen(savedOrderItems, _isNewOrder)
 
         Catch ex As Exception
             SQL.SQLrollback()

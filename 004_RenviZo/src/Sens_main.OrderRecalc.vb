@@ -37,7 +37,7 @@ start:
                 ' These accumulators sit below the start label on purpose: a GoTo start must reset
                 ' them, or the removed row's earlier values would be counted twice.
                 Dim goodsSumm As Decimal = 0D
-                Dim discount As Integer = 0
+                Dim cutDiscountRows As Integer = 0
                 Dim nalSumm As Decimal = 0
                 Dim clientGroupDiscount As Decimal = 0
                 Dim summDiscountOnSale As Decimal = 0
@@ -172,7 +172,7 @@ start:
                         Dim goodMaxDiscount As Decimal = maxDiscount(goodId, maxDiscountValue, disableDiscountOverProfit, goodPrice)
                         'обрезаем скидку если она выше разрешённой по настройкам
                         If goodDiscount > goodMaxDiscount Then
-                            discount += 1
+                            cutDiscountRows += 1
                             goodDiscount = goodMaxDiscount
                         End If
                         row.Cells(cGoodDiscount.Index).Value = goodDiscount
@@ -193,9 +193,9 @@ start:
                 Next
                 ' Callers that recalculate on every keystroke or removal pass False so the alert
                 ' is not repeated.
-                If alertMaxDiscount AndAlso discount > 0 And CyvaZa.main.alertOnBigDiscount Then
+                If alertMaxDiscount AndAlso cutDiscountRows > 0 And CyvaZa.main.alertOnBigDiscount Then
                     Nlogger.Debug("Для нескольких товаров скидка уменьшена, т.к. есть ограничение  по скидке")
-                    MessageBox.Show($"Для {discount} товаров скидка уменьшена, т.к. установлено ограничение на размер максимальной скидки.", "TELLAVEL.Market",
+                    MessageBox.Show($"Для {cutDiscountRows} товаров скидка уменьшена, т.к. установлено ограничение на размер максимальной скидки.", "TELLAVEL.Market",
                                      MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
@@ -220,15 +220,15 @@ start:
 
                 ' Change due is cash minus the payable sum. For example, 500 - 284.97 = 215.03. A
                 ' negative value means the cash does not cover the order.
-                Dim minus2 As Decimal = nalSumm - (goodsSumm - minus)
-                lbl_minus.Text = minus2.ToString("N2")
+                Dim changeSumm As Decimal = nalSumm - (goodsSumm - minus)
+                lbl_minus.Text = changeSumm.ToString("N2")
                 ' Button styling errors are swallowed here so the second monitor update and
                 ' closing the splash screen still run.
                 Try
                     cmd_OK.Tag = String.Empty
                     ' Tag "saling" marks the button as pay. An empty tag with a non-empty basket
                     ' means save the order unpaid.
-                    If minus2 >= 0 And dg_basket.RowCount > 0 Then
+                    If changeSumm >= 0 And dg_basket.RowCount > 0 Then
                         cmd_OK.Tag = "saling"
                         cmd_OK.Text = locate.getStr(locate.strs.оплатить).ToUpper
                         cmd_OK.Enabled = True

@@ -123,18 +123,18 @@ Public Class Tricolor_Pay2
             End If
             ' The first two digits are a checksum: the sum of every later digit. For example,
             ' 051100000003 has 1+1+3 = 5 after its first two digits, which matches 05.
-            Dim l_c As Integer = CInt(Mid(txt_dre.Text, 1, 2))
-            Dim c_sum As Integer = 0
+            Dim expectedChecksum As Integer = CInt(Mid(txt_dre.Text, 1, 2))
+            Dim digitSum As Integer = 0
             If txt_dre.TextLength = 12 Then
                 For i As Integer = 3 To 12
-                    c_sum += CInt(Mid(txt_dre.Text, i, 1))
+                    digitSum += CInt(Mid(txt_dre.Text, i, 1))
                 Next
             ElseIf txt_dre.TextLength = 14 Then
                 For i As Integer = 3 To 14
-                    c_sum += CInt(Mid(txt_dre.Text, i, 1))
+                    digitSum += CInt(Mid(txt_dre.Text, i, 1))
                 Next
             End If
-            If c_sum <> l_c Then
+            If digitSum <> expectedChecksum Then
                 MsgBox("Контрольная сумма DRE ID не верна, возможно допущена ошибка в номере", MsgBoxStyle.OkOnly, "Внимание!")
                 txt_dre.Focus()
                 Exit Sub
@@ -191,15 +191,15 @@ Public Class Tricolor_Pay2
 
                 ' Each child of root is one package. A missing name, summ or comis element throws,
                 ' and rows added before it stay in the grid.
-                For Each jsonId As System.Xml.XmlNode In nodes
-                    Dim packName As String = jsonId.SelectSingleNode("name").InnerText
-                    Dim summ As Decimal = CDec(jsonId.SelectSingleNode("summ").InnerText)
-                    Dim comis As Decimal = CDec(jsonId.SelectSingleNode("comis").InnerText)
+                For Each packNode As System.Xml.XmlNode In nodes
+                    Dim packName As String = packNode.SelectSingleNode("name").InnerText
+                    Dim summ As Decimal = CDec(packNode.SelectSingleNode("summ").InnerText)
+                    Dim comis As Decimal = CDec(packNode.SelectSingleNode("comis").InnerText)
 
                     ' Values follow the designer column order: check, name, price, count 1,
                     ' commission, total, and the element name as a hidden id. Total starts as
                     ' price plus commission for one unit.
-                    dg_packList.Rows.Add(False, packName, summ, 1, comis, (comis + summ) * 1, jsonId.Name)
+                    dg_packList.Rows.Add(False, packName, summ, 1, comis, (comis + summ) * 1, packNode.Name)
 
                 Next
             End If

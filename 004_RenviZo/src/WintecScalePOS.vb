@@ -136,11 +136,11 @@ Public Class WintecScalePOS
             strW = Marshal.AllocHGlobal(20)
 
             Threading.Thread.Sleep(100)
-            Dim buf As Integer = read_standard_stdcall(strW)
+            Dim readResult As Integer = read_standard_stdcall(strW)
             PublicSub.Nlogger.Debug("Начинаю получать вес от весов")
 
             Dim str As String = Marshal.PtrToStringAnsi(strW)
-            PublicSub.Nlogger.Debug("Ответ весов: buf: " & buf & "; str: " & str)
+            PublicSub.Nlogger.Debug("Ответ весов: buf: " & readResult & "; str: " & str)
 
             'Если ВЕС - нестабильный
             If str.Substring(0, 1) = "0" Then

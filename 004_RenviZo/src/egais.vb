@@ -501,11 +501,11 @@ Public Class egais
             Dim responseStream = response.GetResponseStream
 
             Dim sr = New IO.StreamReader(responseStream)
-            Dim writesomething As String = sr.ReadToEnd()
+            Dim responseText As String = sr.ReadToEnd()
             response.Close()
-            Nlogger.Debug("Ответ отправки файла: " & writesomething)
+            Nlogger.Debug("Ответ отправки файла: " & responseText)
 
-            Return New egais.answerFromUtm With {.result = True, .answer = writesomething}
+            Return New egais.answerFromUtm With {.result = True, .answer = responseText}
         Catch wEx As Net.WebException
             Dim showMessageError As Boolean = False
             Try
@@ -999,17 +999,17 @@ Public Class egais
             For Each child As Xml.XmlNode In xml.ChildNodes(1).ChildNodes
                 ' Lowercased so the folder match ignores case. The trailing slash keeps
                 ' "/opt/out/waybill/" from matching waybill_v2 addresses.
-                Dim html = child.InnerText.ToLower
+                Dim addressLower = child.InnerText.ToLower
                 Select Case True
-                    Case html.Contains("/opt/out/waybill_v2/"),
-                         html.Contains("/opt/out/waybill/"),
-                         html.Contains("/opt/out/waybill_v3/"),
-                         html.Contains("/opt/out/waybill_v4/")
+                    Case addressLower.Contains("/opt/out/waybill_v2/"),
+                         addressLower.Contains("/opt/out/waybill/"),
+                         addressLower.Contains("/opt/out/waybill_v3/"),
+                         addressLower.Contains("/opt/out/waybill_v4/")
 
                         Nlogger.Debug("Найдена запись о накладной: " & child.InnerText)
                         wbAddress.Add(child.InnerText)
-                    Case html.Contains("/opt/out/form2reginfo/"),
-                         html.Contains("/opt/out/formbreginfo/")
+                    Case addressLower.Contains("/opt/out/form2reginfo/"),
+                         addressLower.Contains("/opt/out/formbreginfo/")
                         Nlogger.Debug("Найдена запись о справке 2: " & child.InnerText)
                         fbAddress.Add(child.InnerText)
                 End Select
@@ -1084,12 +1084,12 @@ Public Class egais
             Dim fbAddress As New List(Of String)
             Nlogger.Debug("Начинаю разбор адресов документов")
             For Each child As Xml.XmlNode In xml.ChildNodes(1).ChildNodes
-                Dim html = child.InnerText.ToLower
+                Dim addressLower = child.InnerText.ToLower
                 Select Case True
-                    Case html.Contains("/opt/out/waybill_v2/")
+                    Case addressLower.Contains("/opt/out/waybill_v2/")
                         Nlogger.Debug("Найдена запись о накладной: " & child.InnerText)
                         wbAddress.Add(child.InnerText)
-                    Case html.Contains("/opt/out/form2reginfo/")
+                    Case addressLower.Contains("/opt/out/form2reginfo/")
                         Nlogger.Debug("Найдена запись о справке 2: " & child.InnerText)
                         fbAddress.Add(child.InnerText)
                 End Select
@@ -1178,7 +1178,7 @@ Public Class egais
                     Continue For
                 End If
 
-                Dim wbDateStr As Date = wbDate.Item(0).InnerText
+                Dim wbDateValue As Date = wbDate.Item(0).InnerText
                 Dim wbNumberStr As String = wbNumber.Item(0).InnerText
                 Dim wbIdentityStr As String = wbIdentity.Item(0).InnerText
 
@@ -1220,7 +1220,7 @@ Public Class egais
                     wbVersion = 2
                 End If
                 Nlogger.Debug("waybill version: " & wbVersion)
-                Nlogger.Debug("wbDate: " & wbDateStr & "\wbNumber: " & wbNumberStr & "\wbId: " & wbIdentityStr & "\wbShipperInn:" _
+                Nlogger.Debug("wbDate: " & wbDateValue & "\wbNumber: " & wbNumberStr & "\wbId: " & wbIdentityStr & "\wbShipperInn:" _
                               & wbShipperInn & "\wbShipperKPP:" & wbShipperKpp)
 
                 Dim wbFbStr As String = String.Empty
@@ -1228,7 +1228,7 @@ Public Class egais
                 Nlogger.Debug("Ищу справку Б\2 для накладной")
                 ' All table columns are strings, so every value is compared as quoted text,
                 ' including the date string.
-                Dim selectResult = fbTable.Select("wbDate='" & wbDateStr.ToString & "' and wbNumber='" & wbNumberStr & "' and wbId='" & wbIdentityStr & "' and wbShipperINN ='" & wbShipperInn & "' and wbShipperKPP='" & wbShipperKpp & "'")
+                Dim selectResult = fbTable.Select("wbDate='" & wbDateValue.ToString & "' and wbNumber='" & wbNumberStr & "' and wbId='" & wbIdentityStr & "' and wbShipperINN ='" & wbShipperInn & "' and wbShipperKPP='" & wbShipperKpp & "'")
                 Select Case selectResult.Count
                     Case 0
                         Nlogger.Debug("Справка Б для накладной не найдена")
@@ -1415,7 +1415,7 @@ Public Class egais
                         waybillStatusText = "Статус не определен, код: " & waybillStatus
                 End Select
                 Nlogger.Debug("Добавляю строку в список накладных")
-                waybillTable.Rows.Add(wbAddr, wbFbPath, wbFbStr, wbDateStr, wbNumberStr, "ИНН:  " & wbShipperInn & "\КПП: " & wbShipperKpp & vbNewLine & wbSupplier,
+                waybillTable.Rows.Add(wbAddr, wbFbPath, wbFbStr, wbDateValue, wbNumberStr, "ИНН:  " & wbShipperInn & "\КПП: " & wbShipperKpp & vbNewLine & wbSupplier,
                                       wbSummPosition, wbSummCount, wbSummSumm, waybillStatus, waybillStatusText, wbVersion)
 
             Next

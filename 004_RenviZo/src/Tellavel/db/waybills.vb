@@ -158,7 +158,7 @@ Namespace RenviZo.tellavel.db
 
             Dim waybills As EnumerableRowCollection(Of DataRow) = Result.Tables(0).AsEnumerable
             Dim items As EnumerableRowCollection(Of DataRow) = Result.Tables(1).AsEnumerable
-            Dim payment As EnumerableRowCollection(Of DataRow) = Result.Tables(2).AsEnumerable
+            Dim paymentRows As EnumerableRowCollection(Of DataRow) = Result.Tables(2).AsEnumerable
 
             ' Timings go to Debug.WriteLine only, which is dropped from builds without the DEBUG
             ' symbol.
@@ -190,7 +190,7 @@ Namespace RenviZo.tellavel.db
             sw.Restart()
 
             'собираем платежи в список
-            For Each row As DataRow In payment
+            For Each row As DataRow In paymentRows
 
                 Dim _newPayment As New payment
 
