@@ -20,13 +20,13 @@ Public Class SalePoint
     ''' </summary>
     Private Sub poin_list_KeyDown(sender As Object, e As KeyEventArgs) Handles poin_list.KeyDown
         If (e.KeyCode = Keys.Enter) Then
-            writePointPum()
+            writeSelectedPointId()
             loadPoint()
         End If
     End Sub
 
     Private Sub poin_list_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles poin_list.MouseDoubleClick
-        writePointPum()
+        writeSelectedPointId()
         loadPoint()
     End Sub
 
@@ -35,7 +35,7 @@ Public Class SalePoint
             MsgBox("Необходимо выбрать торговую точку")
             Exit Sub
         End If
-        writePointPum()
+        writeSelectedPointId()
         loadPoint()
     End Sub
 
@@ -43,7 +43,7 @@ Public Class SalePoint
     ''' <summary>
     ''' The id is the item's Text, which is the .info file name without its extension.
     ''' </summary>
-    Private Sub writePointPum()
+    Private Sub writeSelectedPointId()
         Main.selectedPoint.id = poin_list.SelectedItems.Item(0).Text
     End Sub
 
