@@ -141,7 +141,7 @@ Public Class SalePoint
             Dim remoteControlSet As String = INIs.GetINIsetup("main", "remoteControl", remoteControl.dataPath & "\" & pointId & ".ini", False)
 
             'Получаем - включен ли удаленный контроль в конфигурационном файле TELLAVEL.Market в у нас И у точки, данные из которой в данный момент загружаем
-            Main.selectedPoint.remoteControl = CBool(CBool(CType(IIf(remoteControlSet.ToLower = "true", "1", "0"), Integer)) And CBool(CType(IIf(remoteControl.enableRemoteControl, "1", "0"), Integer)))
+            Main.selectedPoint.remoteControl = remoteControlSet.ToLower = "true" And remoteControl.enableRemoteControl
 
             ' The archive path is "<dataPath>\<id>.7z".
             Dim arcFileName As String = remoteControl.dataPath & "\" & pointId & ".7z"

@@ -77,10 +77,9 @@ Public Class SalesOrderToFtp
             ' division by zero.
             Dim d As Double = If(SumWithoutDiscount = 0, 0, 1 - CDbl(TotalSum / SumWithoutDiscount))
             ' Commas from the current-culture "N" formats are turned into dots.
-            Dim txt As String = OperationDate.ToString("yyyyMMdd") & vbTab & OperationDate.ToString("HH:mm:ss") & vbTab & _
+            Return OperationDate.ToString("yyyyMMdd") & vbTab & OperationDate.ToString("HH:mm:ss") & vbTab & _
                 Number & vbTab & PayMethod & vbTab & SumWithoutDiscount.ToString("N2").Replace(",", ".") & vbTab & _
                 ItemsQty.ToString("N0") & vbTab & d.ToString("N4").Replace(",", ".") & vbTab & TotalSum.ToString("N2").Replace(",", ".") & vbNewLine
-            Return txt
         End Function
 
         Public Sub New(_Date As Date, _number As String, _method As String, _sumWithoutDiscount As Decimal, _totalSum As Decimal, _itemsQty As Integer)

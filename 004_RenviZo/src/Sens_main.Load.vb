@@ -6,7 +6,6 @@ Partial Class Sens_main
     Inherits System.Windows.Forms.Form
 
     Private Sub Sense_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ch = True
         Try
             If Main.readOnlyMode = True Then MsgBox("Режим КАФЕ недоступен в режиме Read Only") : Close()
             If CyvaZa.main.workMode = CyvaZa.workModes.home Then MessageBox.Show("Выполнение данного действия недопустимо в режиме Дом\Офис", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning) : Me.Close() : Return
@@ -29,9 +28,7 @@ Partial Class Sens_main
             showPhotos = cafe.showPhotosOnMenu
             showStock = cafe.showStockInCafe
             salesWithZero = CyvaZa.main.allowSalesWithZero
-            ' ch is always True here, so the print button is visible exactly when printing on the
-            ' main form is not disabled.
-            cmd_print.Visible = ch Xor cafe.disablePrintOnMainForm
+            cmd_print.Visible = Not cafe.disablePrintOnMainForm
             panel_client.Visible = cafe.clientPanel
             ' Client state is reset before loadClientInfo so a new order starts with no client and
             ' no discount.

@@ -598,11 +598,10 @@ retry:
             Else
                 _clientId = -1
             End If
-            Dim forceClientInfo As Boolean = True
             loadClientInfo()
             ' recalcAllPrices is True, so every row switches to the new client's price column,
             ' including prices typed by hand.
-            Order_recalc(True, forceClientInfo)
+            Order_recalc(True, recalcAllPrices:=True)
             txt_search.Select()
         End Sub
     End Class

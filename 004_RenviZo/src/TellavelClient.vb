@@ -101,8 +101,7 @@ Public Class TellavelClient
         Dim infoArray() As Object = sendData(New networkData() With {.command = Commands.getUsersList}).data
         If IsNothing(infoArray) Then Return Nothing
         Dim userList As String = infoArray(0).ToString
-        Dim resultList = Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of RenviZo.entity.user))(userList)
-        Return resultList
+        Return Newtonsoft.Json.JsonConvert.DeserializeObject(Of List(Of RenviZo.entity.user))(userList)
     End Function
 
     Public Shared Function sendOutMoneyToServer(outSum As Decimal, comment As String, outCategory As Integer, forUser As Integer, userId As Integer) As Boolean
@@ -272,8 +271,7 @@ Public Class TellavelClient
                 PublicSub.Nlogger.Debug("Будет предпринята еще одна попытка получения данных")
             End While
             Dim infoArray = cmd.data
-            Dim serverDt = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(infoArray(0).ToString())
-            Return serverDt
+            Return Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(infoArray(0).ToString())
         Catch ex As Exception
             PublicSub.Nlogger.Error(ex, "Ошибка получения DataTable от сервера. Запрос: " & sqlQuery)
             frm_errorMsg.error("Ошибка получения DataTable от сервера", ex, False)

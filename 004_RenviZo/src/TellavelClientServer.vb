@@ -10,8 +10,7 @@ Public Class TellavelClientServer
     Public Shared Function dataToByte(dt As networkData) As Byte()
         Try
             Dim data As String = JsonConvert.SerializeObject(dt)
-            Dim comp = Compress(System.Text.Encoding.UTF8.GetBytes(data))
-            Return comp
+            Return Compress(System.Text.Encoding.UTF8.GetBytes(data))
         Catch ex As Exception
             Nlogger.Error(ex, "Ошибка сериализации данных (данные в массив байт)")
             Return Nothing
@@ -34,15 +33,13 @@ Public Class TellavelClientServer
     Public Shared Function Compress(bytes As Byte()) As Byte()
         Try
             Dim mstream As New System.IO.MemoryStream()
-            Dim i As Integer = bytes.Length
             Dim gstream As New System.IO.Compression.GZipStream(mstream, System.IO.Compression.CompressionMode.Compress)
             gstream.Write(bytes, 0, bytes.Length)
 
             ' Closing flushes the gzip footer into mstream. ToArray must come after Close or the
             ' output is truncated.
             gstream.Close()
-            Dim buff As Byte() = mstream.ToArray
-            Return buff
+            Return mstream.ToArray
         Catch ex As Exception
             Nlogger.Error(ex, "Ошибка сжатия массива байт")
             ' On failure the input comes back uncompressed.
@@ -68,8 +65,7 @@ Public Class TellavelClientServer
             End While
 
             gstream.Close()
-            Dim newbuffer As Byte() = nStream.ToArray()
-            Return newbuffer
+            Return nStream.ToArray()
 
         Catch ex As Exception
             Nlogger.Error(ex, "Ошибка распаковки массива байт")

@@ -36,7 +36,7 @@ Public Class Tricolor_Pay2
             ' name line.
             Dim userName As String = "___________________"
             If Auth_user.authSuccess Then
-                userName = Collections.userAlias(Auth_user.authUserId).ToString
+                userName = Collections.userAlias(Auth_user.authUserId)
             End If
 
             Dim settings As New FastReport.EnvironmentSettings

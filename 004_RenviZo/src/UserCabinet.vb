@@ -28,7 +28,7 @@ Public Class UserCabinet
             waitThread.IsBackground = True
             waitThread.Start()
             wait.UdpateStatusText("Подсчет заработной платы")
-            lbl_userName.Text = Collections.userAlias(userId + 1).ToString()
+            lbl_userName.Text = Collections.userAlias(userId + 1)
             'Рассчет стартового остатка
             Dim dateString As String = INIs.GetINIsetup("user" & userId, "start", CyvaZa.remoteControl.dataPath & "\salary\" & pointId & "\start.ini", False)
             ' The stored value is month.year. The "1." prefix makes it the first day under a

@@ -117,7 +117,6 @@ Public Class WintecScalePOS
     ''' </summary>
     Public Function getWeight() As Decimal
         Try
-            Dim weight As Decimal = 0
             If connect() = False Then
                 PublicSub.Nlogger.Error("Не удалось подключиться к весам")
                 ' This exception is caught below, logged and rethrown. The port is still closed in
@@ -160,8 +159,7 @@ Public Class WintecScalePOS
             weightStr = Trim(weightStr)
             ' Tare is shared, so every instance sees the last stable reading.
             Tare = str.Substring(10, 6)
-            weight = CDec(weightStr)
-            Return weight
+            Return CDec(weightStr)
 
         Catch ex As Exception
             PublicSub.Nlogger.Error(ex, "Не удалось получить вес от весов")
@@ -175,8 +173,7 @@ Public Class WintecScalePOS
 
     Private Function disconnect() As Boolean
         Try
-            Dim io As Boolean = closePort()
-            Return io
+            Return closePort()
         Catch ex As Exception
             PublicSub.Nlogger.Error(ex, "Ошибка отключения от весов")
             Return False
