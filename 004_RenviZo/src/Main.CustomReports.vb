@@ -16,7 +16,7 @@ Partial Public Class Main
     Private Sub ПользовательскиеОтчетыToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miCustomReports.Click
 
         ' A result of -1 means access is refused, so nothing else runs.
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_master, -1, False) = -1 Then
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_master, -1, False) = defs.authUserId_cancel Then
             Return
         End If
 

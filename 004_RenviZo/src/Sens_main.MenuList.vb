@@ -113,9 +113,9 @@ Partial Public Class Sens_main
                     Dim data = SQL.SQLSelect(q)
                     Dim set_status = CInt(data.Tables(0).Rows(0)(2))
 
-                    If set_status = 2 Then
+                    If set_status = tellavel.db.goodsAndCategories.goodsSetStatuses.Bundle Then
 
-                        'it is set. We will add setgoods from this set to dg
+                        'it is a bundle. We will add the goods of this bundle to dg
                         Dim tblSetItems = SQL.SQLSelect("SELECT good_id, count, discount FROM good_sets WHERE parent_id=" & good_id & " and is_deleted = 0").Tables(0)
                         For Each dr As DataRow In tblSetItems.Rows
                             Dim goodId = CInt(dr(0))
@@ -148,7 +148,7 @@ Partial Public Class Sens_main
 
                         ' Type 1 goods start at count 0 unless a count was passed in, and they
                         ' always open the count dialog below. Other types start at 1.
-                        If good_type = 1 Then
+                        If good_type = tellavel.db.goodsAndCategories.goodsTypes.weight Then
                             ' добавляем но без кол-во. не даем выбрать значение
 
                             dg_basket.Rows.Add(New Object() {good_id, goodName, price, If(goodCount <> -1, goodCount, 0), 0, 0, good_type, digits})
@@ -166,7 +166,7 @@ Partial Public Class Sens_main
 
 
                         Dim cnt As New count()
-                        If CyvaZa.main.requestCountForAllGoods Or good_type = 1 Then
+                        If CyvaZa.main.requestCountForAllGoods Or good_type = tellavel.db.goodsAndCategories.goodsTypes.weight Then
                             If Not cnt._setCount(dg_basket, cGoodName.Index, cGoodCount.Index, cGoodPrice.Index, cDigits.Index, cGoodType.Index, "",
                                                  "", isFreePrice = 1, "", False,
                                                  -1, False, useScale) Then
@@ -457,7 +457,7 @@ Partial Public Class Sens_main
     End Sub
 
     Private Sub cmd_cancel_Click(sender As Object, e As EventArgs) Handles cmd_cancel.MouseUp
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_cancelCheck, -1, True) = -1 Then
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_cancelCheck, -1, True) = defs.authUserId_cancel Then
             Debug.WriteLine("Отменена операции, недостаточно прав")
             Exit Sub
         End If

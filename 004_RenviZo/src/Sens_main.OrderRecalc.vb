@@ -266,7 +266,7 @@ start:
                 End If
                 ' -1 means access was refused. Nothing is changed in that case.
                 Dim userId As Integer = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_countDown, -1, False)
-                If userId = -1 Then Exit Sub
+                If userId = defs.authUserId_cancel Then Exit Sub
                 'требует ввести причину 
                 Dim delPrichina As String = String.Empty
                 Dim isCancelDelReason As Boolean = False
@@ -331,7 +331,7 @@ retry:
             Dim userId As Integer = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_setDiscount, -1, True)
             ' The access check comes before the selection check, so a user without rights never
             ' sees the selection warning.
-            If userId = -1 Then
+            If userId = defs.authUserId_cancel Then
                 Debug.WriteLine("Отменена операции, недостаточно прав")
                 Exit Sub
             End If
@@ -372,7 +372,7 @@ retry:
             'освобождаем скидку если метод отработал и ответ был Да
             Try
                 Dim iserId As Integer = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_setDiscount, -1, True)
-                If iserId = -1 Then
+                If iserId = defs.authUserId_cancel Then
                     Debug.WriteLine("Отменена операции, недостаточно прав")
                     Exit Sub
                 Else
@@ -589,7 +589,7 @@ retry:
             ' client it clears it. Clearing needs no access check.
             If _clientId = -1 Then
                 Dim userId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.basket_selectClient, -1, True)
-                If userId = -1 Then
+                If userId = defs.authUserId_cancel Then
                     Debug.WriteLine("Отменена операции, недостаточно прав")
                     _clientId = -1
                 Else

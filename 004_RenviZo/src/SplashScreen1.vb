@@ -726,7 +726,7 @@ Public NotInheritable Class SplashScreen1
                     If cyvaza2.Other.runScriptWithoutAuth Then
                         authSuccess = True
                     Else
-                        Auth_user.doAuth(100, "unknown")
+                        Auth_user.doAuth(User_access.all, "unknown")
                         authSuccess = Auth_user.authSuccess
                     End If
 

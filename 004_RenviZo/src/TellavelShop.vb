@@ -420,7 +420,7 @@ Public Class tellavelShop
                 If newGoodNode.SelectNodes("set").Count = 1 Then
                     Dim setNode As XmlNode = newGoodNode.SelectSingleNode("set")
                     Select Case setStatus
-                        Case 1
+                        Case tellavel.db.goodsAndCategories.goodsSetStatuses.Set
                             For Each sGood As XmlElement In setNode.ChildNodes
                                 Dim good_id As Integer = sGood.SelectSingleNode("good_id").InnerText
                                 Dim count As Decimal = xmlHelper.xmlToDec(sGood.SelectSingleNode("count").InnerText)
@@ -430,7 +430,7 @@ Public Class tellavelShop
                                 ' stock 0.
                                 SQLInsertUpdate("INSERT INTO good_sets (parent_id, good_id, count, discount, is_deleted) VALUES ('" & newId & "', '" & good_id & "'," & SummSQL(count) & ", " & SummSQL(0) & ",0)", True)
                             Next
-                        Case 2
+                        Case tellavel.db.goodsAndCategories.goodsSetStatuses.Bundle
                             For Each sGood As XmlElement In setNode.ChildNodes
                                 Dim good_id As Integer = sGood.SelectSingleNode("good_id").InnerText
                                 Dim count As Decimal = xmlHelper.xmlToDec(sGood.SelectSingleNode("count").InnerText)
@@ -438,7 +438,7 @@ Public Class tellavelShop
 
                                 SQLInsertUpdate("INSERT INTO good_sets (parent_id, good_id, count, discount, is_deleted) VALUES ('" & newId & "', '" & good_id & "'," & SummSQL(count) & ", " & SummSQL(discount) & ",0)", True)
                             Next
-                        Case 3
+                        Case tellavel.db.goodsAndCategories.goodsSetStatuses.Assortiment
                             For Each sNode As XmlElement In setNode.ChildNodes
                                 Dim modName As String = sNode.SelectSingleNode("name").InnerText
                                 SQLInsertUpdate("INSERT INTO goods_modifications (good_id, name, stock) VALUES (" & newId & ", '" & TextSQL(modName) & "', '" & SummSQL(0) & "')", True)

@@ -30,13 +30,13 @@ Public Class Users
                 ' Only the codes 10, 20, 30 and 100 get a label; any other value shows an empty
                 ' cell. Code 100 is the one the super-administrator check counts.
                 Select Case rules
-                    Case 10
+                    Case User_access.seller
                         rules_str = locate.getStr(locate.strs.продавец)
-                    Case 20
+                    Case User_access.manager
                         rules_str = locate.getStr(locate.strs.менеджер)
-                    Case 30
+                    Case User_access.admin
                         rules_str = locate.getStr(locate.strs.администратор)
-                    Case 100
+                    Case User_access.all
                         rules_str = locate.getStr(locate.strs.суперадминистратор)
                 End Select
 

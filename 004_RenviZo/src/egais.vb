@@ -861,13 +861,13 @@ Public Class egais
                 Case 1
                     w.status = entity.egais.waybillStatuses.old
                     Select Case CInt(wbInDb.Rows(0)("is_Accepted"))
-                        Case 0
+                        Case entity.egais.waybillActeptStatuses.reject
                             w.acceptStatus = entity.egais.waybillActeptStatuses.reject
                             w.statusText = "Накладная была отклонена Вами"
-                        Case 1
+                        Case entity.egais.waybillActeptStatuses.accept
                             w.acceptStatus = entity.egais.waybillActeptStatuses.accept
                             w.statusText = "Накладная была принята Вами"
-                        Case 2
+                        Case entity.egais.waybillActeptStatuses.sendedAct
                             w.acceptStatus = entity.egais.waybillActeptStatuses.sendedAct
                             w.statusText = "Для накладной был отправлен акт расхождения"
                     End Select
@@ -1317,16 +1317,16 @@ Public Class egais
                     Case 2
                         Nlogger.Debug("Проверяю внутренний статус накладной из базы")
                         Select Case waybillIsAccept
-                            Case -1
+                            Case entity.egais.waybillActeptStatuses.unknown
                                 Nlogger.Debug("Ошибка определения статуса")
                                 waybillStatusText = "Ошибка получения внутреннего статуса накладной"
-                            Case 0
+                            Case entity.egais.waybillActeptStatuses.reject
                                 Nlogger.Debug("Накладная была отклонена")
                                 waybillStatusText = "Накладная была отклонена вами"
-                            Case 1
+                            Case entity.egais.waybillActeptStatuses.accept
                                 Nlogger.Debug("Накладная была принята в базу")
                                 waybillStatusText = "Накладная была подтверждена вами"
-                            Case 2
+                            Case entity.egais.waybillActeptStatuses.sendedAct
                                 Nlogger.Debug("Для накладной был отправлен акт расхождений")
                                 waybillStatusText = "Для накладной был отправлен акт расхождений"
                         End Select
