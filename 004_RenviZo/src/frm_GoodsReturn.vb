@@ -42,10 +42,10 @@ Public Class frm_GoodsReturn
                 If _saleItem.modId <> -1 Then
                     goodName += $"[{(good.modificationsList.Where(Function(modification) modification.id = _saleItem.modId).Single.name)}]"
                 End If
-                Dim summToReturn As Decimal = alreadyReturnedItems.Sum(Function(x) x.quantity)
-                Dim countToReturn As Decimal = _saleItem.quantity - summToReturn
+                Dim alreadyReturnedCount As Decimal = alreadyReturnedItems.Sum(Function(x) x.quantity)
+                Dim countToReturn As Decimal = _saleItem.quantity - alreadyReturnedCount
                 Dim newRow As New DataGridViewRow()
-                newRow.CreateCells(dg_goodsList, _saleItem.id, good.barcode, category.name, goodName, good.extFields(1), good.extFields(2), good.extFields(3), good.extFields(4), good.extFields(5), _saleItem.quantity, countToReturn, category.digits, _saleItem.price, _saleItem.discount, summToReturn)
+                newRow.CreateCells(dg_goodsList, _saleItem.id, good.barcode, category.name, goodName, good.extFields(1), good.extFields(2), good.extFields(3), good.extFields(4), good.extFields(5), _saleItem.quantity, countToReturn, category.digits, _saleItem.price, _saleItem.discount, alreadyReturnedCount)
                 Dim columnsToFormat As Integer() = {cGoodReturnedCount.Index, cGoodCount.Index, cGoodCountToReturn.Index}
                 For Each columnIndex As Integer In columnsToFormat
                     newRow.Cells(columnIndex).Style.Format = "N" & category.digits
@@ -163,12 +163,12 @@ Public Class frm_GoodsReturn
                 Dim sum_saleSumm As Decimal = saleInfo(0)
                 Dim sum_payed As Decimal = saleInfo(1)
 
-                'key - Сумма возврата. Не должна превышать рассчитаную! Иначе можно будет удерживать деньги у клиента)
-                Dim key As Decimal = sum_payed - (sum_saleSumm - summToReturn - returnedSumm)
-                If (key > sum_payed) Then key = sum_payed
+                'refundSumm - Сумма возврата. Не должна превышать рассчитаную! Иначе можно будет удерживать деньги у клиента)
+                Dim refundSumm As Decimal = sum_payed - (sum_saleSumm - summToReturn - returnedSumm)
+                If (refundSumm > sum_payed) Then refundSumm = sum_payed
                 ' Anything under 0.01, negative values included, becomes zero so a refund is never
                 ' negative.
-                If (Convert.ToDouble(key) < 0.01) Then key = 0
+                If (Convert.ToDouble(refundSumm) < 0.01) Then refundSumm = 0
 
                 'depositToReturn - сумма балов, которые нужно вернуть
                 Dim depositToReturn As Decimal
@@ -184,8 +184,8 @@ Public Class frm_GoodsReturn
                 If (Convert.ToDouble(depositToReturn) < 0.01) Then depositToReturn = 0
 
                 'вычитаем сумму возвращаемых баллов из суммы возврата, т.к. баллы ДС в сумме товаров не учитываем
-                key -= depositToReturn
-                If (Convert.ToDouble(key) < 0.01) Then key = 0
+                refundSumm -= depositToReturn
+                If (Convert.ToDouble(refundSumm) < 0.01) Then refundSumm = 0
 
 
                 ' The local variable hides the field of the same name. Only this copy reaches
@@ -193,10 +193,10 @@ Public Class frm_GoodsReturn
                 Me.depositToReturn = depositToReturn
 
                 PublicSub.Nlogger.Debug("Сумма балов к возврату: " & depositToReturn.ToString("N4"))
-                txt_summ.Text = key.ToString("N2") 'минус списанные балы
+                txt_summ.Text = refundSumm.ToString("N2") 'минус списанные балы
 
                 lbl_info.Text = String.Empty
-                If (key < summToReturn) Then
+                If (refundSumm < summToReturn) Then
                     lbl_info.Text = "Сумма возврата меньше общей суммы стоимости товаров, т.к. продажа, вероятно, была ранее оплачена не полностью."
                 End If
 

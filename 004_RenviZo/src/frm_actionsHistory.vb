@@ -1047,18 +1047,18 @@ Public Class frm_actionsHistory
 
 
             Dim xId As Integer = dg_actionsList.SelectedRows(0).Cells(0).Value
-            Dim wo As DataRow = SQLSelect("SELECT date_time, user_id, comment, topoint_Id FROM sends WHERE id=" & xId).Tables(0).Rows(0)
-            Dim wo_date As Date = wo(0)
-            Dim wo_author_id As Integer = wo(1)
-            Dim wo_toPoint_id As String = wo(3)
-            Dim infoFile As String = CyvaZa.remoteControl.dataPath & "\" & wo_toPoint_id & ".info"
-            Dim wo_toPoint As String
+            Dim snd As DataRow = SQLSelect("SELECT date_time, user_id, comment, topoint_Id FROM sends WHERE id=" & xId).Tables(0).Rows(0)
+            Dim snd_date As Date = snd(0)
+            Dim snd_author_id As Integer = snd(1)
+            Dim snd_toPoint_id As String = snd(3)
+            Dim infoFile As String = CyvaZa.remoteControl.dataPath & "\" & snd_toPoint_id & ".info"
+            Dim snd_toPoint As String
             If IO.File.Exists(infoFile) Then
-                wo_toPoint = IO.File.ReadAllText(infoFile)
+                snd_toPoint = IO.File.ReadAllText(infoFile)
             Else
-                wo_toPoint = "Информация о точке не найдена"
+                snd_toPoint = "Информация о точке не найдена"
             End If
-            Dim wo_author As String = userName(wo_author_id, True)
+            Dim snd_author As String = userName(snd_author_id, True)
 
             Dim dra As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
             ' Unlike the write-off and inventory printouts, there is no purchase-price join and no
@@ -1098,10 +1098,10 @@ Public Class frm_actionsHistory
                 .RegisterData(dtg, "goods")
                 .SetParameterValue("CompanyName", CyvaZa.company.name)
                 .SetParameterValue("CompanyInfo", CyvaZa.company.Info)
-                .SetParameterValue("toPointName", wo_toPoint)
+                .SetParameterValue("toPointName", snd_toPoint)
                 .SetParameterValue("fromPointName", CyvaZa.company.pointName)
-                .SetParameterValue("UserName", wo_author)
-                .SetParameterValue("dateTime", wo_date)
+                .SetParameterValue("UserName", snd_author)
+                .SetParameterValue("dateTime", snd_date)
                 .SetParameterValue("waybillId", xId)
                 .Show()
                 rep.Dispose()

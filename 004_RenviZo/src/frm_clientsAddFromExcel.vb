@@ -165,28 +165,28 @@ Public Class frm_clientsAddFromExcel
 				'Получить данные и проверить соответствие перед добавлением
 
 				'ФИО покупателя
-				Dim CellCard As NPOI.SS.UserModel.ICell = iRow.GetCell(indx_nm)
+				Dim cellName As NPOI.SS.UserModel.ICell = iRow.GetCell(indx_nm)
 				'Проверяем, что ячейка не пустая
-				If IsNothing(CellCard) Then Continue For
+				If IsNothing(cellName) Then Continue For
 				'Получаем значение из строки
-				Dim cardValue = Funcs.getValueFromExcelCell(CellCard, False)
-				If IsNothing(cardValue) Then
+				Dim nameValue = Funcs.getValueFromExcelCell(cellName, False)
+				If IsNothing(nameValue) Then
 					Continue For
 				End If
-				name_client = Trim(cardValue.ToString)
+				name_client = Trim(nameValue.ToString)
 				If name_client.Length = 0 Then Continue For
 
 				Dim group_id As Integer
 
 				' Номер телефона
 				If indx_phn > -1 Then
-					Dim CellCardVis As NPOI.SS.UserModel.ICell = iRow.GetCell(indx_phn)
+					Dim cellPhone As NPOI.SS.UserModel.ICell = iRow.GetCell(indx_phn)
 					Dim visualPhoneCell As Boolean = False
-					Dim cardValueVis = Funcs.getValueFromExcelCell(CellCardVis, False)
-					If IsNothing(cardValueVis) Then
+					Dim phoneValue = Funcs.getValueFromExcelCell(cellPhone, False)
+					If IsNothing(phoneValue) Then
 						visualPhoneCell = True
 					Else
-						phone_client = Trim(cardValueVis.ToString)
+						phone_client = Trim(phoneValue.ToString)
 						If phone_client.Length = 0 Then visualPhoneCell = True
 					End If
 

@@ -213,8 +213,8 @@ Partial Public Class frm_goodCard
             ' Panels and labels are matched to extra column N by the last character of their name,
             ' so renaming these controls breaks the binding.
             For extN = 1 To 5
-                Dim lblExtFields = From ctrl In group_extColumns.Controls.OfType(Of Panel)() Where ctrl.Name.EndsWith(extN)
-                For Each panel In lblExtFields
+                Dim extPanels = From ctrl In group_extColumns.Controls.OfType(Of Panel)() Where ctrl.Name.EndsWith(extN)
+                For Each panel In extPanels
                     panel.Enabled = goodsProperty.ExtCollumnIsOn(extN)
                     For Each item In From lbl In panel.Controls.OfType(Of Label)() Where lbl.Name.EndsWith(extN)
                         item.Text = goodsProperty.ExtCollumnName(extN)

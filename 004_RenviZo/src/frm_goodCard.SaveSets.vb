@@ -91,13 +91,13 @@ Partial Public Class frm_goodCard
                     For Each row As DataGridViewRow In dg_goodsInSet.Rows
                         ' The list id is 0 for a component added since the card was opened; only
                         ' those rows are inserted.
-                        Dim goodInStockId As Integer = row.Cells(1).Value ' 0 - новый
+                        Dim setRowId As Integer = row.Cells(1).Value ' 0 - новый
                         Dim goodId As Integer = row.Cells(0).Value
                         Dim _count As Decimal = row.Cells(5).Value
                         Dim _discount As Decimal = row.Cells(4).Value
                         Dim _delete As Integer
                         If row.Visible Then _delete = 0 Else _delete = 1
-                        If goodInStockId = 0 Then
+                        If setRowId = 0 Then
                             'Новый товар, не записанный в БД
                             If _delete = 0 Then
                                 SQL.SQLInsertUpdate("INSERT INTO good_sets (parent_id, good_id, count, discount, is_deleted) VALUES (" &
@@ -107,7 +107,7 @@ Partial Public Class frm_goodCard
                                                    SummSQL(_discount) & "','0')", True)
                             End If
                         Else
-                            SQL.SQLInsertUpdate("UPDATE good_sets SET count=" & SummSQL(_count) & ", discount=" & SummSQL(_discount) & ", is_deleted=" & _delete & " WHERE id=" & goodInStockId, True)
+                            SQL.SQLInsertUpdate("UPDATE good_sets SET count=" & SummSQL(_count) & ", discount=" & SummSQL(_discount) & ", is_deleted=" & _delete & " WHERE id=" & setRowId, True)
                         End If
                     Next
                 End If

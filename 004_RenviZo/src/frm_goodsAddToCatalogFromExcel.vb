@@ -412,15 +412,15 @@ Public Class frm_goodsAddToCatalogFromExcel
                 '' категория
                 If r_groupSet.Checked Then gr = sGroupSet
                 If r_groupFromCollumn.Checked Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(groupC)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim groupCell As NPOI.SS.UserModel.ICell = r.GetCell(groupC)
+                    Dim groupEmpty As Boolean = False
+                    Dim groupValue As Object = getValueFromExcelCell(groupCell, False)
+                    If IsNothing(groupValue) Then
+                        groupEmpty = True
                     Else
-                        Dim group As String = vl_barcode.ToString
+                        Dim group As String = groupValue.ToString
                         If group.Length = 0 Then
-                            barcodeEmpty = True
+                            groupEmpty = True
                         Else
                             '' проверяем, есть ли такая категория в базе
                             Dim gr_temp As Integer = checkGoodGroupInBase(group, -1)
@@ -436,7 +436,7 @@ Public Class frm_goodsAddToCatalogFromExcel
                     End If
 
                     '' если пусто
-                    If barcodeEmpty Then
+                    If groupEmpty Then
                         If r_groupNextIfEmpty.Checked Then Continue For
                         If r_groupSetIfEmpty.Checked Then gr = sGroupSetIfEmpty
                     End If
@@ -444,174 +444,174 @@ Public Class frm_goodsAddToCatalogFromExcel
 
                 '' цена 0
                 If price0 > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(price0)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(price0)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
                         ' Val parses only a leading number with "." as the decimal mark, so
                         ' "12,50" becomes 12 and non-numeric text becomes 0. For prices and stock
                         ' only a missing value counts as empty, so text that parses to 0 keeps the
                         ' row.
-                        price_0 = Val(vl_barcode)
+                        price_0 = Val(fieldValue)
                     End If
                     ' This is a single-line nested If: the row is skipped only when the cell is
                     ' empty and the matching checkbox is ticked. The checks run in field order, so
                     ' a row can be dropped here after a new category was already created for it
                     ' above.
-                    If barcodeEmpty Then If chk_price0NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_price0NextIfEmpty.Checked Then Continue For
                 End If
 
                 '' цена 1
                 If price1 > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(price1)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(price1)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        price_1 = Val(vl_barcode)
+                        price_1 = Val(fieldValue)
                     End If
-                    If barcodeEmpty Then If chk_price1NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_price1NextIfEmpty.Checked Then Continue For
                 End If
 
                 '' цена 2
                 If price2 > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(price2)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(price2)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        price_2 = Val(vl_barcode)
+                        price_2 = Val(fieldValue)
                     End If
-                    If barcodeEmpty Then If chk_price2NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_price2NextIfEmpty.Checked Then Continue For
                 End If
 
                 '' цена 3
                 If price3 > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(price3)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(price3)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        price_3 = Val(vl_barcode)
+                        price_3 = Val(fieldValue)
                     End If
-                    If barcodeEmpty Then If chk_price3NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_price3NextIfEmpty.Checked Then Continue For
                 End If
 
                 '' цена c
                 If priceC > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(priceC)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(priceC)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        price_c = Val(vl_barcode)
+                        price_c = Val(fieldValue)
                     End If
-                    If barcodeEmpty Then If chk_priceCNextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_priceCNextIfEmpty.Checked Then Continue For
                 End If
 
                 '' остаток
                 If countC > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(countC)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(countC)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        count = Val(vl_barcode)
+                        count = Val(fieldValue)
                     End If
-                    If barcodeEmpty Then If chk_countNextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_countNextIfEmpty.Checked Then Continue For
                 End If
 
                 '' комментарий
                 If commentC > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(commentC)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(commentC)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
                         ' For text fields an empty string counts as empty too, unlike the numeric
                         ' fields above.
-                        comment = vl_barcode.ToString
-                        If comment.Length = 0 Then barcodeEmpty = True
+                        comment = fieldValue.ToString
+                        If comment.Length = 0 Then fieldEmpty = True
                     End If
-                    If barcodeEmpty Then If chk_commentNextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_commentNextIfEmpty.Checked Then Continue For
                 End If
 
                 '' доп.поле 1
                 If ext1C > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(ext1C)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(ext1C)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        ext1 = vl_barcode.ToString
-                        If ext1.Length = 0 Then barcodeEmpty = True
+                        ext1 = fieldValue.ToString
+                        If ext1.Length = 0 Then fieldEmpty = True
                     End If
-                    If barcodeEmpty Then If chk_ext1NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_ext1NextIfEmpty.Checked Then Continue For
                 End If
 
                 ''  доп.поле2
                 If ext2C > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(ext2C)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(ext2C)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        ext2 = vl_barcode.ToString
-                        If ext2.Length = 0 Then barcodeEmpty = True
+                        ext2 = fieldValue.ToString
+                        If ext2.Length = 0 Then fieldEmpty = True
                     End If
-                    If barcodeEmpty Then If chk_ext2NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_ext2NextIfEmpty.Checked Then Continue For
                 End If
 
                 ''  доп.поле 3
                 If ext3C > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(ext3C)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(ext3C)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        ext3 = vl_barcode.ToString
-                        If ext3.Length = 0 Then barcodeEmpty = True
+                        ext3 = fieldValue.ToString
+                        If ext3.Length = 0 Then fieldEmpty = True
                     End If
-                    If barcodeEmpty Then If chk_ext3NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_ext3NextIfEmpty.Checked Then Continue For
                 End If
 
                 ''  доп.поле 4
                 If ext4C > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(ext4C)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(ext4C)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        ext4 = vl_barcode.ToString
-                        If ext4.Length = 0 Then barcodeEmpty = True
+                        ext4 = fieldValue.ToString
+                        If ext4.Length = 0 Then fieldEmpty = True
                     End If
-                    If barcodeEmpty Then If chk_ext4NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_ext4NextIfEmpty.Checked Then Continue For
                 End If
 
                 ''  доп.поле 5
                 If ext5C > -1 Then
-                    Dim c_barcode As NPOI.SS.UserModel.ICell = r.GetCell(ext5C)
-                    Dim barcodeEmpty As Boolean = False
-                    Dim vl_barcode As Object = getValueFromExcelCell(c_barcode, False)
-                    If IsNothing(vl_barcode) Then
-                        barcodeEmpty = True
+                    Dim fieldCell As NPOI.SS.UserModel.ICell = r.GetCell(ext5C)
+                    Dim fieldEmpty As Boolean = False
+                    Dim fieldValue As Object = getValueFromExcelCell(fieldCell, False)
+                    If IsNothing(fieldValue) Then
+                        fieldEmpty = True
                     Else
-                        ext5 = vl_barcode.ToString
-                        If ext5.Length = 0 Then barcodeEmpty = True
+                        ext5 = fieldValue.ToString
+                        If ext5.Length = 0 Then fieldEmpty = True
                     End If
-                    If barcodeEmpty Then If chk_ext5NextIfEmpty.Checked Then Continue For
+                    If fieldEmpty Then If chk_ext5NextIfEmpty.Checked Then Continue For
                 End If
 
                 '' создаем название
@@ -820,11 +820,11 @@ Public Class frm_goodsAddToCatalogFromExcel
             Dim t As String = cmo_template.Text
             Dim path As String = templatesPath & "\" & t & ".xml"
 
-            Dim cmo() As RadioButton = {r_activeSheet, r_selectedSheet,
+            Dim radios() As RadioButton = {r_activeSheet, r_selectedSheet,
                                           r_barcodeAutoGenerate, r_barcodeNextIfEmpty, r_barcodeSetEmptyIfEmpty,
                                           r_groupAddToBaseIfNew, r_groupFromCollumn, r_groupNextIfEmpty, r_groupSet, r_groupSetIfEmpty, r_groupSetIfNew}
 
-            For Each r As RadioButton In cmo
+            For Each r As RadioButton In radios
                 Dim d As String = getSetup("Main", r.Name, path, False)
                 ' A value of "ERROR" unchecks the button, so a group whose keys are all missing
                 ' may end with none of its buttons checked.

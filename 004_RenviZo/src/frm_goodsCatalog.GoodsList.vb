@@ -67,14 +67,14 @@ Partial Public Class frm_goodsCatalog
                 Dim gPrice3 As Decimal = dr(9)
                 Dim gPrice4 As Decimal = dr("price4")
                 Dim gPrice5 As Decimal = dr("price5")
-                Dim gext1 As Decimal = dr(10)
-                Dim gext2 As String = dr(11).ToString
-                Dim gext3 As String = dr(12).ToString
-                Dim gext4 As String = dr(13).ToString
-                Dim gext5 As String = dr(14).ToString
-                Dim gSet_status As String = dr(15).ToString
-                Dim gGoodGrouop As Integer = dr(16)
-                Dim ggGroupType As Integer = dr(17)
+                Dim gPriceC As Decimal = dr(10)
+                Dim gExt1 As String = dr(11).ToString
+                Dim gExt2 As String = dr(12).ToString
+                Dim gExt3 As String = dr(13).ToString
+                Dim gExt4 As String = dr(14).ToString
+                Dim gExt5 As String = dr(15).ToString
+                Dim gSetStatus As Integer = dr(16)
+                Dim gGoodsType As Integer = dr(17)
                 Dim gInPrice As Decimal = dr(18)
                 Dim gInPriceLast As Decimal = dr(19)
                 Dim gMinStock As Decimal = dr("minStock")
@@ -84,27 +84,27 @@ Partial Public Class frm_goodsCatalog
 
                 ' The values must follow the grid's column order. The image slot stays Nothing and
                 ' is filled below only when the image column is shown.
-                gr.CreateCells(Me.dg_goodsList, gID, gBarCode, gGroup_name, gName, gext2, gext3, gext4, gext5, gSet_status, gStock, gPrice, gPrice1, gPrice2,
-                               gPrice3, gext1, gInPriceLast, gComment, gPrice4, gPrice5, Nothing, gMinStock)
+                gr.CreateCells(Me.dg_goodsList, gID, gBarCode, gGroup_name, gName, gExt1, gExt2, gExt3, gExt4, gExt5, gStock, gPrice, gPrice1, gPrice2,
+                               gPrice3, gPriceC, gInPriceLast, gComment, gPrice4, gPrice5, Nothing, gMinStock)
                 ' The digits column sets the number format of both the count and the minimum-stock
                 ' cells.
-                Dim gnt As Integer = CType(dr(6), Integer)
-                gr.Cells(Me.cGoodCount.Index).Style.Format = countFormat(gnt)
-                gr.Cells(Me.cGoodMinStock.Index).Style.Format = countFormat(gnt)
+                Dim gDigits As Integer = CType(dr(6), Integer)
+                gr.Cells(Me.cGoodCount.Index).Style.Format = countFormat(gDigits)
+                gr.Cells(Me.cGoodMinStock.Index).Style.Format = countFormat(gDigits)
                 If cGoodImage.Visible Then
                     gr.Cells(Me.cGoodImage.Index).Value = frm_goodImage.getGoodImage(gID)
                 End If
                 goodslst.Add(gr)
-                ' Only group 0 or 3 is split by type; every other group goes to Complects. Type 2
+                ' Only set status 0 or 3 is split by type; every other status goes to Complects. Type 2
                 ' adds only to the name count, and types outside 0 to 6 are not totalled at all.
                 ' The status labels show only the Goods totals.
-                If gGoodGrouop = 0 Or gGoodGrouop = 3 Then
-                    Select Case ggGroupType
+                If gSetStatus = 0 Or gSetStatus = 3 Then
+                    Select Case gGoodsType
                         Case 0, 1, 4, 5, 6
                             Goods.count += gStock
                             ' For type 5 with this setting on, value is price × stock × 10, e.g. 3
                             ' × 2 × 10 = 60 instead of 6.
-                            If ggGroupType = 5 And draftBeerConv Then
+                            If gGoodsType = 5 And draftBeerConv Then
                                 Goods.summ += gPrice * gStock * 10
                             Else
                                 Goods.summ += gPrice * gStock
