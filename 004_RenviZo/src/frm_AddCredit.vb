@@ -42,7 +42,7 @@ Public Class frm_AddCredit
         End Try
     End Sub
 
-    Private Sub frm_AddCredit_Load1(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_AddCredit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.BackColor = CyvaZa.design.backColor
 
         locate.translateForm(Me, Nothing)
@@ -51,7 +51,7 @@ Public Class frm_AddCredit
         txt_comm.Clear()
     End Sub
 
-    Private Sub frm_AddCredit_Load(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub frm_AddCredit_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' A client preset by the caller cannot be changed here.
         If _clientId = -1 Then
             lbl_other.Enabled = True

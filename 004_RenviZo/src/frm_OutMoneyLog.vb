@@ -80,7 +80,7 @@ Public Class frm_OutMoneyLog
         End Try
     End Sub
 
-    Sub out_money_today_Load() Handles MyBase.Load
+    Sub frm_OutMoneyLog_Load() Handles MyBase.Load
         Me.BackColor = CyvaZa.design.backColor
         translateForm(Me, lbl_out_count, lbl_out_summ)
         setButtonStyle(Nothing, Nothing, New Button() {cmd_add, cmd_delete, cmd_edit}, Nothing)

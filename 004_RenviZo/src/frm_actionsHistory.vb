@@ -1161,14 +1161,14 @@ Public Class frm_actionsHistory
     ''' Reloads on drop-down close, not on every index change, and only in the client orders
     ''' journal.
     ''' </summary>
-    Private Sub cmo_status_Click(sender As Object, e As EventArgs) Handles cmo_status.DropDownClosed
+    Private Sub cmo_status_DropDownClosed(sender As Object, e As EventArgs) Handles cmo_status.DropDownClosed
         Select Case currentAction
             Case frm_goodsListForActions.actionsWithGoods.clientOrder
                 loadClientOrders()
         End Select
     End Sub
 
-    Private Sub miPrintCashMemo_Click(sender As Object, e As EventArgs) Handles miPrintAllOrders.Click
+    Private Sub miPrintAllOrders_Click(sender As Object, e As EventArgs) Handles miPrintAllOrders.Click
         printClientOrders()
     End Sub
 
@@ -1179,7 +1179,7 @@ Public Class frm_actionsHistory
     ''' <summary>
     ''' Double-click opens the order card, and only in the client orders journal.
     ''' </summary>
-    Private Sub dg_actionsList_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dg_actionsList.CellDoubleClick
+    Private Sub dg_actionsList_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dg_actionsList.CellDoubleClick
         If currentAction <> frm_goodsListForActions.actionsWithGoods.clientOrder Then Exit Sub
         cmd_edit_Click(Nothing, Nothing)
     End Sub

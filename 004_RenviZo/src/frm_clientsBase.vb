@@ -480,7 +480,7 @@ Public Class frm_clientsBase
         Threading.Thread.Sleep(300)
     End Sub
 
-    Private Sub cmd_search_Click_1(sender As Object, e As EventArgs) Handles cmd_filter.Click
+    Private Sub cmd_filter_Click(sender As Object, e As EventArgs) Handles cmd_filter.Click
         Dim value As Boolean = True
         ' Xor with True flips the current state, so each click shows or hides the filter panel.
         SplitContainer1.Panel1Collapsed = SplitContainer1.Panel1Collapsed Xor value

@@ -168,10 +168,7 @@ again:
         If dg_list2.SelectedRows.Count = 1 Then dg_list2.SelectedRows.Item(0).Cells(cChk.Index).Value = Litr Xor CBool(dg_list2.SelectedRows.Item(0).Cells(cChk.Index).Value)
     End Sub
 
-    ''' <summary>
-    ''' Bound to MouseUp, not Click.
-    ''' </summary>
-    Private Sub cmd_ok_Click(sender As System.Object, e As System.EventArgs) Handles cmd_save.MouseUp
+    Private Sub cmd_save_MouseUp(sender As System.Object, e As System.EventArgs) Handles cmd_save.MouseUp
         Try
             ' Both lists must hold at least one row. Otherwise the user is warned and nothing is
             ' written.
@@ -227,7 +224,7 @@ again:
         End Try
     End Sub
 
-    Private Sub cmd_cancel_Click(sender As System.Object, e As System.EventArgs) Handles cmd_cancel.MouseUp
+    Private Sub cmd_cancel_MouseUp(sender As System.Object, e As System.EventArgs) Handles cmd_cancel.MouseUp
         Me.Close()
     End Sub
 

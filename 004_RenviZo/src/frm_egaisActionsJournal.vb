@@ -4,7 +4,7 @@ Imports System.Xml
 Namespace RenviZo
 Public Class frm_egaisActionsJournal
 
-    Private Sub cmd_edit_Click(sender As Object, e As EventArgs) Handles cmd_update.Click
+    Private Sub cmd_update_Click(sender As Object, e As EventArgs) Handles cmd_update.Click
         loadInfo()
     End Sub
 

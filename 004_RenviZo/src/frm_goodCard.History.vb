@@ -337,7 +337,7 @@ Partial Public Class frm_goodCard
 
     End Sub
 
-    Private Sub txt_stock_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_price3.KeyPress, txt_price2.KeyPress, txt_price1.KeyPress, txt_price.KeyPress, txt_priceC.KeyPress, txt_lastInPrice.KeyPress, txt_price5.KeyPress, txt_price4.KeyPress, txt_minPrice.KeyPress, txt_certNominal.KeyPress, txt_certPrice.KeyPress
+    Private Sub txt_price_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_price3.KeyPress, txt_price2.KeyPress, txt_price1.KeyPress, txt_price.KeyPress, txt_priceC.KeyPress, txt_lastInPrice.KeyPress, txt_price5.KeyPress, txt_price4.KeyPress, txt_minPrice.KeyPress, txt_certNominal.KeyPress, txt_certPrice.KeyPress
         ' Price fields pass the same arguments as quantity fields except the last: 2 here, 4 for
         ' quantities.
         e.Handled = CheckValues.numericInTextbox(sender, e, 9, False, 2)

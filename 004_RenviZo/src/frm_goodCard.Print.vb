@@ -189,11 +189,10 @@ Partial Public Class frm_goodCard
 #End Region
 
     ''' <summary>
-    ''' Despite the name, this runs on mouse hover, not on focus. Indices 1 and 2 are sets and 3 is
-    ''' a good with modifications. Their stock is derived, so only a warning is shown and the
-    ''' new-good hint is skipped.
+    ''' Indices 1 and 2 are sets and 3 is a good with modifications. Their stock is derived, so only a
+    ''' warning is shown and the new-good hint is skipped.
     ''' </summary>
-    Private Sub txt_stock_GotFocus(sender As Object, e As System.EventArgs) Handles txt_stock.MouseHover
+    Private Sub txt_stock_MouseHover(sender As Object, e As System.EventArgs) Handles txt_stock.MouseHover
         If cmo_setStatus.SelectedIndex = 1 Or cmo_setStatus.SelectedIndex = 2 Then
             Funcs.showTip("Изменение остатка для комплекта недопустимо", "Для комплектов изменение остатка недопустимо, остаток рассчитывается автоматически," & vbNewLine &
                     "исходя из количества товаров, входящих в его состав.", txt_stock, ToolTipIcon.Warning, manual:=False, position:=Funcs.TipPosition.bottom)
@@ -213,14 +212,11 @@ Partial Public Class frm_goodCard
         End If
     End Sub
 
-    Private Sub txt_name_GotFocus(sender As Object, e As System.EventArgs) Handles txt_name.MouseHover
+    Private Sub txt_name_MouseHover(sender As Object, e As System.EventArgs) Handles txt_name.MouseHover
         Funcs.showTip("Наименование товара", "Введите в это поле название товара. Например 'Телевизор Samsung HD-1277UDH'", txt_name, ToolTipIcon.Info, manual:=True, position:=Funcs.TipPosition.bottom)
     End Sub
 
-    ''' <summary>
-    ''' Runs on mouse hover, not on text change.
-    ''' </summary>
-    Private Sub txt_barcode_TextChanged(sender As Object, e As System.EventArgs) Handles txt_barcode.MouseHover
+    Private Sub txt_barcode_MouseHover(sender As Object, e As System.EventArgs) Handles txt_barcode.MouseHover
         Funcs.showTip("Штрих-код", "Отсканируйте штрих-код или введите его вручную. Можно указать несколько штрих-кодов через пробел." & vbNewLine & "Если у товара нет штрих-кода, оставьте пустым или сгенерируйте с помощью кнопки справа.", txt_barcode, ToolTipIcon.Info, manual:=True, position:=Funcs.TipPosition.bottom)
     End Sub
 
@@ -228,7 +224,7 @@ Partial Public Class frm_goodCard
         Funcs.showTip("Категория товара", "Нажмите, чтобы выбрать категорию для Вашего товара. От выбранной категории " & vbNewLine & "могут зависеть свойства товара, например, количество знаков после запятой.", cmd_category, ToolTipIcon.Info, manual:=True, position:=Funcs.TipPosition.bottom)
     End Sub
 
-    Private Sub txt_price_HandleCreated(sender As Object, e As System.EventArgs) Handles txt_price.MouseHover
+    Private Sub txt_price_MouseHover(sender As Object, e As System.EventArgs) Handles txt_price.MouseHover
         ' For set status 2 the price is derived from the items in the set, so the usual
         ' retail-price hint is replaced by a warning.
         If cmo_setStatus.SelectedIndex = 2 Then
@@ -244,7 +240,7 @@ Partial Public Class frm_goodCard
     ''' Resets the waybill flag on close so it does not carry over if the same form instance is
     ''' shown again.
     ''' </summary>
-    Private Sub frm_goodCard_Closing() Handles Me.Closed
+    Private Sub frm_goodCard_Closed() Handles Me.Closed
         Me.fromWaybill = False
     End Sub
 

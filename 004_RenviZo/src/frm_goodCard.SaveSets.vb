@@ -376,7 +376,7 @@ Partial Public Class frm_goodCard
         End Try
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmd_discountInSet.Click
+    Private Sub cmd_discountInSet_Click(sender As Object, e As EventArgs) Handles cmd_discountInSet.Click
         ' Columns are passed by position (2, 3, 4, 5) and must match the grid layout.
         frm_goodDiscount._setDiscount(Me.dg_goodsInSet, 2, 3, 4, 5)
         reCalcGoodsInSet()
