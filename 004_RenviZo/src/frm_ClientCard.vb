@@ -66,7 +66,7 @@ Public Class frm_ClientCard
                 _autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clients_add, _autheredUserId, False)
                 ' A result of -1 means access was refused, and the form closes before any data is
                 ' shown.
-                If _autheredUserId = -1 Then Call Me.Close() : Exit Sub
+                If _autheredUserId = defs.authUserId_cancel Then Call Me.Close() : Exit Sub
 
                 cmd_ok.Text = locate.getStr(locate.strs.добавить)
 
@@ -74,7 +74,7 @@ Public Class frm_ClientCard
             Else
                 '' we are changing previously written account
                 _autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clients_edit, _autheredUserId, False)
-                If _autheredUserId = -1 Then Call Me.Close() : Exit Sub
+                If _autheredUserId = defs.authUserId_cancel Then Call Me.Close() : Exit Sub
 
                 cmd_ok.Text = locate.getStr(locate.strs.сохранить)
 

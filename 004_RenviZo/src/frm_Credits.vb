@@ -169,7 +169,7 @@ Public Class frm_Credits
 
             ' Method 0 is the only one counted into the cash box and entered into the register as
             ' cash. -1 from the selector means cancelled.
-            Dim payMethod As Integer = 0
+            Dim payMethod As Integer = entity.paymentMerhods.cash
             If CyvaZa.main.useExtPayMethods Then
                 payMethod = frm_WalletSelect._getPayMethod : If payMethod = -1 Then Exit Sub
             End If
@@ -217,7 +217,7 @@ Public Class frm_Credits
             Else
                 ' Without that receipt path, only cash payments reach the register, as a money
                 ' input.
-                If payMethod = 0 Then
+                If payMethod = entity.paymentMerhods.cash Then
                     If isKkmProsessing = True AndAlso frm_moneyInput.inputMoneyInKKM(inputSumm) = False Then MessageBox.Show("Платеж  не удалось зафиксировать в ККМ.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
             End If
@@ -239,7 +239,7 @@ Public Class frm_Credits
                 SQLInsertUpdate("INSERT INTO sales_payments (sale_id, date_time, summ, method, user_id, is_deleted, section_id) VALUES ({0}, {1}, {2}, {3}, {4}, 0, {5})".f(saleId, dateSQL(Now()), SummSQL(summ), payMethod, userId, sectionId), True)
                 ' The cash box balance is tracked per section, and only cash payments are added to
                 ' it.
-                If payMethod = 0 Then CyvaZa.main.moneyInBox(sectionId) += summ
+                If payMethod = entity.paymentMerhods.cash Then CyvaZa.main.moneyInBox(sectionId) += summ
                 Return True
             End SyncLock
         Catch ex As Exception

@@ -415,10 +415,10 @@ Public Class frm_GoodsReturn
 
             ' A result of -1 means the user is not allowed to make the return or cancelled the
             ' access check.
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_return, -1, False) = -1 Then Exit Sub
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_return, -1, False) = defs.authUserId_cancel Then Exit Sub
 
             Dim d_userId As Integer = Auth_user.authUserId
-            Dim d_payMethod As Integer = 0
+            Dim d_payMethod As Integer = entity.paymentMerhods.cash
 
             If CyvaZa.main.useExtPayMethods Then
                 d_payMethod = frm_WalletSelect._getPayMethod()
@@ -456,7 +456,7 @@ Public Class frm_GoodsReturn
             ' The cash in the register is checked only for a cash refund (method 0) on a fiscal
             ' receipt. If the cashier continues, printing is skipped but the return is still
             ' saved.
-            If d_payMethod = 0 And nonFiscalDoc = 0 And CyvaZa.devices.receiptPrinter.isKKm Then
+            If d_payMethod = entity.paymentMerhods.cash And nonFiscalDoc = 0 And CyvaZa.devices.receiptPrinter.isKKm Then
                 Dim sK As Decimal = kkmPrinters.getSummInKKM()
                 If sK < summ Then
                     If MessageBox.Show("Возврат будет выполнен и зафиксирован в программе, но не может быть зафиксирован в ККМ, т.к. в ККМ недостаточно средств для выдачи. " + vbNewLine + vbNewLine +
@@ -486,7 +486,7 @@ Public Class frm_GoodsReturn
             ' The money part is always added, even when it is zero.
             m_goodsReturn.paymentListToReturn.Add(New goodsReturn.returnPayment() With {.summ = summ, .payMethod = d_payMethod})
             ' Bonus points are returned as a separate payment with method 3, after the money part.
-            If depositToReturn > 0 Then m_goodsReturn.paymentListToReturn.Add(New goodsReturn.returnPayment() With {.summ = depositToReturn, .payMethod = 3})
+            If depositToReturn > 0 Then m_goodsReturn.paymentListToReturn.Add(New goodsReturn.returnPayment() With {.summ = depositToReturn, .payMethod = entity.paymentMerhods.bonus})
 
             For Each goodToReturn As DataGridViewRow In dg_goodsList.Rows
                 If goodToReturn.Visible Then
@@ -793,7 +793,7 @@ Public Class frm_GoodsReturn
                             Dim _goodType As Integer = SQL.SQLSelect("SELECT goods_type FROM all_goods WHERE id=" & _goodId).Tables(0).Rows(0)("goods_type")
                             ' With stockDraftBeerInDal on, goods of type 5 go back to stock at a
                             ' tenth of the returned count. Example: returning 5 adds 0.5.
-                            If _goodType = 5 Then _addToStock = _returnItem.countToReturn / 10
+                            If _goodType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then _addToStock = _returnItem.countToReturn / 10
                         End If
 
                         Funcs.AddToGoodStock(_goodId, _addToStock, Funcs.parentAtionsType.sale_return, returnItemId, _modId)
@@ -815,7 +815,7 @@ Public Class frm_GoodsReturn
 
                         ' Only cash (method 0) lowers the in-memory amount for the section; other
                         ' methods leave it unchanged.
-                        If _paymentToReturn.payMethod = 0 Then CyvaZa.main.moneyInBox(data.sectionId) -= _paymentToReturn.summ
+                        If _paymentToReturn.payMethod = entity.paymentMerhods.cash Then CyvaZa.main.moneyInBox(data.sectionId) -= _paymentToReturn.summ
                     Next
 
                     SQL.SQlcommit()

@@ -7,17 +7,17 @@ Public Class frm_WalletSelect
     Dim pay_metod As Integer = -1
 
     Private Sub payNal() Handles cmd_nal.Click
-        pay_metod = 0
+        pay_metod = entity.paymentMerhods.cash
         Me.Close()
     End Sub
 
     Private Sub payCard() Handles cmd_card.Click
-        pay_metod = 1
+        pay_metod = entity.paymentMerhods.card
         Me.Close()
     End Sub
 
     Private Sub payNonNal() Handles cmd_non_nal.Click
-        pay_metod = 2
+        pay_metod = entity.paymentMerhods.nonCash
         Me.Close()
     End Sub
 
@@ -44,8 +44,8 @@ Public Class frm_WalletSelect
     Private Sub frm_WalletSelect_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Control = True Then
             Select Case e.KeyValue
-                ' 13 is Enter, so Ctrl+Enter also picks cash.
-                Case Keys.D1, Keys.NumPad1, 13
+                ' Ctrl+Enter also picks cash.
+                Case Keys.D1, Keys.NumPad1, Keys.Enter
                     payNal()
                 Case Keys.D2, Keys.NumPad2
                     payCard()

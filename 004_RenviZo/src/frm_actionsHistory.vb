@@ -53,18 +53,18 @@ Public Class frm_actionsHistory
 
             Select Case currentAction
                 Case frm_goodsListForActions.actionsWithGoods.writeOff
-                    If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.writeOff_journal, -1, False) = -1 Then Return
+                    If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.writeOff_journal, -1, False) = defs.authUserId_cancel Then Return
                     loadWriteOffs()
 
                 Case frm_goodsListForActions.actionsWithGoods.moveToOtherPoint
-                    If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.move_journal, -1, False) = -1 Then Return
+                    If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.move_journal, -1, False) = defs.authUserId_cancel Then Return
                     miRepeateMove.Visible = True
                     miRepeateMove.Text = locate.getStr(locate.strs.повторитьОтправку)
                     cmd_menu.Visible = True
                     loadSends()
 
                 Case frm_goodsListForActions.actionsWithGoods.inventory
-                    If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.inventarisation_journal, -1, False) = -1 Then Return
+                    If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.inventarisation_journal, -1, False) = defs.authUserId_cancel Then Return
                     loadInventories()
                     cmd_edit.Visible = True
                     cmd_edit.BackgroundImage = My.Resources.ic_play
@@ -77,7 +77,7 @@ Public Class frm_actionsHistory
                     ' The authorised user id is kept and passed back into the add, edit and delete
                     ' checks for orders.
                     _authUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clientsOrders_journal, -1, False)
-                    If _authUserId = -1 Then Return
+                    If _authUserId = defs.authUserId_cancel Then Return
                     cmd_edit.Visible = True
                     g_clientSelect.Visible = True
                     panel_ordersFilter.Visible = True
@@ -476,7 +476,7 @@ Public Class frm_actionsHistory
             Case frm_goodsListForActions.actionsWithGoods.clientOrder
                 If Not canDoIt(False, False) Then Exit Sub
                 _authUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clientsOrders_add, _authUserId, False)
-                If _authUserId = -1 Then Exit Sub
+                If _authUserId = defs.authUserId_cancel Then Exit Sub
                 Dim frm As New frm_orderCard With {._orderId = -1}
                 frm.ShowDialog()
                 ' The list is reloaded only while clientOrder is Nothing; otherwise this form
@@ -513,7 +513,7 @@ Public Class frm_actionsHistory
                 Case frm_goodsListForActions.actionsWithGoods.clientOrder
                     If Not canDoIt(False, False) Then Exit Sub
                     _authUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clientsOrders_edit, _authUserId, False)
-                    If _authUserId = -1 Then Exit Sub
+                    If _authUserId = defs.authUserId_cancel Then Exit Sub
                     Dim xId As Integer = dg_actionsList.SelectedRows(0).Cells(cId.Index).Value
                     Dim frm As New frm_orderCard With {._orderId = xId}
                     frm.ShowDialog()
@@ -568,7 +568,7 @@ Public Class frm_actionsHistory
                 Case frm_goodsListForActions.actionsWithGoods.clientOrder
                     If Not canDoIt(False, False) Then Exit Sub
                     _authUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clientsOrders_delete, _authUserId, False)
-                    If _authUserId = -1 Then Exit Sub
+                    If _authUserId = defs.authUserId_cancel Then Exit Sub
                     Dim d As DialogResult = MessageBox.Show("Удалить " & dg_actionsList.SelectedRows.Count & " заказов?", "TELLAVEL.Market - " & Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     If Not d = Windows.Forms.DialogResult.Yes Then Exit Sub
                     deleteClientOrders()
@@ -673,7 +673,7 @@ Public Class frm_actionsHistory
                 ' (12.50 prints as 125.00). Write-off and transfer printouts use the same factor.
                 If dra Then
                     Dim typ As Integer = row("goods_type")
-                    If typ = 5 Then
+                    If typ = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then
                         p1 *= 10
                     End If
                 End If
@@ -746,7 +746,7 @@ Public Class frm_actionsHistory
     ''' </summary>
     Private Sub deleteInventory(ByVal invId As Integer)
         Try
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.inventarisation_delete, -1, False) = -1 Then Exit Sub
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.inventarisation_delete, -1, False) = defs.authUserId_cancel Then Exit Sub
             Dim inventoryDetail As DataTable = SQLSelect("SELECT is_complete FROM inventories WHERE id=" & invId).Tables(0)
             Dim isComplete As Boolean = CInt(inventoryDetail.Rows(0)(0)) = 1
             If isComplete Then
@@ -841,7 +841,7 @@ Public Class frm_actionsHistory
                 End If
                 If dra Then
                     Dim typ As Integer = row("goods_type")
-                    If typ = 5 Then
+                    If typ = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then
                         pr *= 10
                     End If
                 End If
@@ -931,7 +931,7 @@ Public Class frm_actionsHistory
     End Sub
     Private Sub deleteWriteOffs()
         Try
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.writeOff_delete, -1, False) = -1 Then Exit Sub
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.writeOff_delete, -1, False) = defs.authUserId_cancel Then Exit Sub
             ' All selected write-offs are deleted and their quantities returned in one
             ' transaction. Any failure rolls back the whole batch.
             SQLbegin()
@@ -966,7 +966,7 @@ Public Class frm_actionsHistory
     ''' </summary>
     Private Sub deleteMoves()
         Try
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.move_delete, -1, False) = -1 Then Exit Sub
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.move_delete, -1, False) = defs.authUserId_cancel Then Exit Sub
             SQLbegin()
             For Each row As DataGridViewRow In dg_actionsList.SelectedRows
                 Dim xId As Integer = row.Cells(0).Value
@@ -1078,7 +1078,7 @@ Public Class frm_actionsHistory
 
                 If dra Then
                     Dim typ As Integer = row("goods_type")
-                    If typ = 5 Then
+                    If typ = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then
                         pr *= 10
                     End If
                 End If

@@ -11,7 +11,7 @@ Public Class frm_clientsAddFromExcel
 
 	Private Sub frm_clientsAddFromExcel_Load(sender As Object, e As EventArgs) Handles Me.Load
 		'Проверить наличие доступа
-		If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clients_add, -1, False) = -1 Then
+		If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clients_add, -1, False) = defs.authUserId_cancel Then
 			Me.Close()
 			Exit Sub
 		End If

@@ -29,7 +29,7 @@ Public Class frm_clientsBase
         ' -1 means access to the list was refused. The same user id is passed on to the card and
         ' delete checks.
         _autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clients_list, -1, False)
-        If _autheredUserId = -1 Then
+        If _autheredUserId = defs.authUserId_cancel Then
             Me.Close()
             Exit Sub
         End If
@@ -346,7 +346,7 @@ Public Class frm_clientsBase
             ' The user is asked for clients_delete rights and may switch user. The stored id is
             ' replaced, so -1 also ends later access.
             _autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.clients_delete, _autheredUserId, False)
-            If _autheredUserId = -1 Then Exit Sub
+            If _autheredUserId = defs.authUserId_cancel Then Exit Sub
 
             Dim answer As DialogResult = MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.выУвереныЧтоХотитеУдалить0Записей), RowsCount),
                                                          "TELLAVEL.Market - " & Me.Text,

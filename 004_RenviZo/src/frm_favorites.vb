@@ -147,11 +147,11 @@ Public Class frm_favorites
         End Select
         ' Top-row digits 1-9 (key codes 49-57) and keypad 1-9 (97-105) pick rows 0-8. For example,
         ' '3' is 51, which gives row 2. Zero on either keyboard (48 or 96) picks row 9.
-        If e.KeyValue > 48 And e.KeyValue < 58 Then
-            selectAndSale(e.KeyValue - 49)
-        ElseIf e.KeyValue > 96 And e.KeyValue < 106 Then
-            selectAndSale(e.KeyValue - 97)
-        ElseIf e.KeyValue = 48 Or e.KeyValue = 96 Then
+        If e.KeyValue >= Keys.D1 And e.KeyValue <= Keys.D9 Then
+            selectAndSale(e.KeyValue - Keys.D1)
+        ElseIf e.KeyValue >= Keys.NumPad1 And e.KeyValue <= Keys.NumPad9 Then
+            selectAndSale(e.KeyValue - Keys.NumPad1)
+        ElseIf e.KeyValue = Keys.D0 Or e.KeyValue = Keys.NumPad0 Then
             ' 0 и Num0
             selectAndSale(9)
         End If

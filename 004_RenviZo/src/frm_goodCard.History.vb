@@ -78,7 +78,7 @@ Partial Public Class frm_goodCard
 
             historyList = New List(Of HistoryItem)
 
-            If goodActTypeID = 7 Then
+            If goodActTypeID = GoodTypes.certificate Then
                 If historyActionIndex = 0 Then
 
                     ' A goods type 7 product must have a certificates row, or the load fails the
@@ -159,7 +159,7 @@ Partial Public Class frm_goodCard
                     ' for both the row and the total: a stored 15 shows as 1.5. Returns get the
                     ' same scaling; income, write-offs, stocktakes, transfers and manual changes
                     ' do not.
-                    If goodActTypeID = 5 And stockDraftBeerInDal Then
+                    If goodActTypeID = GoodTypes.beer And stockDraftBeerInDal Then
                         saleCount /= 10
                     End If
 
@@ -170,7 +170,7 @@ Partial Public Class frm_goodCard
                 Next
 
                 Console.WriteLine("sales added : " & sw.ElapsedMilliseconds / 1000)
-                Dim saleCmpItems = SQL.SQLSelect("SELECT s.date_time, scj.count, g.name FROM sales as s, sale_items as si, stockChangesByActions_journal as scj, goods as g WHERE scj.actionType=" & 1 & " and scj.parentActionId=si.id and s.is_deleted=0 and si.is_deleted=0 and s.id=si.sale_id and g.id=si.good_id and scj.good_id=" & _goodId).Tables(0)
+                Dim saleCmpItems = SQL.SQLSelect("SELECT s.date_time, scj.count, g.name FROM sales as s, sale_items as si, stockChangesByActions_journal as scj, goods as g WHERE scj.actionType=" & CStr(Funcs.parentAtionsType.sale) & " and scj.parentActionId=si.id and s.is_deleted=0 and si.is_deleted=0 and s.id=si.sale_id and g.id=si.good_id and scj.good_id=" & _goodId).Tables(0)
                 For Each DgR As DataRow In saleCmpItems.Rows
                     Dim dateT As Date = DgR("date_time")
                     Dim cntItm As Decimal = DgR("count")
@@ -199,7 +199,7 @@ Partial Public Class frm_goodCard
                     End If
 
                     Dim returnCnt = CDec(DgR(1))
-                    If goodActTypeID = 5 And stockDraftBeerInDal Then
+                    If goodActTypeID = GoodTypes.beer And stockDraftBeerInDal Then
                         returnCnt /= 10
                     End If
 
@@ -208,7 +208,7 @@ Partial Public Class frm_goodCard
                     returnCount += returnCnt
                 Next
 
-                Dim returnsCmpItms = SQL.SQLSelect("SELECT r.date_time, scj.count, g.name FROM sale_returns as r, sale_return_items as ri, stockChangesByActions_journal as scj, goods as g, sale_items as si WHERE scj.actionType=" & 2 & " and scj.parentActionId=ri.id and r.is_deleted=0 and ri.is_deleted=0 and r.id=ri.return_id and ri.sale_item_id=si.id and g.id=si.good_id and scj.good_id=" & _goodId).Tables(0)
+                Dim returnsCmpItms = SQL.SQLSelect("SELECT r.date_time, scj.count, g.name FROM sale_returns as r, sale_return_items as ri, stockChangesByActions_journal as scj, goods as g, sale_items as si WHERE scj.actionType=" & CStr(Funcs.parentAtionsType.sale_return) & " and scj.parentActionId=ri.id and r.is_deleted=0 and ri.is_deleted=0 and r.id=ri.return_id and ri.sale_item_id=si.id and g.id=si.good_id and scj.good_id=" & _goodId).Tables(0)
                 For Each DgR As DataRow In returnsCmpItms.Rows
                     Dim dateT As Date = DgR("date_time")
                     Dim cntItm As Decimal = DgR("count")
@@ -243,7 +243,7 @@ Partial Public Class frm_goodCard
                     writeOffCount += CDec(DgR(1))
                 Next
 
-                Dim wrtfCmpItms = SQL.SQLSelect("SELECT w.date_time, scj.count, g.name FROM write_offs as w, write_offs_items as wi, stockChangesByActions_journal as scj, goods as g WHERE scj.actionType=" & 3 & " and scj.parentActionId=wi.id and w.is_deleted=0 and wi.is_deleted=0 and w.id=wi.write_off_id and g.id=wi.good_id and scj.good_id=" & _goodId).Tables(0)
+                Dim wrtfCmpItms = SQL.SQLSelect("SELECT w.date_time, scj.count, g.name FROM write_offs as w, write_offs_items as wi, stockChangesByActions_journal as scj, goods as g WHERE scj.actionType=" & CStr(Funcs.parentAtionsType.write_off) & " and scj.parentActionId=wi.id and w.is_deleted=0 and wi.is_deleted=0 and w.id=wi.write_off_id and g.id=wi.good_id and scj.good_id=" & _goodId).Tables(0)
                 For Each DgR As DataRow In wrtfCmpItms.Rows
                     Dim dateT As Date = DgR("date_time")
                     Dim cntItm As Decimal = DgR("count")

@@ -247,7 +247,7 @@ Partial Public Class frm_goodCard
 
                 ' A result of -1 means access was denied. The card then closes before any data is
                 ' shown.
-                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_add, _authUserId, False) = -1 Then
+                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_add, _authUserId, False) = defs.authUserId_cancel Then
                     Close()
                     Exit Sub
                 End If
@@ -297,7 +297,7 @@ Partial Public Class frm_goodCard
                 ' check below.
                 _authUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_edit, _authUserId, False)
 
-                If _authUserId = -1 Then
+                If _authUserId = defs.authUserId_cancel Then
                     Close()
                     Exit Sub
                 End If

@@ -265,7 +265,7 @@ Partial Public Class frm_goodCard
     Private Sub txt_certNominal_TextChanged(sender As Object, e As EventArgs) Handles txt_certNominal.TextChanged
         ' Type 7 is the gift certificate. Its name follows the face value on every keystroke, e.g.
         ' "500" gives "Подарочный сертификат 500", overwriting anything typed into the name.
-        If selectedGoodType = 7 Then
+        If selectedGoodType = GoodTypes.certificate Then
             txt_name.Text = "Подарочный сертификат " & txt_certNominal.Text
         End If
     End Sub
@@ -273,7 +273,7 @@ Partial Public Class frm_goodCard
     Private Sub txt_name_Click(sender As Object, e As EventArgs) Handles txt_name.Click
         ' Because the name is overwritten from the face value, the user is told here that editing
         ' it has no effect.
-        If selectedGoodType = 7 Then
+        If selectedGoodType = GoodTypes.certificate Then
             Funcs.showTip("Автоматическое название", "Название для этого товара будет установлено автоматически", txt_name, ToolTipIcon.Info, manual:=False, position:=Funcs.TipPosition.bottom)
         End If
     End Sub

@@ -26,7 +26,7 @@ Partial Public Class frm_goodCard
             Dim goodPrice As Decimal = CDec(txt_price.Text)
             ' For a gift certificate (type 7), the sale price comes from the certificate tab
             ' rather than the main price box.
-            If selectedGoodType = 7 Then
+            If selectedGoodType = GoodTypes.certificate Then
                 goodPrice = CDec(txt_certPrice.Text)
             End If
 
@@ -49,20 +49,20 @@ Partial Public Class frm_goodCard
 
             ' Goods of types 4, 5 and 6 count as alcohol. In the local path they get extra
             ' parameters saved after the card.
-            Dim isAlcoholGood As Boolean = selectedGoodType = 4 Or selectedGoodType = 5 Or selectedGoodType = 6
+            Dim isAlcoholGood As Boolean = selectedGoodType = GoodTypes.alcohol Or selectedGoodType = GoodTypes.beer Or selectedGoodType = GoodTypes.tobacco
 
 
             ' _goodId = -1 marks a new good. Any other value is the id of the good being edited.
             If _goodId = -1 Then
                 '''Добавляем новый товар
-                If selectedGoodType = 7 Then
+                If selectedGoodType = GoodTypes.certificate Then
                     ' A new certificate always starts with stock 1, whatever was typed.
                     goodStock = 1
                 End If
 
                 If CyvaZa.main.workMode = CyvaZa.workModes.home Then
 
-                    If selectedGoodType = 7 Then
+                    If selectedGoodType = GoodTypes.certificate Then
                         MessageBox.Show("В режиме Дом\офис создание подарочных сертификатов сейчас недоступно.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     End If
@@ -164,7 +164,7 @@ Partial Public Class frm_goodCard
                         Exit Sub
                     End If
 
-                    If selectedGoodType = 7 Then
+                    If selectedGoodType = GoodTypes.certificate Then
                         '''если это - сертификат - то вносим его в базу сертификатов
                         Dim newCertNominal As Decimal = CDec(txt_certNominal.Text)
                         Dim reusableSql As Integer = If(chk_reused.Checked, 1, 0)
@@ -201,7 +201,7 @@ Partial Public Class frm_goodCard
                             Exit Sub
                         End If
 
-                        If selectedGoodType = 7 Then
+                        If selectedGoodType = GoodTypes.certificate Then
                             MessageBox.Show("Редактирование подарочных сертификатов недоступно в режиме Дом\офис", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Me.Close()
                             Exit Sub
@@ -242,7 +242,7 @@ Partial Public Class frm_goodCard
                     ' These certificate updates run after the goods UPDATE on purpose. They may
                     ' set goods.stock to 1 or 0, and the full UPDATE above would otherwise
                     ' overwrite that value.
-                    If selectedGoodType = 7 Then
+                    If selectedGoodType = GoodTypes.certificate Then
                         '''если это - сертификат - то обновляем его в базе сертификатов
                         SQL.SQLInsertUpdate("UPDATE certificates SET reusable=" & If(chk_reused.Checked, 1, 0) & " WHERE good_id=" & _goodId, True)
                         If chk_reused.Checked Then

@@ -275,8 +275,8 @@ Partial Public Class frm_goodCard
                         Exit Sub
                     Case 2 : goodName = "услуг"
                     Case 3 : goodName = "составных частей"
-                    Case 4, 5, 6 : goodName = "алкоголь"
-                    Case 7 : goodName = "подарочный сертификат"
+                    Case GoodTypes.alcohol, GoodTypes.beer, GoodTypes.tobacco : goodName = "алкоголь"
+                    Case GoodTypes.certificate : goodName = "подарочный сертификат"
                 End Select
                 MessageBox.Show("Данный товар принадлежит к категории " & goodName & " и не может быть с модификацией. Если необходимо создать товар с модификацией, выберите другую категорию или измените тип товаров для данной категории.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 cmo_setStatus.SelectedIndex = 0
@@ -336,7 +336,7 @@ Partial Public Class frm_goodCard
     Private Sub lbl_genBarcode_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbl_genBarcode.LinkClicked
         ' Type 7 gets a random code with the certificate prefix straight away. Other types choose
         ' a generator from the menu opened under the link.
-        If selectedGoodType = 7 Then
+        If selectedGoodType = GoodTypes.certificate Then
             txt_barcode.Text = barcodes.randomShtrihCode(CyvaZa.devices.barcodeScaner.certificatesPrefix, True, Nothing)
         Else
             barcode_menu.Show(Funcs.bottomLeftCorner(lbl_genBarcode))

@@ -128,21 +128,21 @@ Partial Public Class frm_goodCard
                     Select Case selectedGoodType
                         Case 0, 1
                             Select Case newCategoryType
-                                Case 2, 7
+                                Case GoodTypes.service, GoodTypes.certificate
                                     restrictChangeCategory = True
                             End Select
-                        Case 2, 7
+                        Case GoodTypes.service, GoodTypes.certificate
 
                             restrictChangeCategory = If(selectedGoodType <> newCategoryType, True, False)
                         Case 3
-                            If newCategoryType <> 7 Then
+                            If newCategoryType <> GoodTypes.certificate Then
 
                             Else
                                 restrictChangeCategory = True
                             End If
-                        Case 4, 5, 6
+                        Case GoodTypes.alcohol, GoodTypes.beer, GoodTypes.tobacco
                             Select Case newCategoryType
-                                Case 4, 5, 6  'других вариантов здесь нет, только историческая причина
+                                Case GoodTypes.alcohol, GoodTypes.beer, GoodTypes.tobacco  'других вариантов здесь нет, только историческая причина
 
                                 Case Else
                                     restrictChangeCategory = True
@@ -160,7 +160,7 @@ Partial Public Class frm_goodCard
 
                 If fromWaybill Then
                     ' Types 2 and 7 cannot be added to a waybill.
-                    If newCategoryType = 2 Or newCategoryType = 7 Then
+                    If newCategoryType = GoodTypes.service Or newCategoryType = GoodTypes.certificate Then
                         MessageBox.Show("Выбранная категория имеeт тип товаров, которые нельзя добавлять в накладную.",
                                 "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
@@ -211,15 +211,15 @@ Partial Public Class frm_goodCard
                     'группа не выбрана, ничего не показываем
                 Case 2, 3
                     pagesToShow = {page_main, page_advInfo, page_images, page_history} 'комплект и модификация
-                Case 4, 5, 6
+                Case GoodTypes.alcohol, GoodTypes.beer, GoodTypes.tobacco
                     pagesToShow = {page_main, page_advInfo, page_images, page_alcohol, page_history} 'алкоголь товар, бар-товар и табачная продукция
                     ' These labels are changed only here and are not set back by the other cases.
-                    If CyvaZa.main.egais.stockDraftBeerInDal And selectedGoodType = 5 Then
+                    If CyvaZa.main.egais.stockDraftBeerInDal And selectedGoodType = GoodTypes.beer Then
                         lbl_price.Text = "Цена (за 1 литр)"
                         lbl_stock.Text = "В наличии (х10 л)"
                         lbl_inPrice.Text = "Закупочная (за 10 л)"
                     End If
-                Case 7
+                Case GoodTypes.certificate
                     pagesToShow = {page_certificate, page_history}
                     txt_name.ReadOnly = True
                     ' A certificate's name is built from the nominal and cannot be edited.

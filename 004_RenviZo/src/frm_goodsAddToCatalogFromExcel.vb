@@ -23,7 +23,7 @@ Public Class frm_goodsAddToCatalogFromExcel
         ' The access check comes first; on -1 the form closes before any control is set up.
         Try
             ' проверяем права пользоватея
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_add, -1, False) = -1 Then Me.Close() : Exit Sub
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_add, -1, False) = defs.authUserId_cancel Then Me.Close() : Exit Sub
 
             '' Очищаем временные файлы
             tempExcelFilePath = String.Empty
@@ -427,7 +427,7 @@ Public Class frm_goodsAddToCatalogFromExcel
                             If gr_temp = -1 Then
                                 ' A new category is created at top level with goods type 0. If
                                 ' creation fails, gr becomes -1.
-                                If r_groupAddToBaseIfNew.Checked Then gr = createGoodGroup(group, 0)
+                                If r_groupAddToBaseIfNew.Checked Then gr = createGoodGroup(group, tellavel.db.goodsAndCategories.goodsTypes.singleOrBundle)
                                 If r_groupSetIfNew.Checked Then gr = sGroupSetIfNew
                             Else
                                 gr = gr_temp
@@ -659,7 +659,7 @@ Public Class frm_goodsAddToCatalogFromExcel
             goodGroupName = Trim(goodGroupName)
             Dim digits As Integer = 0 '' товары - int
             ' Goods type 1 gets 3 decimal digits; every other type gets 0.
-            If goodType = 1 Then digits = 3
+            If goodType = tellavel.db.goodsAndCategories.goodsTypes.weight Then digits = 3
 
             SQLInsertUpdate("INSERT INTO GoodsCategories (name, id_parent, goods_type, units, digits, is_deleted) " & _
                             "VALUES ('" & TextSQL(goodGroupName) & "', -1, '" & goodType & "','', " & digits & ", 0)", True)

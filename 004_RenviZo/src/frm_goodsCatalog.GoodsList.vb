@@ -98,13 +98,13 @@ Partial Public Class frm_goodsCatalog
                 ' Only set status 0 or 3 is split by type; every other status goes to Complects. Type 2
                 ' adds only to the name count, and types outside 0 to 6 are not totalled at all.
                 ' The status labels show only the Goods totals.
-                If gSetStatus = 0 Or gSetStatus = 3 Then
+                If gSetStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.single Or gSetStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.Assortiment Then
                     Select Case gGoodsType
-                        Case 0, 1, 4, 5, 6
+                        Case tellavel.db.goodsAndCategories.goodsTypes.singleOrBundle, tellavel.db.goodsAndCategories.goodsTypes.weight, tellavel.db.goodsAndCategories.goodsTypes.alcohol, tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv, tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol
                             Goods.count += gStock
                             ' For type 5 with this setting on, value is price × stock × 10, e.g. 3
                             ' × 2 × 10 = 60 instead of 6.
-                            If gGoodsType = 5 And draftBeerConv Then
+                            If gGoodsType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv And draftBeerConv Then
                                 Goods.summ += gPrice * gStock * 10
                             Else
                                 Goods.summ += gPrice * gStock
@@ -112,9 +112,9 @@ Partial Public Class frm_goodsCatalog
 
                             Goods.names += 1
                             Goods.inSumm += gInPrice * gStock
-                        Case 2
+                        Case tellavel.db.goodsAndCategories.goodsTypes.service
                             Uslugs.names += 1
-                        Case 3
+                        Case tellavel.db.goodsAndCategories.goodsTypes.parts
                             Parts.count += gStock
                             Parts.summ += gPrice * gStock
                             Parts.names += 1
