@@ -5,7 +5,6 @@ Public Class frm_FirstSetup
     Private endOfSetup As Boolean
 
     Sub cmd_next_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmd_next.Click
-        Dim sc = True
         Try
             Select Case TabControl1.SelectedTab.Name
                 Case "welcome"
@@ -133,16 +132,15 @@ Public Class frm_FirstSetup
                         'задан режим для текущей программы
                         company.pointName = txt_newPointName.Text
                     End If
-                    Select Case r_home.Checked
-                        Case sc
-                            CyvaZa.main.workMode = workModes.home
-                        Case Else
-                            If r_shop.Checked = True Then
-                                CyvaZa.main.workMode = workModes.shop
-                            ElseIf r_cafe.Checked = True Then
-                                CyvaZa.main.workMode = workModes.cafe
-                            End If
-                    End Select
+                    If r_home.Checked Then
+                        CyvaZa.main.workMode = workModes.home
+                    Else
+                        If r_shop.Checked = True Then
+                            CyvaZa.main.workMode = workModes.shop
+                        ElseIf r_cafe.Checked = True Then
+                            CyvaZa.main.workMode = workModes.cafe
+                        End If
+                    End If
                     If r_home.Checked = False Then
                         createAdministratorUser()
                     End If

@@ -727,7 +727,7 @@ Public Class frm_actionsHistory
             For Each row As DataRow In dt.Rows
                 Dim _id As Integer = row(0)
                 Dim _dateTime As Date = row(1)
-                Dim _userid As Integer = row(2).ToString
+                Dim _userid As Integer = CInt(row(2))
                 Dim _userName As String = userAlias(_userid)
                 ' is_deleted is checked before is_complete, so a cancelled inventory never shows
                 ' as completed.
@@ -1124,9 +1124,8 @@ Public Class frm_actionsHistory
 #End Region
 
     Private Sub cmd_search_Click(sender As System.Object, e As System.EventArgs) Handles cmd_search.Click
-        Dim _show As Boolean = True
-        ' XOR with True flips the state, so every click toggles the filter panel.
-        SplitContainer1.Panel1Collapsed = SplitContainer1.Panel1Collapsed Xor _show
+        ' Every click toggles the filter panel.
+        SplitContainer1.Panel1Collapsed = Not SplitContainer1.Panel1Collapsed
     End Sub
 
 

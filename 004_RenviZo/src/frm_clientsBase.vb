@@ -481,9 +481,8 @@ Public Class frm_clientsBase
     End Sub
 
     Private Sub cmd_filter_Click(sender As Object, e As EventArgs) Handles cmd_filter.Click
-        Dim value As Boolean = True
-        ' Xor with True flips the current state, so each click shows or hides the filter panel.
-        SplitContainer1.Panel1Collapsed = SplitContainer1.Panel1Collapsed Xor value
+        ' Each click shows or hides the filter panel.
+        SplitContainer1.Panel1Collapsed = Not SplitContainer1.Panel1Collapsed
     End Sub
 
     ''' <summary>

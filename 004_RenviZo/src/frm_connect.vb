@@ -54,11 +54,9 @@ Public Class frm_connect
     End Sub
 
     Private Sub dg_orders_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dg_orders.CellMouseUp
-        Dim check As Boolean = True
         If dg_orders.SelectedRows.Count = 1 Then
-            ' The grid and the tick column are read-only, so the tick is flipped here; Xor with
-            ' True inverts the current value.
-            dg_orders.SelectedRows.Item(0).Cells(cChk.Index).Value = check Xor CBool(dg_orders.SelectedRows.Item(0).Cells(cChk.Index).Value)
+            ' The grid and the tick column are read-only, so the tick is flipped here.
+            dg_orders.SelectedRows.Item(0).Cells(cChk.Index).Value = Not CBool(dg_orders.SelectedRows.Item(0).Cells(cChk.Index).Value)
         End If
 
     End Sub

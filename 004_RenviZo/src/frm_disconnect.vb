@@ -157,15 +157,12 @@ again:
     End Sub
 
     Private Sub list1_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles dg_list1.CellMouseUp
-        Dim Litr As Boolean = True
-        ' True Xor the current value inverts the check. An empty cell converts to False, so the
-        ' first click checks it.
-        If dg_list1.SelectedRows.Count = 1 Then dg_list1.SelectedRows.Item(0).Cells(cChk.Index).Value = Litr Xor CBool(dg_list1.SelectedRows.Item(0).Cells(cChk.Index).Value)
+        ' Each click inverts the check. An empty cell converts to False, so the first click checks it.
+        If dg_list1.SelectedRows.Count = 1 Then dg_list1.SelectedRows.Item(0).Cells(cChk.Index).Value = Not CBool(dg_list1.SelectedRows.Item(0).Cells(cChk.Index).Value)
     End Sub
 
     Private Sub list2_MouseUp(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles dg_list2.CellMouseUp
-        Dim Litr As Boolean = True
-        If dg_list2.SelectedRows.Count = 1 Then dg_list2.SelectedRows.Item(0).Cells(cChk.Index).Value = Litr Xor CBool(dg_list2.SelectedRows.Item(0).Cells(cChk.Index).Value)
+        If dg_list2.SelectedRows.Count = 1 Then dg_list2.SelectedRows.Item(0).Cells(cChk.Index).Value = Not CBool(dg_list2.SelectedRows.Item(0).Cells(cChk.Index).Value)
     End Sub
 
     Private Sub cmd_save_MouseUp(sender As System.Object, e As System.EventArgs) Handles cmd_save.MouseUp

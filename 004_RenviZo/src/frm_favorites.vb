@@ -98,7 +98,7 @@ Public Class frm_favorites
                 MessageBox.Show(locate.getMsg(locate.stringsForMsgs.необходимоВыбратьХотяБыОднуЗапись), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
-            If MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.выУвереныЧтоХотитеУдалить0Записей), CObj(rowsCount)), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
+            If MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.выУвереныЧтоХотитеУдалить0Записей), rowsCount), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Dim ID As Integer
                 ' Rows are soft-deleted one UPDATE at a time, and the list is reloaded once after
                 ' all of them.
@@ -123,7 +123,7 @@ Public Class frm_favorites
             ' Cell 0 holds the good id, not the favourite id, and only that id goes into the
             ' basket.
             ID = CInt(Me.dg_favs.SelectedRows(0).Cells(0).Value)
-            Funcs.addFilledRow(My.Forms.Main.dg_basket, CObj(ID), Nothing, Nothing, Nothing)
+            Funcs.addFilledRow(My.Forms.Main.dg_basket, ID, Nothing, Nothing, Nothing)
             Main.basket.reCalc()
             Main.basket.selectLastRow()
             Me.Close()

@@ -147,11 +147,10 @@ Partial Public Class frm_goodCard
                     Dim goodId As Integer = r("id")
                     ' Sums every visible row of the same component, so duplicate lines count
                     ' together. Repeated ids simply recompute the same value.
-                    Dim totalSetStock As Object = dt.Compute("SUM(count)", "id='" & goodId & "'")
-                    Dim totalSetStock_ As Decimal = totalSetStock
+                    Dim componentQty As Decimal = CDec(dt.Compute("SUM(count)", "id='" & goodId & "'"))
                     Dim totalCountOfSet As Decimal = 0
                     ' A component with zero total quantity yields 0, which forces the result to 0.
-                    If totalSetStock_ <> 0 Then totalCountOfSet = CDec(SQL.SQLSelect("SELECT stock FROM goods WHERE id=" & goodId).Tables(0).Rows(0)(0)) / totalSetStock_
+                    If componentQty <> 0 Then totalCountOfSet = CDec(SQL.SQLSelect("SELECT stock FROM goods WHERE id=" & goodId).Tables(0).Rows(0)(0)) / componentQty
                     If totalCountOfSet < minimumItemSetCount Then minimumItemSetCount = totalCountOfSet
                 Next
                 txt_stock.Text = minimumItemSetCount.ToString

@@ -133,7 +133,7 @@ Partial Public Class frm_goodCard
                             End Select
                         Case GoodTypes.service, GoodTypes.certificate
 
-                            restrictChangeCategory = If(selectedGoodType <> newCategoryType, True, False)
+                            restrictChangeCategory = selectedGoodType <> newCategoryType
                         Case 3
                             If newCategoryType <> GoodTypes.certificate Then
 
@@ -182,7 +182,7 @@ Partial Public Class frm_goodCard
                 End If
 
                 ' Stock cannot be edited for type 2.
-                txt_stock.Enabled = If(selectedGoodType = 2, False, True)
+                txt_stock.Enabled = selectedGoodType <> 2
             End If
 
         Catch ex As Exception

@@ -88,9 +88,9 @@ Public Class frm_goodDiscount
     ''' </summary>
     Private Function getDiscount(goodName As String, goodPriceWithoutDiscount As Decimal, goodSummWithoutDiscount As Decimal, _
                                  percent As Decimal, Optional noOneGoods As Boolean = False) As Decimal
-        lbl_name.Text = If(noOneGoods, "Несколько наименований", goodName).ToString
+        lbl_name.Text = If(noOneGoods, "Несколько наименований", goodName)
         ' The price field is editable only for a single good.
-        txt_priceWithDiscount.Enabled = noOneGoods Xor True
+        txt_priceWithDiscount.Enabled = Not noOneGoods
         currentDiscount = percent
         manyGoods = noOneGoods
         inGPriceWD = goodPriceWithoutDiscount

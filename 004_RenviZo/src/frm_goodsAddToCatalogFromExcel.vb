@@ -238,14 +238,12 @@ Public Class frm_goodsAddToCatalogFromExcel
     End Sub
 
     Private Sub r_groupFromCollumn_CheckedChanged(sender As Object, e As EventArgs) Handles r_groupFromCollumn.CheckedChanged
-        Dim t As Boolean = True
         Dim vis As Boolean = r_groupFromCollumn.Checked
         g_groupIfEmty.Enabled = vis
         g_groupIfNew.Enabled = vis
         num_group.Enabled = vis
-        ' With t fixed to True, vis Xor t equals Not vis. The link for a single category is active
-        ' only while the category is not read from a column.
-        lbl_groupSet.Enabled = vis Xor t
+        ' The link for a single category is active only while the category is not read from a column.
+        lbl_groupSet.Enabled = Not vis
     End Sub
 
     Private Sub r_groupSetIfEmpty_CheckedChanged(sender As Object, e As EventArgs) Handles r_groupSetIfEmpty.CheckedChanged

@@ -19,8 +19,8 @@ Public Class tellavel_users
             .alias = row("alias").ToString,
             .accessLevel = row("rules"),
             .password = row("pass").ToString,
-            .isKicked = If(CInt(row("is_kicked")) = 1, True, False),
-            .isDelete = If(CInt(row("is_deleted")) = 1, True, False),
+            .isKicked = CInt(row("is_kicked")) = 1,
+            .isDelete = CInt(row("is_deleted")) = 1,
             .status = row("status"),
             .tellavel_id = row("tellavel_id").ToString
             }
@@ -31,8 +31,7 @@ Public Class tellavel_users
 
     Public Shared Function getListForClient() As String
         Try
-            Dim JsonString As String = JsonConvert.SerializeObject(getList())
-            Return JsonString
+            Return JsonConvert.SerializeObject(getList())
         Catch ex As Exception
             ' Any failure, including a database error, yields an empty string rather than an empty
             ' JSON array.
