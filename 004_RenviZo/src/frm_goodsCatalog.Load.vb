@@ -150,9 +150,9 @@ Partial Public Class frm_goodsCatalog
     Private Sub deleteGoodsFromCatalog() Handles cmd_delete.Click
         Try
             ' The number of selected rows is only shown in the confirmation text.
-            Dim needStart As Integer = dg_goodsList.SelectedRows.Count
+            Dim selectedCount As Integer = dg_goodsList.SelectedRows.Count
 
-            Dim result = MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.выУвереныЧтоХотитеУдалить0Записей), needStart), "TELLAVEL.Market - каталог товаров", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+            Dim result = MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.выУвереныЧтоХотитеУдалить0Записей), selectedCount), "TELLAVEL.Market - каталог товаров", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If result = Windows.Forms.DialogResult.Yes Then
                 ' In home mode the delete request goes to the remote shop. The local database and
                 ' the grid are not changed here.

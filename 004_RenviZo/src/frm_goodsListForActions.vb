@@ -522,11 +522,11 @@ Public Class frm_goodsListForActions
 
                 Case actionsWithGoods.printPricePags
                     'печатаем ценники
-                    printPcieTags(False)
+                    printPriceTags(False)
 
                 Case actionsWithGoods.printLables
                     'печатаем этикетки
-                    printPcieTags(True)
+                    printPriceTags(True)
 
                 Case actionsWithGoods.egaisOpenPack
                     'открытие алкогольной тары
@@ -1122,7 +1122,7 @@ Public Class frm_goodsListForActions
             Return False
         End Try
     End Function
-    Private Sub printPcieTags(printLables As Boolean)
+    Private Sub printPriceTags(printLables As Boolean)
         ' Blocks a second print while this one is running. It is re-enabled in Finally on every
         ' exit path, including the Exit Sub calls inside the Try.
         cmd_save.Enabled = False

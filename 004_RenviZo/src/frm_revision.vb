@@ -519,8 +519,8 @@ Public Class frm_revision
             Dim totalCount As Integer = dg_goodsList.Rows.Count
             Dim totalInFact As Decimal = 0
             Dim totalInBase As Decimal = 0
-            Dim totalCostInFact As Decimal = 0
-            Dim totalCostInBase As Decimal = 0
+            Dim baseCostTotal As Decimal = 0
+            Dim factCostTotal As Decimal = 0
             For i As Integer = 0 To dg_goodsList.Rows.Count - 1
                 Dim countInBase As Decimal = CDec(dg_goodsList.Rows(i).Cells(11).Value)
                 Dim countInFact As Decimal = CDec(dg_goodsList.Rows(i).Cells(10).Value)
@@ -529,17 +529,15 @@ Public Class frm_revision
                 totalInBase += countInBase
                 totalInFact += countInFact
 
-                ' totalCostInFact sums base count × price and is shown as the base total.
-                ' totalCostInBase sums fact × price and is shown as the fact total.
-                totalCostInFact += countInBase * cost
-                totalCostInBase += countInFact * cost
+                baseCostTotal += countInBase * cost
+                factCostTotal += countInFact * cost
             Next
 
             lbl_names.Text = totalCount.ToString
             lbl_totalInBaseCount.Text = totalInBase.ToString("N3")
             lbl_totalInFactCount.Text = totalInFact.ToString("N3")
-            lbl_summInBase.Text = totalCostInFact.ToString("N2")
-            lbl_summInFact.Text = totalCostInBase.ToString("N2")
+            lbl_summInBase.Text = baseCostTotal.ToString("N2")
+            lbl_summInFact.Text = factCostTotal.ToString("N2")
         Catch ex As Exception
             frm_errorMsg.error("Ошибка пересчета списка товаров в инвентаризации", ex, True)
         End Try

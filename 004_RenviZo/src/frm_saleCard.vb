@@ -411,8 +411,8 @@ Public Class frm_saleCard
             If MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.выУвереныЧтоХотитеУдалить0Записей), 1), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
 
             ' A result of -1 means access was refused or cancelled, and nothing is changed.
-            Dim accessLvl_id As Int32 = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_deletePayment, -1, False)
-            If accessLvl_id = -1 Then Exit Sub
+            Dim authUserId As Int32 = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_deletePayment, -1, False)
+            If authUserId = -1 Then Exit Sub
 
             ' с наличных денегзаберем наличные
             If paymentMethod = 0 Then

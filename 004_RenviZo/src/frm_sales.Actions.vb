@@ -66,7 +66,7 @@ Partial Public Class frm_sales
             Dim flDir = CyvaZa.main.goodsPhotosPath
             For Each DG_R As DataGridViewRow In dg_Sales.Rows
                 ' cId holds the sale_items row id, which is used below to read in_price2.
-                Dim saleId = CInt(DG_R.Cells(cId.Index).Value)
+                Dim saleItemId = CInt(DG_R.Cells(cId.Index).Value)
                 Dim goodId = CInt(DG_R.Cells(cGoodId.Index).Value)
                 Dim groupName = CStr(DG_R.Cells(cCategory.Index).Value)
                 Dim goodName = CStr(DG_R.Cells(cName.Index).Value)
@@ -83,7 +83,7 @@ Partial Public Class frm_sales
 
                 Dim dt1 As DataTable = New DataTable()
                 If summIsVisible Then
-                    dt1 = SQL.SQLSelect("SELECT in_price2 FROM sale_items WHERE id=" & saleId).Tables(0)
+                    dt1 = SQL.SQLSelect("SELECT in_price2 FROM sale_items WHERE id=" & saleItemId).Tables(0)
                 End If
                 ' In-prices are read only when summIsVisible; otherwise they are 0. dt1 starts as
                 ' an empty table, so its row count is never read on Nothing.
@@ -93,9 +93,9 @@ Partial Public Class frm_sales
                 Dim saleDate = CDate(DG_R.Cells(cDateTime.Index).Value)
                 ' The user name is looked up by the sale number. It stays blank unless exactly one
                 ' row matches.
-                Dim userName = SQL.SQLSelect("SELECT c.name as name FROM clients as c, users as u, sales as s " &
+                Dim userNameTable = SQL.SQLSelect("SELECT c.name as name FROM clients as c, users as u, sales as s " &
                                              "WHERE  s.user_id=u.id and u.client_id=c.id and s.id=" & saleNum).Tables(0)
-                Dim usrName As String = If(userName.Rows.Count = 1, short_name(userName.Rows(0).Item("name").ToString), "")
+                Dim userName As String = If(userNameTable.Rows.Count = 1, short_name(userNameTable.Rows(0).Item("name").ToString), "")
 
                 Dim fl1 As String = flDir & "\" & goodId & "\"
 
@@ -135,7 +135,7 @@ Partial Public Class frm_sales
                             ext3,
                             ext4,
                             ext5,
-                            usrName)
+                            userName)
             Next
 
             Dim templPath = Funcs.Paths.AppDataPath & "\TemplatesFR\" & "saleOrder"
@@ -415,10 +415,10 @@ Partial Public Class frm_sales
     Private Sub cmo_payMethod_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cmo_payMethod.DropDownClosed
         ' Combo index k filters by method k-1, so index 0 gives -1. An empty selection (-1) would
         ' give -2, which is clamped to -1.
-        Dim page = cmo_payMethod.SelectedIndex - 1
-        If page < -1 Then page = -1
+        Dim payMethod = cmo_payMethod.SelectedIndex - 1
+        If payMethod < -1 Then payMethod = -1
 
-        _loadSalesList(,, page, _clientId, _sectionId, _userId, , _fiscalStatus)
+        _loadSalesList(,, payMethod, _clientId, _sectionId, _userId, , _fiscalStatus)
     End Sub
     Private Sub chk_client_Click(sender As System.Object, e As System.EventArgs) Handles lbl_selectClient.LinkClicked, chk_client.Click
         ' Clicking the link also ticks the box, so a client chosen there is applied.

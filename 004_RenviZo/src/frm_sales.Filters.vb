@@ -50,40 +50,40 @@ Partial Public Class frm_sales
             ' The end picker shows the last included day, undoing the extra day added above.
             date_2.Value = dtEndPeriod.Date.AddDays(-1)
             Dim salesFilter As New SalesFilter With {.NotDeleted = True, .Period = New SalesFilter.DatePeriod With {.Start = dtStartPeriod, .End = dtEndPeriod}}
-            Dim zzw = GetFilteredList(salesFilter)
-            Dim asas = SalesAndReturns.Returns.getList()
-            Dim allReturns = asas.Where(Function(x) Not x.isDeleted)
+            Dim filteredSales = GetFilteredList(salesFilter)
+            Dim returnsList = SalesAndReturns.Returns.getList()
+            Dim allReturns = returnsList.Where(Function(x) Not x.isDeleted)
             Dim allUsers = tellavel.db.Users.GetUsersList(False)
             Dim allClients = clientsAndGroups.client.getClientsList(False, -1)
             Dim allGoods = goodsAndCategories.goods.getGoodsList(False)
             Dim allGroups = goodsAndCategories.groups.getGroupsList
             Dim allWaybills = waybills.getWaybillsList()
 
-            zzw = zzw.Where(AddressOf _getFilter)
+            filteredSales = filteredSales.Where(AddressOf _getFilter)
             strFiltr = txt_name_filter.Text
             If strFiltr.Length > 0 Then
-                Dim filtered1 = From sale In zzw
+                Dim filtered1 = From sale In filteredSales
                                 From item In sale.ItemsList
                                 Join good In allGoods On item.goodId Equals good.id
                                 Select sale, item, good
-                zzw = filtered1.Where(AddressOf _getSearchFilter).Select(Function(s) s.sale)
+                filteredSales = filtered1.Where(AddressOf _getSearchFilter).Select(Function(s) s.sale)
             End If
             ' A sale passes if any of its items is in a checked category. Its grid rows still list
             ' every item of the sale.
             If checkedCategories.Count > 0 Then
-                zzw = From sale In zzw
+                filteredSales = From sale In filteredSales
                       From items In sale.ItemsList
                       Join good In allGoods On items.goodId Equals good.id
                       Join group In checkedCategories On good.groupId Equals group
                       Select sale
             End If
 
-            If _clientId > -1 Then zzw = zzw.Where(Function(s) s.clientId = _clientId)
-            If iSectionId > -2 Then zzw = zzw.Where(AddressOf _getSectionFilter)
-            If _userId > -2 Then zzw = zzw.Where(Function(s) s.UserId = _userId)
+            If _clientId > -1 Then filteredSales = filteredSales.Where(Function(s) s.clientId = _clientId)
+            If iSectionId > -2 Then filteredSales = filteredSales.Where(AddressOf _getSectionFilter)
+            If _userId > -2 Then filteredSales = filteredSales.Where(Function(s) s.UserId = _userId)
             ' Status 1 keeps only fiscal sales. Any other value of 0 or more keeps only non-fiscal
             ' ones.
-            If _fiscalStatus > -1 Then zzw = zzw.Where(Function(s) s.isFiscal = (_fiscalStatus = 1))
+            If _fiscalStatus > -1 Then filteredSales = filteredSales.Where(Function(s) s.isFiscal = (_fiscalStatus = 1))
 
             Dim useExtPayMethods = CyvaZa.main.useExtPayMethods
             lbl_payMethodText.Enabled = useExtPayMethods
@@ -98,12 +98,12 @@ Partial Public Class frm_sales
             Select Case _payMethod
                 Case -1
                 Case 0, 1, 2
-                    zzw = From s In zzw
+                    filteredSales = From s In filteredSales
                           From p In s.PaymentsList.Where(Function(x) Not x.isDeleted)
                           Where p.saleId = s.id And p.Method = _payMethod And s.PaymentsList.Distinct.Count = 1
                           Select s
                 Case 3
-                    zzw = zzw.Where(Function(s) s.PaymentsList.Where(Function(x) Not x.isDeleted).Distinct.Count > 1)
+                    filteredSales = filteredSales.Where(Function(s) s.PaymentsList.Where(Function(x) Not x.isDeleted).Distinct.Count > 1)
             End Select
 
             Dim costCountVisibleState = cGoodStock.Visible
@@ -111,12 +111,12 @@ Partial Public Class frm_sales
             Dim clientColVisible = cClient.Visible
             Dim cafeOrderColVisible = cCafeOrderNum.Visible
 
-            zzw = zzw.OrderBy(Function(s) s.id)
+            filteredSales = filteredSales.OrderBy(Function(s) s.id)
             Debug.WriteLine("sales 1 " & (Now - dtStart).TotalSeconds.ToString("N2"))
 
             ' This is the sale-level discount. It is added to discountSumm and subtracted from the
             ' displayed sum and profit.
-            Dim cs = zzw.Sum(Function(x) x.discount)
+            Dim saleDiscountTotal = filteredSales.Sum(Function(x) x.discount)
 
             PublicSub.Nlogger.Debug("sales 2 " & (Now - dtStart).TotalSeconds.ToString("N2"))
 
@@ -132,7 +132,7 @@ Partial Public Class frm_sales
             Dim photosPath = CyvaZa.main.goodsPhotosPath
             PublicSub.Nlogger.Debug("Начинаю обработку цикла. Включены столбцы: " & If(costCountVisibleState, "stock, ", "") & If(userColVisible, "user, ", "") & If(clientColVisible, "client, ", "") & If(cafeOrderColVisible, "cafeOrder", ""))
             Dim orderedSalesRows = New List(Of DataGridViewRow)
-            Dim salesRowsPrepare = From sale In zzw
+            Dim salesRowsPrepare = From sale In filteredSales
                                    From items In sale.ItemsList
                                    Join good In allGoods On items.goodId Equals good.id
                                    Join group In allGroups On good.groupId Equals group.id
@@ -178,7 +178,7 @@ Partial Public Class frm_sales
                 orderedSalesRows.Add(row)
                 salesRowsCount += 1
             Next
-            discountSumm += cs
+            discountSumm += saleDiscountTotal
             With dg_Sales
                 .Rows.Clear()
                 ' Autosizing is off during AddRange and restored afterwards, so rows are not
@@ -189,10 +189,10 @@ Partial Public Class frm_sales
             End With
             lbl_entries.Text = dg_Sales.Rows.Count.ToString("N0")
             lbl_goods_count.Text = count.ToString("# ##0.###")
-            lbl_summ.Text = (totalSum - cs).ToString("N2")
+            lbl_summ.Text = (totalSum - saleDiscountTotal).ToString("N2")
             ' Count runs the filtered query again.
-            lbl_sale_count.Text = zzw.Count.ToString("N0")
-            lbl_pribl.Text = (totalPribl - cs).ToString("N2")
+            lbl_sale_count.Text = filteredSales.Count.ToString("N0")
+            lbl_pribl.Text = (totalPribl - saleDiscountTotal).ToString("N2")
             GC.Collect()
             PublicSub.Nlogger.Debug("sales end: " & (Now - dtStart).TotalSeconds.ToString("N2"))
             wait.CloseSplashScreen()

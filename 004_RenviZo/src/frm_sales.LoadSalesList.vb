@@ -25,12 +25,12 @@ Partial Public Class frm_sales
         ''Ping
         If Not TellavelClient.sendPingToServer(False, 3) Then Exit Sub
 
-        Dim wThreadPingAlert As Thread
+        Dim waitThread As Thread
         ' The splash runs on a background thread so it can update while this thread loads.
         If showWait Or Me.Visible Then
-            wThreadPingAlert = New Thread(AddressOf wait.ShowSplashScreen)
-            wThreadPingAlert.IsBackground = True
-            wThreadPingAlert.Start()
+            waitThread = New Thread(AddressOf wait.ShowSplashScreen)
+            waitThread.IsBackground = True
+            waitThread.Start()
             wait.UdpateStatusText("Загрузка журнала продаж...")
         End If
 
@@ -168,7 +168,7 @@ Partial Public Class frm_sales
                     sqlSearch
 
             ' Rows come in sale id order, descending when the design setting asks for it.
-            Dim sqlSQLSelectt As String = sqlSelect_str & sqlFrom_str & sqlWhere & " GROUP by si.id " & sqlPayMethodFilter _
+            Dim salesQuery As String = sqlSelect_str & sqlFrom_str & sqlWhere & " GROUP by si.id " & sqlPayMethodFilter _
                     & " ORDER by s.id " & If(CyvaZa.design.descOrderSotr, "DESC", "")
 
             Debug.WriteLine("sales 1 " & (Now() - startTime).TotalSeconds.ToString("N2"))
@@ -249,7 +249,7 @@ Partial Public Class frm_sales
             returnItemsTable.AcceptChanges()
 
 
-            Dim sdsSales As DataSet = SQLSelect(sqlSQLSelectt)
+            Dim sdsSales As DataSet = SQLSelect(salesQuery)
             If IsNothing(sdsSales) Then
                 Funcs.showNotification("TELLAVEL.Market - ошибка загрузки", "Не удалось загрузить журнал продаж", 10, False)
                 wait.CloseSplashScreen()
@@ -279,7 +279,7 @@ Partial Public Class frm_sales
             Dim pribl As Decimal = 0
             Dim counter As Integer = 0
             Dim changeCountInSalesAfterReturn As Boolean = CyvaZa.main.changeCountInSalesAfterReturn
-            Dim cdfReplace As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
+            Dim draftBeerInDal As Boolean = CyvaZa.main.egais.stockDraftBeerInDal
             Dim goodsPhotoPath As String = CyvaZa.main.goodsPhotosPath
             Nlogger.Debug("Начинаю обработку цикла. Включены столбцы: " & If(showStock, "stock, ", "") & If(showUser, "user, ", "") & If(showClient, "client, ", "") & If(showCafeOrderNum, "cafeOrder", ""))
             For Each row As DataRow In sdsSales.Tables(0).Rows
@@ -316,13 +316,12 @@ Partial Public Class frm_sales
                 ' (0).
                 Dim stock As Decimal = If(showStock, goodsStockTable.Select("id='" & goodId & "'")(0).Item(1), 0)
 
-                Dim clientName As String = String.Empty
+                Dim userAlias As String = String.Empty
                 If showUser Then
                     Dim intUserId As Integer = CInt(row.Item("user_id"))
-                    ' A user id of -1 leaves the name empty. Despite its name, clientName holds
-                    ' the user alias here.
+                    ' A user id of -1 leaves the name empty.
                     If intUserId <> -1 Then
-                        clientName = userNameTable.Select("id='" & intUserId & "'")(0).Item(1).ToString
+                        userAlias = userNameTable.Select("id='" & intUserId & "'")(0).Item(1).ToString
                     End If
                 End If
 
@@ -386,7 +385,7 @@ Partial Public Class frm_sales
                 End If
 
                 'ДС
-                If goodTypeNum = 5 And cdfReplace And setStatus = 0 Then
+                If goodTypeNum = 5 And draftBeerInDal And setStatus = 0 Then
                     If Not showPrib Then
                         inPriceDecimal = inPriceDecimal / 10
                     End If
@@ -405,7 +404,7 @@ Partial Public Class frm_sales
                 ' column until a real image is set below.
                 dgSalesRowList(counter).CreateCells(Me.dg_Sales, saleItemId, saleId, dateTime, barcode,
                                                     groupName, name, ext1, ext2, ext3, ext4, ext5, price, discount,
-                                                    countForPrice, summWithDiscount, comment, goodId, stock, clientName, profit,
+                                                    countForPrice, summWithDiscount, comment, goodId, stock, userAlias, profit,
                                                     shortClientName, New Bitmap(1, 1), cafeOrderNum, clientGroup)
                 ' Any returned quantity colours the whole row red, whether or not the count was
                 ' reduced.

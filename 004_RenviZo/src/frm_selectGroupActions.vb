@@ -235,7 +235,7 @@ Public Class frm_selectGroupActions
             If chk_roundPrice.Checked Then roundCoef = num_priceRoundCoef.Value
 
             'сплешскрин
-            Dim bolw_wait As Boolean = frm.dg_goodsList.Rows.Count > 10
+            Dim showSplash As Boolean = frm.dg_goodsList.Rows.Count > 10
 
 
             'устанавливаем напрямую
@@ -248,7 +248,7 @@ Public Class frm_selectGroupActions
                 End If
 
                 'сплешскрин
-                If bolw_wait Then
+                If showSplash Then
                     Dim splashThread As New Threading.Thread(AddressOf wait.ShowSplashScreen)
                     splashThread.IsBackground = True
                     splashThread.Start()
@@ -282,7 +282,7 @@ Public Class frm_selectGroupActions
 
                 'сплешскрин
                 With frm
-                    If bolw_wait Then
+                    If showSplash Then
                         Dim splashThread As New Threading.Thread(AddressOf wait.ShowSplashScreen)
                         splashThread.IsBackground = True
                         splashThread.Start()
@@ -369,7 +369,7 @@ Public Class frm_selectGroupActions
     Private Function changeExtPrice() As Boolean
         Try
             'флаг отображения сплешскрина
-            Dim bolw_wait As Boolean = frm.dg_goodsList.Rows.Count > 10
+            Dim showSplash As Boolean = frm.dg_goodsList.Rows.Count > 10
 
             'проверяем
             If cmo_extPriceToChange.SelectedIndex = -1 Then
@@ -384,7 +384,7 @@ Public Class frm_selectGroupActions
             If chk_roundExtPrice.Checked Then roundCoef = num_roundExtPriceCoef.Value
 
             'находим id обновляемой доп. цены
-            Dim extPriceSlepId As Integer = cmo_extPriceToChange.SelectedIndex + 1
+            Dim extPriceNumber As Integer = cmo_extPriceToChange.SelectedIndex + 1
 
             'устанавливаем напрямую
             If r_setExtPriceSum.Checked Then
@@ -394,7 +394,7 @@ Public Class frm_selectGroupActions
                 End If
 
                 'сплешскрин
-                If bolw_wait Then
+                If showSplash Then
                     Dim splashThread As New Threading.Thread(AddressOf wait.ShowSplashScreen)
                     splashThread.IsBackground = True
                     splashThread.Start()
@@ -410,7 +410,7 @@ Public Class frm_selectGroupActions
                         Dim goodId As Integer = line.Cells(.cGoodId.Index).Value
                         ' The column name is built as "price" followed by the selected index + 1.
                         ' For example, the third item writes price3.
-                        SQLInsertUpdate("UPDATE goods SET price" & extPriceSlepId & "=" & Funcs.SummSQL(txt_extPriceSum.Text) & " WHERE id=" & goodId, True)
+                        SQLInsertUpdate("UPDATE goods SET price" & extPriceNumber & "=" & Funcs.SummSQL(txt_extPriceSum.Text) & " WHERE id=" & goodId, True)
                     Next
                 End With
                 SQL.SQlcommit()
@@ -427,7 +427,7 @@ Public Class frm_selectGroupActions
 
                 'сплешскрин
                 With frm
-                    If bolw_wait Then
+                    If showSplash Then
                         Dim splashThread As New Threading.Thread(AddressOf wait.ShowSplashScreen)
                         splashThread.IsBackground = True
                         splashThread.Start()
@@ -445,7 +445,7 @@ Public Class frm_selectGroupActions
                         " g.price as price," & _
                         " agwip.in_price as in_price," & _
                         " g.priceC as priceC," & _
-                        " g.price" & CStr(extPriceSlepId) & _
+                        " g.price" & CStr(extPriceNumber) & _
                         " FROM goods as g, active_goods_with_lastInPrice as agwip WHERE g.id=agwip.id and g.id=" & goodId
                         Dim q As DataRow = SQL.SQLSelect(m_sql).Tables(0).Rows(0)
                         'берем цены
@@ -453,8 +453,8 @@ Public Class frm_selectGroupActions
                         Dim rInPrice As Decimal = q("in_price")
                         Dim rCPrice As Decimal = q("priceC")
                         ' The key must name the same extra-price column that the SELECT added, so
-                        ' both use extPriceSlepId.
-                        Dim rExtPrice As Decimal = q("price" & CStr(extPriceSlepId))
+                        ' both use extPriceNumber.
+                        Dim rExtPrice As Decimal = q("price" & CStr(extPriceNumber))
 
                         'создаем переменные
                         Dim m_resultPrice As Decimal = Nothing
@@ -493,7 +493,7 @@ Public Class frm_selectGroupActions
                         If chk_roundExtPrice.Checked Then m_resultPrice = RoundSumm(m_resultPrice, roundCoef)
 
                         'изменяем
-                        SQLInsertUpdate("UPDATE goods SET price" & extPriceSlepId & "=" & Funcs.SummSQL(m_resultPrice) & " WHERE id=" & goodId, True)
+                        SQLInsertUpdate("UPDATE goods SET price" & extPriceNumber & "=" & Funcs.SummSQL(m_resultPrice) & " WHERE id=" & goodId, True)
                     Next
                 End With
                 SQL.SQlcommit()
@@ -583,14 +583,14 @@ Public Class frm_selectGroupActions
     End Sub
 
     ''' <summary>
-    ''' _canChange becomes True as soon as one good belongs to a group of type certificates. Its
+    ''' hasLockedGoods becomes True as soon as one good belongs to a group of type certificates. Its
     ''' cost cell is painted red. Every other row is painted white, which clears marks from an
     ''' earlier check.
     ''' </summary>
     Private Function checkGroupPrice() As Boolean
         Try
             'есть ли товары, цену которых менять нельзя
-            Dim _canChange As Boolean = False
+            Dim hasLockedGoods As Boolean = False
 
             'получаем список групп
             Dim groups As List(Of tellavel.db.goodsAndCategories.groups.group) = (tellavel.db.goodsAndCategories.groups.getGroupsList).ToList
@@ -609,7 +609,7 @@ Public Class frm_selectGroupActions
 
 
                 If goodType = tellavel.db.goodsAndCategories.goodsTypes.certificates Then
-                    _canChange = True
+                    hasLockedGoods = True
                     line.Cells(frm.cGoodCost.Index).Style.BackColor = Color.Red
                 Else
                     line.Cells(frm.cGoodCost.Index).Style.BackColor = Color.White
@@ -618,7 +618,7 @@ Public Class frm_selectGroupActions
             Next
 
 
-            If _canChange Then
+            If hasLockedGoods Then
                 MessageBox.Show("Для некоторых товаров цена не может быть изменена. Такие товары отмечены красным цветом.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
@@ -638,7 +638,7 @@ Public Class frm_selectGroupActions
     Private Function checkGroupTypes() As Boolean
         Try
             'есть ли товары, категорию которых менять нельзя
-            Dim _canChange As Boolean = False
+            Dim hasLockedGoods As Boolean = False
 
             'узнаем, из какого типа берется выбранная группа
             Dim groups As List(Of tellavel.db.goodsAndCategories.groups.group) = (tellavel.db.goodsAndCategories.groups.getGroupsList).ToList
@@ -660,13 +660,13 @@ Public Class frm_selectGroupActions
                 ' rows are reset to white.
                 If goodType <> selectedGroupType Then
                     line.Cells(frm.cGoodCategory.Index).Style.BackColor = Color.Red
-                    _canChange = True
+                    hasLockedGoods = True
                 Else
                     line.Cells(frm.cGoodCategory.Index).Style.BackColor = Color.White
                 End If
             Next
 
-            If _canChange Then
+            If hasLockedGoods Then
                 MessageBox.Show("Для некоторых товаров нельзя изменить категорию, т.к. данные товары имеют тип, отличный от выбранной категории. Такие товары отмечены красным. ", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If

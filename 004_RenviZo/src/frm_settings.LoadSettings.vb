@@ -561,11 +561,11 @@ Partial Public Class frm_settings
                     Dim r As Decimal = CyvaZa.main.roundSummsToRouble
                     ' -1 turns rounding off. Any other value is the rounding step shown in the
                     ' box.
-                    Dim floatPoin As Boolean = (r <> -1)
-                    .chk_roundTotalToRouble.Checked = floatPoin
-                    .num_roundTotalTo.Enabled = floatPoin
+                    Dim roundingOn As Boolean = (r <> -1)
+                    .chk_roundTotalToRouble.Checked = roundingOn
+                    .num_roundTotalTo.Enabled = roundingOn
                     ' When rounding is off the box shows 0 instead of the sentinel.
-                    .num_roundTotalTo.Value = If(floatPoin, r, 0)
+                    .num_roundTotalTo.Value = If(roundingOn, r, 0)
 
                     'Разрешить возврат без комментария
                     .chk_allowReturnsWithoutComment.Checked = CyvaZa.main.allowReturnsWithoutComments
