@@ -161,7 +161,7 @@ Partial Public Class frm_goodsCatalog
         End Try
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmd_clearSearch.Click
+    Private Sub cmd_clearSearch_Click(sender As Object, e As EventArgs) Handles cmd_clearSearch.Click
         txt_searchQuery.Clear()
         keyDownTime = Now.AddYears(-1)
         Timer1_Tick(Nothing, Nothing)

@@ -329,7 +329,7 @@ Partial Public Class frm_goodsCatalog
         End Try
     End Sub
 
-    Private Sub ToolStripStatusLabel3_Click(sender As Object, e As EventArgs) Handles lbl_more.Click
+    Private Sub lbl_more_Click(sender As Object, e As EventArgs) Handles lbl_more.Click
         Dim mmm As String = _
                     "Товары" & vbNewLine & _
                     "Наименований: " & Goods.names.ToString("N0") & vbNewLine & _

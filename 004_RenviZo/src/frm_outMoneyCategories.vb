@@ -51,7 +51,7 @@ Public Class frm_outMoneyCategories
             frm_errorMsg.error(msg, ex, True)
         End Try
     End Sub
-    Private Sub CatConrtol_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frm_outMoneyCategories_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.BackColor = design.backColor
         translateForm(Me, Nothing)
         cName.Text = locate.getStr(strs.название)

@@ -4,7 +4,7 @@ Public Class frm_salaryCounting
     ''' <summary>
     ''' Steps back one month; January moves to December of the previous year.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmd_periodPrev.Click
+    Private Sub cmd_periodPrev_Click(sender As Object, e As EventArgs) Handles cmd_periodPrev.Click
         Dim month As Integer = (cmo_month.SelectedIndex + 1)
 
         If month = 1 Then
@@ -29,7 +29,7 @@ Public Class frm_salaryCounting
         End If
     End Sub
 
-    Private Sub Label9_Click(sender As Object, e As EventArgs) Handles lbl_totalSum.Click
+    Private Sub lbl_totalSum_Click(sender As Object, e As EventArgs) Handles lbl_totalSum.Click
 
     End Sub
 

@@ -376,7 +376,7 @@ Partial Public Class frm_sales
         End If
         Return True
     End Function
-    Private Sub Действие2ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles miFullSale.Click
+    Private Sub miFullSale_Click(sender As System.Object, e As System.EventArgs) Handles miFullSale.Click
         'Reurn all sale
         If Not checkSelectedGoodsFromOneSale() Then Exit Sub
 
@@ -389,7 +389,7 @@ Partial Public Class frm_sales
         Next
         returnSelectedGoods()
     End Sub
-    Private Sub ToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles miPrintCashMemo.Click
+    Private Sub miPrintCashMemo_Click(sender As System.Object, e As System.EventArgs) Handles miPrintCashMemo.Click
         Nlogger.Debug("Печатаю чек из журнала продаж")
         printDocForSale(dg_Sales.SelectedRows(0).Cells(1).Value, False)
     End Sub

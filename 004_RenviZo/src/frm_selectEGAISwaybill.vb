@@ -94,7 +94,7 @@ Public Class frm_selectEGAISwaybill
         loadWaybillsList()
     End Sub
 
-    Private Sub chk_onlyNew_CheckedChanged(sender As Object, e As EventArgs) Handles chk_showAll.Click
+    Private Sub chk_showAll_Click(sender As Object, e As EventArgs) Handles chk_showAll.Click
         loadWaybillsList()
     End Sub
 
