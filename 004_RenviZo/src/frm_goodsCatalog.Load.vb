@@ -215,9 +215,8 @@ Partial Public Class frm_goodsCatalog
     End Sub
 
     Private Sub cmd_search_Click(sender As Object, e As EventArgs) Handles cmd_search.Click
-        Dim TorF As Boolean = True
-        ' Xor with True flips the collapsed state, so each click shows or hides the search panel.
-        SplitContainer1.Panel1Collapsed = SplitContainer1.Panel1Collapsed Xor TorF
+        ' Not flips the collapsed state, so each click shows or hides the search panel.
+        SplitContainer1.Panel1Collapsed = Not SplitContainer1.Panel1Collapsed
     End Sub
 
     Private Sub dg_goodsList_ColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles dg_goodsList.ColumnHeaderMouseClick

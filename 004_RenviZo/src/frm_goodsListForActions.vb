@@ -593,19 +593,18 @@ Public Class frm_goodsListForActions
             newDocument = Replace(newDocument, "#WB_TYPE#", "WBReturnFromMe")
 
             'готовим строки обмена и ТТН
-            Dim egaisTtnId = _egaisTtnRegId
             Dim egaisTtnsT = egais.getEgaisWaybills()
             Dim selectedRows() As DataRow
             ' Registration ids in the list carry a "TTN-" prefix, so _egaisTtnRegId must hold the
             ' id without it. Exactly one match is required; none or several stop the return.
-            selectedRows = egaisTtnsT.Select("regId='TTN-" & egaisTtnId & "'")
+            selectedRows = egaisTtnsT.Select("regId='TTN-" & _egaisTtnRegId & "'")
 
             If selectedRows.Count = 0 Then
-                MessageBox.Show("Накладная с ИД: " & egaisTtnId & " не найдена", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Накладная с ИД: " & _egaisTtnRegId & " не найдена", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             ElseIf selectedRows.Count = 1 Then
             Else
-                MessageBox.Show("Очень много результатов для накладной с ИД: " & egaisTtnId, "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("Очень много результатов для накладной с ИД: " & _egaisTtnRegId, "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
 

@@ -37,8 +37,6 @@ Public Class frm_history
     End Sub
 
     Private Function loadHistory(filter As historyFilter) As Boolean
-        Dim complete = True
-
         Dim items = tellavel.db.actionsHystory.action.getActionsList
 
         'сортировка от новых записей к старым
@@ -76,7 +74,7 @@ Public Class frm_history
 
         Next
 
-        Return complete
+        Return True
     End Function
 
     Private Sub filtering() Handles date_start.CloseUp, date_end.CloseUp, cmo_actionType.DropDownClosed

@@ -81,7 +81,6 @@ Public Class frm_msgbox
         If cmd2Text.Length > 0 Then cmd_2.Text = cmd2Text
         If cmd3Text.Length > 0 Then cmd_3.Text = cmd3Text
 
-        Dim designOK As Boolean = False
         ' The returned answer is taken from the system message box shown with the same arguments,
         ' not from _result.
         _show = MessageBox.Show(messge, title, buttns, icon)
@@ -143,7 +142,6 @@ Public Class frm_msgbox
     End Sub
 
     Private Sub cmd_3_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_3.GotFocus, cmd_2.GotFocus, cmd_3.GotFocus
-        Dim Button As Button = DirectCast(sender, Button)
     End Sub
     
 End Class

@@ -90,9 +90,8 @@ Public Class frm_revision
 
 
             ' The table is kept as allGoods so filtering and edits can rebuild the grid from it.
-            Dim galleryGoods As DataTable = SQL.SQLSelect(sLine & adSql).Tables(0)
-            allGoods = galleryGoods
-            loadGoodsFromDT(galleryGoods)
+            allGoods = SQL.SQLSelect(sLine & adSql).Tables(0)
+            loadGoodsFromDT(allGoods)
             recalc()
             Return True
         Catch ex As Exception

@@ -35,7 +35,7 @@ Public Class frm_salaryConfig
         ' one.
         resetForm()
         For Each GB As GroupBox In {Me.group_fixedSumm, Me.group_fromSaleSumm, Me.group_fromWorkDays}
-            GB.Enabled = CBool(Not Me.cmo_users.SelectedIndex = -1)
+            GB.Enabled = Me.cmo_users.SelectedIndex <> -1
         Next
         If Me.cmo_users.SelectedIndex > -1 Then
             loadUserSalaryConfig()

@@ -15,7 +15,6 @@ Partial Public Class frm_sales
     ''' and userId.
     ''' </summary>
     Private Sub loadSaleList_newTEst(Optional ByVal iStartDate As DateTime = Nothing, Optional ByVal iEndDate As DateTime = Nothing, Optional ByVal payMethod As Integer = -1, Optional clientId As Integer = -1, Optional sectionId As Integer = -2, Optional userId As Integer = -2, Optional showWait As Boolean = False, Optional fiscalStatus As Integer = -1)
-        Dim iSectionId = sectionId
         Dim dtStart = Now
         Debug.WriteLine("start load sales/ start: " & iStartDate.ToString + "\ end: " + iEndDate.ToString)
         Nlogger.Debug("Начинаю загрузку журнала продаж")
@@ -35,7 +34,7 @@ Partial Public Class frm_sales
             cmo_payMethod.Items.AddRange({locate.getStr(locate.strs.любой), locate.getStr(locate.strs.наличные), locate.getStr(locate.strs.банковскаяКарта), locate.getStr(locate.strs.безналичныйРасчет), locate.getStr(locate.strs.несколько)})
             _payMethod = payMethod
             _clientId = clientId
-            _sectionId = iSectionId
+            _sectionId = sectionId
             _userId = userId
             _fiscalStatus = fiscalStatus
             ' Combo item 0 is "any", so payMethod -1 maps to index 0 and method 0 to index 1.
@@ -79,7 +78,7 @@ Partial Public Class frm_sales
             End If
 
             If _clientId > -1 Then filteredSales = filteredSales.Where(Function(s) s.clientId = _clientId)
-            If iSectionId > -2 Then filteredSales = filteredSales.Where(AddressOf _getSectionFilter)
+            If sectionId > -2 Then filteredSales = filteredSales.Where(AddressOf _getSectionFilter)
             If _userId > -2 Then filteredSales = filteredSales.Where(Function(s) s.UserId = _userId)
             ' Status 1 keeps only fiscal sales. Any other value of 0 or more keeps only non-fiscal
             ' ones.

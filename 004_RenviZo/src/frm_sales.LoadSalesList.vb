@@ -380,8 +380,7 @@ Partial Public Class frm_sales
                 ' the Rows(0) access throws and the Catch below handles it.
                 If goodTypeNum = 7 Then
                     Dim certificatSelect As DataSet = SQLSelect("SELECT nominal FROM certificates WHERE good_id=" & goodId)
-                    Dim certificateNominalDecimal As Decimal = CDec(certificatSelect.Tables(0).Rows(0).Item(0))
-                    inPriceDecimal = certificateNominalDecimal
+                    inPriceDecimal = CDec(certificatSelect.Tables(0).Rows(0).Item(0))
                 End If
 
                 'ДС

@@ -111,8 +111,7 @@ Public Class frm_sections
             ' Entries from index 2 onward map by position to the non-deleted sections ordered by
             ' id, the same query and order as loadSections(cmo). Example: SelectedIndex 3 is row
             ' 1, the section with the second-lowest id.
-            Dim sectionId As Integer = dt.Rows(cmo.SelectedIndex - 2).Item("id")
-            Return sectionId
+            Return dt.Rows(cmo.SelectedIndex - 2).Item("id")
         Catch ex As Exception
             Call frm_errorMsg.error("Ошибка получения Ид отдела из пункта меню", ex, True)
             Return -2
