@@ -20,7 +20,7 @@ Partial Public Class frm_goodsCatalog
             ' doWithLevelAccess returns -1 when access is not granted, and the form closes before
             ' anything is logged or loaded.
             _authUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_show_catalog, -1, False)
-            If _authUserId = -1 Then Me.Close() : Return
+            If _authUserId = defs.authUserId_cancel Then Me.Close() : Return
 
             'Диначала всегда открываем форму, записываем в историю, затем проверяем права доступа ниже.
             Dim h As New tellavel.db.actionsHystory.actionHystory With {
@@ -174,7 +174,7 @@ Partial Public Class frm_goodsCatalog
                     ' Access is requested again only when the signed-in user's level is below the
                     ' delete level. A result of -1 means nothing is deleted.
                     If frm_usersRules.getLevel(frm_usersRules.actions.goods_delete) > frm_usersRules.getUserRuleAccess(_authUserId) Then
-                        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_delete, -1, False) = -1 Then Exit Sub
+                        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_delete, -1, False) = defs.authUserId_cancel Then Exit Sub
                     End If
 
                     ' All soft deletes share one transaction, and each id also gets its own
@@ -400,7 +400,7 @@ Partial Public Class frm_goodsCatalog
             End If
 
             ' Copying needs the rights for adding goods.
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_add, _authUserId, False) = -1 Then Exit Sub
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_add, _authUserId, False) = defs.authUserId_cancel Then Exit Sub
 
             Dim result = MessageBox.Show(String.Format(locate.getMsg(locate.stringsForMsgs.хотитеСоздатьКопиюДля0ВыбранныхТоваров), dg_goodsList.SelectedRows.Count), "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If result = Windows.Forms.DialogResult.Yes Then
@@ -419,7 +419,7 @@ Partial Public Class frm_goodsCatalog
                     Dim goodsTypeid As Integer = dt.Tables(0).Rows(0).Item("goods_type")
                     ' One good with goods_type 7 blocks the whole copy. The message below names
                     ' these goods as gift certificates.
-                    If goodsTypeid = 7 Then haveGift = True
+                    If goodsTypeid = tellavel.db.goodsAndCategories.goodsTypes.certificates Then haveGift = True
                 Next
 
                 If haveGift Then

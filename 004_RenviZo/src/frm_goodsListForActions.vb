@@ -160,7 +160,7 @@ Public Class frm_goodsListForActions
 
                         ' doWithLevelAccess returns the user id, or -1 when access is refused. The
                         ' group edit stores that id for the action log.
-                        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.writeOff_do, -1, False) = -1 Then
+                        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.writeOff_do, -1, False) = defs.authUserId_cancel Then
                             Close()
                             Exit Sub
                         End If
@@ -196,7 +196,7 @@ Public Class frm_goodsListForActions
 
                     If _actionId = -1 Then
                         'настраиваем форму на новую передачу
-                        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.move_do, -1, False) = -1 Then
+                        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.move_do, -1, False) = defs.authUserId_cancel Then
                             Me.Close()
                             Exit Sub
                         End If
@@ -264,7 +264,7 @@ Public Class frm_goodsListForActions
 
                     'проверяем права на групповые действия
                     _autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.goods_groupActions, -1, False)
-                    If _autheredUserId = -1 Then
+                    If _autheredUserId = defs.authUserId_cancel Then
                         Me.Close()
                         Exit Sub
                     End If
@@ -325,7 +325,7 @@ Public Class frm_goodsListForActions
                 Dim goodType As Integer = CInt(row(10))
 
 
-                If goodType = 5 And CyvaZa.main.egais.stockDraftBeerInDal Then
+                If goodType = goodsAndCategories.goodsTypes.pivoRazliv And CyvaZa.main.egais.stockDraftBeerInDal Then
                     'цены на разливное пиво указываются за декалитр, если на остатках мы торгуем пивом
                     'в литрах, то переводим цену в декалитры
                     price *= 10
@@ -333,7 +333,7 @@ Public Class frm_goodsListForActions
 
                 Dim setStatus As Integer = row("set_status")
                 ' The row is hidden but still filled, so it stays out of totals and is not sent.
-                If _currentAction = actionsWithGoods.moveToOtherPoint And setStatus = 3 Then
+                If _currentAction = actionsWithGoods.moveToOtherPoint And setStatus = goodsAndCategories.goodsSetStatuses.Assortiment Then
                     'перемещение комплексных товаров не поддерживается, хотя некоторых случаях это можно отключить
                     dg_goodsList.Rows(rowIndex).Visible = False
                     MessageBox.Show("Перемещение товаров с модификаторами сейчас недоступно!", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -375,7 +375,7 @@ Public Class frm_goodsListForActions
                 ' A kit is written off through its components. The kit row is hidden, and each
                 ' component is added with its count per kit from good_sets.
                 If _currentAction = actionsWithGoods.writeOff Then
-                    If setStatus = 2 Then
+                    If setStatus = goodsAndCategories.goodsSetStatuses.Bundle Then
                         'это комплект, списываем отдельно каждый товар из состава комплекта
                         dg_goodsList.Rows(rowIndex).Visible = False
                         Dim tbl2 As DataTable = SQLSelect("SELECT good_id, count" & _
@@ -391,7 +391,7 @@ Public Class frm_goodsListForActions
                             Dim setRowIndex As Integer = Funcs.addFilledRow(dg_goodsList, setGoodId, Nothing, Nothing)
                             dg_goodsList.Rows(setRowIndex).Cells(cGoodCount.Index).Value = setGoodCount
                         Next
-                    ElseIf setStatus = 3 Then
+                    ElseIf setStatus = goodsAndCategories.goodsSetStatuses.Assortiment Then
                         'комплексный товар, нужно выбрать способ приготовления
                         Dim sel As New frm_selecModificators
                         Dim currentMod As frm_selecModificators.good_modificator = sel._show(goodId)
@@ -963,7 +963,7 @@ Public Class frm_goodsListForActions
 
                 ' All five sale prices get the same x10 conversion that RowsAdded applies to the
                 ' shown price. For example, 12.50 becomes 125.00.
-                If StockDraftBeerInDal And goodType = 5 Then
+                If StockDraftBeerInDal And goodType = goodsAndCategories.goodsTypes.pivoRazliv Then
                     'если разливное пиво ведем в декалитры
                     price *= 10
                     price1 *= 10

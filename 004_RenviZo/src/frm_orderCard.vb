@@ -65,7 +65,7 @@ result:
 
                     ' Rows whose goods type is 2 are exempt from the stock limit. Only visible
                     ' rows are checked and recoloured.
-                    If count > stock And gtype <> 2 Then
+                    If count > stock And gtype <> tellavel.db.goodsAndCategories.goodsTypes.service Then
                         prCnt += 1
                         row.Cells(cGoodCount.Index).Style.BackColor = Color.Red
                         row.Cells(cGoodCount.Index).ToolTipText = "Товара на остатке: " & stock.ToString("N2")
@@ -351,7 +351,7 @@ result:
 
                 ' The saved price is kept only when the order keeps prices, the category has a
                 ' free price, or the goods type is 2. Otherwise the catalogue price stays.
-                If (getSavePrice = 1 Or isFreePrice = 1 Or gType = 2) And IsDBNull(oPrice) = False Then     'добавляем цену
+                If (getSavePrice = 1 Or isFreePrice = 1 Or gType = tellavel.db.goodsAndCategories.goodsTypes.service) And IsDBNull(oPrice) = False Then     'добавляем цену
                     dg_goodsList.Rows(dg_goodsList.Rows.Count - 1).Cells(cGoodPrice.Index).Value = CDec(oPrice)
                 End If
             Next
@@ -515,7 +515,7 @@ result:
             'запоминаем основные данные
             Dim setStatus As Integer = gi.Rows(0)("set_status")
             ' The row is hidden but still filled below, so saving treats it as a deleted line.
-            If setStatus = 3 Then
+            If setStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.Assortiment Then
                 'товары с модификаторами в заказ не добавляются
                 dg_goodsList.Rows(ri).Visible = False
                 Funcs.showNotification("Недоступно", "Добавление в заказ товаров с модификаторами сейчас недоступно", 10, False)
@@ -536,7 +536,7 @@ result:
 
             'заполняем основные данные
             With row
-                If setStatus = 2 Then
+                If setStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.Bundle Then
                     'составной товар - заменяем его строками входящих в набор товаров
                     Dim setCount As Decimal = .Cells(cGoodCount.Index).Value
                     ' The set row itself stays hidden. saveOrder then stores it as a deleted item,

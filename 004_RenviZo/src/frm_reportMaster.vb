@@ -161,8 +161,8 @@ Public Class frm_reportMaster
             Dim inPrice As Decimal = CDec(r("in_price2"))
             If inPrice = -1 Then inPrice = CDec(r("in_price"))
             Dim goodsType As Integer = CInt(r("goods_type"))
-            If goodsType = 7 AndAlso Not IsDBNull(r("nominal")) Then inPrice = CDec(r("nominal"))
-            If goodsType = 5 AndAlso draftBeerInDal AndAlso CInt(r("set_status")) = 0 Then inPrice = inPrice / 10
+            If goodsType = tellavel.db.goodsAndCategories.goodsTypes.certificates AndAlso Not IsDBNull(r("nominal")) Then inPrice = CDec(r("nominal"))
+            If goodsType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv AndAlso draftBeerInDal AndAlso CInt(r("set_status")) = tellavel.db.goodsAndCategories.goodsSetStatuses.single Then inPrice = inPrice / 10
             Dim profit As Decimal = revenue - inPrice * count
 
             Dim saleDate As Date = CDate(r("date_time"))

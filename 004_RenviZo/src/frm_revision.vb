@@ -25,7 +25,7 @@ Public Class frm_revision
     Public Sub _show(Optional invId As Integer = -1)
         If Not Me.Visible Then
             ' A result of -1 from the access check means the user may not run a count.
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.inventarisation_do, -1, False) = -1 Then
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.inventarisation_do, -1, False) = defs.authUserId_cancel Then
                 Exit Sub
             End If
             Nlogger.Debug($"Открываем инветаризацию {invId}")

@@ -158,15 +158,15 @@ Public Class frm_saleCard
                 ' Method codes run from 0 (cash) to 4 (certificate). Any other code is shown as
                 ' undetermined rather than failing.
                 Select Case paymentMethodId
-                    Case 0
+                    Case entity.paymentMerhods.cash
                         paymentMethodString = locate.getStr(locate.strs.наличные)
-                    Case 1
+                    Case entity.paymentMerhods.card
                         paymentMethodString = locate.getStr(locate.strs.банковскаяКарта)
-                    Case 2
+                    Case entity.paymentMerhods.nonCash
                         paymentMethodString = locate.getStr(locate.strs.безналичныйРасчет)
-                    Case 3
+                    Case entity.paymentMerhods.bonus
                         paymentMethodString = locate.getStr(locate.strs.баллы)
-                    Case 4
+                    Case entity.paymentMerhods.ceritificate
                         paymentMethodString = "Сертификат"
                     Case Else
                         paymentMethodString = "не определено"
@@ -403,7 +403,7 @@ Public Class frm_saleCard
                 Exit Sub
             End If
             ' Bonus-point (3) and certificate (4) payments cannot be deleted.
-            If paymentMethod = 4 Or paymentMethod = 3 Then
+            If paymentMethod = entity.paymentMerhods.ceritificate Or paymentMethod = entity.paymentMerhods.bonus Then
                 MessageBox.Show("Удаление платежа с данным способом оплаты недоступно.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -412,10 +412,10 @@ Public Class frm_saleCard
 
             ' A result of -1 means access was refused or cancelled, and nothing is changed.
             Dim authUserId As Int32 = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_deletePayment, -1, False)
-            If authUserId = -1 Then Exit Sub
+            If authUserId = defs.authUserId_cancel Then Exit Sub
 
             ' с наличных денегзаберем наличные
-            If paymentMethod = 0 Then
+            If paymentMethod = entity.paymentMerhods.cash Then
                 ' Only cash payments change the drawer balance, by taking the payment's sum out of
                 ' it.
                 CyvaZa.main.moneyInBox(-1) = CyvaZa.main.moneyInBox(-1) - paymentSumm

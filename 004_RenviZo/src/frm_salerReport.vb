@@ -54,7 +54,7 @@ Public Class frm_salerReport
             End If
 
             Select Case CyvaZa.netWork.state
-                Case 1, 2
+                Case CyvaZa.netWorkState.server, CyvaZa.netWorkState.client
                     Nlogger.Debug("Начинаю получать данные в режиме с+к")
                     Dim section1 As Integer
                     If CyvaZa.netWork.state = CyvaZa.netWorkState.server Then

@@ -274,13 +274,13 @@ Partial Public Class frm_sales
                     ' before going back to stock. For example, 15 sold restores 1.5.
                     If stockDraftBeerInDal Then
                         Dim gt As Integer = SQL.SQLSelect("SELECT goods_type FROM all_goods WHERE id=" & gId).Tables(0).Rows(0)("goods_type")
-                        If gt = 5 Then cnt /= 10
+                        If gt = goodsAndCategories.goodsTypes.pivoRazliv Then cnt /= 10
                     End If
                     Funcs.AddToGoodStock(gId, cnt)
                     'возвращаем статус сертификата (если это сертификат)
                     SQL.SQLInsertUpdate("UPDATE certificates SET status=0 WHERE good_id=" & gId, True)
-                    'Товар с типом "Оказание услуг"
-                    If DR("goods_type") = 7 Then SQL.SQLInsertUpdate("UPDATE goods SET stock=1 WHERE id=" & gId, True)
+                    'Товар с типом "Подарочный сертификат"
+                    If DR("goods_type") = goodsAndCategories.goodsTypes.certificates Then SQL.SQLInsertUpdate("UPDATE goods SET stock=1 WHERE id=" & gId, True)
                 Next
                 'Удаляем задолженности на товары/возвраты
                 For Each DR In dbs.Rows

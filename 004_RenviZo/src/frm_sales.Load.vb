@@ -52,7 +52,7 @@ Partial Public Class frm_sales
         Try
             ' A result of -1 from the access check means the user may not open the journal, so
             ' loading stops before any control is filled.
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_journal, -1, False) = -1 Then
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.sales_journal, -1, False) = defs.authUserId_cancel Then
                 Me.Close()
                 Exit Sub
             End If

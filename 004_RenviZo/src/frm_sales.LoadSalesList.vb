@@ -378,13 +378,13 @@ Partial Public Class frm_sales
 
                 ' For type 7 the cost is the nominal from certificates. With no certificate row
                 ' the Rows(0) access throws and the Catch below handles it.
-                If goodTypeNum = 7 Then
+                If goodTypeNum = tellavel.db.goodsAndCategories.goodsTypes.certificates Then
                     Dim certificatSelect As DataSet = SQLSelect("SELECT nominal FROM certificates WHERE good_id=" & goodId)
                     inPriceDecimal = CDec(certificatSelect.Tables(0).Rows(0).Item(0))
                 End If
 
                 'ДС
-                If goodTypeNum = 5 And draftBeerInDal And setStatus = 0 Then
+                If goodTypeNum = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv And draftBeerInDal And setStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.single Then
                     If Not showPrib Then
                         inPriceDecimal = inPriceDecimal / 10
                     End If

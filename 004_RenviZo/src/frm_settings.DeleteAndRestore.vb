@@ -559,7 +559,7 @@ Partial Public Class frm_settings
     End Sub
 
     Private Sub cmd_actionsHistory_Click(sender As Object, e As EventArgs) Handles cmd_actionsHistory.Click
-        Auth_user.doAuth(100, "unknown")
+        Auth_user.doAuth(User_access.all, "unknown")
         ' The history window opens only after doAuth reports success.
         If Auth_user.authSuccess Then
             Dim f As New frm_history
@@ -575,7 +575,7 @@ Partial Public Class frm_settings
         ' Only switching history off needs authorisation. If it fails, the box is checked again,
         ' which raises this handler once more with Checked True, so no second prompt appears.
         If Not chk_actionHistory.Checked Then
-            Auth_user.doAuth(100, "unknown")
+            Auth_user.doAuth(User_access.all, "unknown")
             If Not Auth_user.authSuccess Then
                 chk_actionHistory.Checked = True
             End If
@@ -588,7 +588,7 @@ Partial Public Class frm_settings
         chk_noSendDigitalCheque.Visible = chk_onlineKkm.Checked
         ' The FFD version panel appears only for the printer types at indexes 4, 5 and 8, and only
         ' while online KKM is checked.
-        panel_ffdVersion.Visible = ((cmo_printerType.SelectedIndex = 4) Or (cmo_printerType.SelectedIndex = 8) Or (cmo_printerType.SelectedIndex = 5)) _
+        panel_ffdVersion.Visible = ((cmo_printerType.SelectedIndex = CyvaZa.devices.receiptPrinter.types.atolKKM) Or (cmo_printerType.SelectedIndex = CyvaZa.devices.receiptPrinter.types.vikiPrintKkm) Or (cmo_printerType.SelectedIndex = CyvaZa.devices.receiptPrinter.types.shtrihMKKM)) _
             And chk_onlineKkm.Checked
     End Sub
 
@@ -667,7 +667,7 @@ Partial Public Class frm_settings
 
 
     Private Sub cmd_exportDbToXmlJson_Click(sender As Object, e As EventArgs) Handles cmd_exportDbToXmlJson.Click
-        Auth_user.doAuth(100, "unknown")
+        Auth_user.doAuth(User_access.all, "unknown")
         If Auth_user.authSuccess Then
             If exportDataBase() = True Then MessageBox.Show("Данные успешно сохранены в файл", "TELLAVEL.Market",
                                                                  MessageBoxButtons.OK, MessageBoxIcon.Information)

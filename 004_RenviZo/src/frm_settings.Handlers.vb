@@ -314,7 +314,7 @@ Partial Public Class frm_settings
         Select Case scaleType
             ' Index 3 loads a driver and opens its own properties dialog. Index 0 hides the setup
             ' button, so Case Else covers the remaining types through the COM port setup.
-            Case 3
+            Case CyvaZa.devices.scales.types.atol
                 If scales.loadAtolDriver() Then
                     Main.atolScale.ShowProperties()
                 Else
@@ -329,7 +329,7 @@ Partial Public Class frm_settings
         ' Index 0 hides the setup button, and only index 1 offers the connect-without-driver
         ' option.
         cmd_scaleSetup.Visible = cmo_scaleType.SelectedIndex > 0
-        chk_casConnectWithoutDriver.Visible = cmo_scaleType.SelectedIndex = 1
+        chk_casConnectWithoutDriver.Visible = cmo_scaleType.SelectedIndex = CyvaZa.devices.scales.types.cas
     End Sub
 
     Private Sub cmd_selectColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_selectColor.Click
@@ -351,13 +351,13 @@ Partial Public Class frm_settings
     Private Sub cmd_displaySetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_displaySetup.Click
         ' Index 0 has no case, and its button is hidden anyway.
         Select Case cmo_displayType.SelectedIndex
-            Case 1
+            Case CyvaZa.devices.display.types.escPos
                 frm_comPortConfig._show(frm_comPortConfig.devices.display)
-            Case 2
+            Case CyvaZa.devices.display.types.shtrihM
                 If displays.loadShtrihM Then
                     Main.devices.shtrihMdisplay.ShowVisual()
                 End If
-            Case 3
+            Case CyvaZa.devices.display.types.atol
                 If displays.loadAtol Then
                     Main.devices.atolDisplay.ShowProperties()
                 End If

@@ -21,7 +21,7 @@ Partial Public Class frm_settings
     '*** load: every tab from the saved settings --------------------------------------------------------
     Private Sub frm_settings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' A result of -1 means no access: the form closes before anything loads.
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.main_configs, -1, False) = -1 Then Me.Close() : Exit Sub
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.main_configs, -1, False) = defs.authUserId_cancel Then Me.Close() : Exit Sub
         ' First: the loaders below then set the EGAIS group and panel from the saved values.
         setEnableControls()
         ' The side menu gets a row for every tab but the café one, which follows the work mode; once,

@@ -110,7 +110,7 @@ Partial Public Class frm_settings
                 ' A printer name is needed only when printing right away is chosen and the printer
                 ' type is at index 1 or 2.
                 ElseIf .r_beforCheckPrintNowPrint.Checked = True And .cmo_usedCheckPrinter.Text.Length = 0 And
-                    (.cmo_printerType.SelectedIndex = 1 Or .cmo_printerType.SelectedIndex = 2) Then
+                    (.cmo_printerType.SelectedIndex = CyvaZa.devices.receiptPrinter.types.usual Or .cmo_printerType.SelectedIndex = CyvaZa.devices.receiptPrinter.types.receipt) Then
                     txt = "Необходимо выбрать принтер для печати чеков"
                     oneControl = .cmo_usedCheckPrinter
                     tab = .hardware_p
