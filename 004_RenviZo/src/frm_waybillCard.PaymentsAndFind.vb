@@ -155,22 +155,22 @@ Partial Public Class frm_waybillCard
                     price /= 10
                 End If
 
-                Dim q5 As String = row(6).ToString
-                Dim q6 As String = row(7).ToString
-                Dim q7 As String = row(8).ToString
-                Dim q8 As String = row(9).ToString
-                Dim q9 As String = row(10).ToString
+                Dim ext1 As String = row(6).ToString
+                Dim ext2 As String = row(7).ToString
+                Dim ext3 As String = row(8).ToString
+                Dim ext4 As String = row(9).ToString
+                Dim ext5 As String = row(10).ToString
 
                 Dim dt As DataTable
                 ' A catalog match needs the trimmed lower-case name, all five ext fields, the
                 ' barcode and the type to be equal. If several match, the highest id wins. Any
                 ' difference makes the row a new good.
                 sqlText = "Select id, group_id, group_name FROM active_goods WHERE TRIM(LOWER(name))='" & TextSQL(Trim(name.ToLower)) & "' " &
-                    "and ext1='" & TextSQL(q5) & "' " &
-                    "and ext2='" & TextSQL(q6) & "' " &
-                    "and ext3='" & TextSQL(q7) & "' " &
-                    "and ext4='" & TextSQL(q8) & "' " &
-                    "and ext5='" & TextSQL(q9) & "' " &
+                    "and ext1='" & TextSQL(ext1) & "' " &
+                    "and ext2='" & TextSQL(ext2) & "' " &
+                    "and ext3='" & TextSQL(ext3) & "' " &
+                    "and ext4='" & TextSQL(ext4) & "' " &
+                    "and ext5='" & TextSQL(ext5) & "' " &
                     "and barcode='" & TextSQL(barcode) & "' " &
                     "and goods_type='" & goodType & "' " &
                     "ORDER by id DESC LIMIT 1"
@@ -189,7 +189,7 @@ Partial Public Class frm_waybillCard
 
                     ' For a catalog match, the id and group come from the catalog record, not from
                     ' the sent file. Cell 3's Tag carries the group id.
-                    rows(i).CreateCells(dg_goodsList, id, Nothing, barcode, cGroupName, name, q5, q6, q7, q8, q9, inPrice, count, Nothing, Nothing, Nothing, price)
+                    rows(i).CreateCells(dg_goodsList, id, Nothing, barcode, cGroupName, name, ext1, ext2, ext3, ext4, ext5, inPrice, count, Nothing, Nothing, Nothing, price)
                     rows(i).Cells(cGoodType.Index).Value = goodType
                     rows(i).Cells(3).Tag = cGroupId
                     rows(i).Cells(cModId.Index).Value = -1
@@ -198,7 +198,7 @@ Partial Public Class frm_waybillCard
 #End If
                 Else
                     ' No id in the first cell marks a good not yet in the catalog.
-                    rows(i).CreateCells(dg_goodsList, Nothing, Nothing, barcode, groupName, name, q5, q6, q7, q8, q9, inPrice, count, Nothing, Nothing, Nothing, price)
+                    rows(i).CreateCells(dg_goodsList, Nothing, Nothing, barcode, groupName, name, ext1, ext2, ext3, ext4, ext5, inPrice, count, Nothing, Nothing, Nothing, price)
                     rows(i).Cells(3).Tag = groupId
                     rows(i).Cells(cModId.Index).Value = -1
                     rows(i).Cells(cGoodType.Index).Value = goodType

@@ -57,7 +57,7 @@ Public Class frm_waybillsJournal
 
             Dim wbCount As Integer
 
-            Dim goodsCount As Integer = 0
+            Dim waybillsCount As Integer = 0
             Dim summGoods As Decimal = 0
             Dim summResult As Decimal = 0
             Dim summPayed As Decimal = 0
@@ -109,7 +109,7 @@ Public Class frm_waybillsJournal
 
             wbCount = 0
 
-            goodsCount = 0
+            waybillsCount = 0
             summGoods = 0
             summResult = 0
 
@@ -183,9 +183,8 @@ Public Class frm_waybillsJournal
                     wbRowsList.Clear()
                 End If
 
-                ' goodsCount holds the number of waybills and is shown in lbl_wayBills. summGoods
-                ' is the total quantity shown in lbl_goods.
-                goodsCount += 1
+                ' summGoods is the total quantity shown in lbl_goods.
+                waybillsCount += 1
                 summGoods += wbGoodsCount
                 summResult += wbSumm
                 summPayed += wbPayed
@@ -193,7 +192,7 @@ Public Class frm_waybillsJournal
                 ' The status totals refresh every 99 waybills while loading. The final values are
                 ' written after the loop.
                 If wbCount Mod 99 = 0 Then
-                    StatusStrip1.Invoke(Sub() lbl_wayBills.Text = goodsCount.ToString("N0"))
+                    StatusStrip1.Invoke(Sub() lbl_wayBills.Text = waybillsCount.ToString("N0"))
                     StatusStrip1.Invoke(Sub() lbl_goods.Text = summGoods.ToString("# ##0.####"))
                     StatusStrip1.Invoke(Sub() lbl_summ.Text = summResult.ToString("N2"))
                     StatusStrip1.Invoke(Sub() lbl_paySumm.Text = summPayed.ToString("N2"))
@@ -219,7 +218,7 @@ Public Class frm_waybillsJournal
             StatusStrip1.Invoke(Sub() ToolStripProgressBar1.Visible = False)
             StatusStrip1.Invoke(Sub() lbl_loading.Visible = False)
 
-            StatusStrip1.Invoke(Sub() lbl_wayBills.Text = goodsCount.ToString("N0"))
+            StatusStrip1.Invoke(Sub() lbl_wayBills.Text = waybillsCount.ToString("N0"))
             StatusStrip1.Invoke(Sub() lbl_goods.Text = summGoods.ToString("# ##0.####"))
             StatusStrip1.Invoke(Sub() lbl_summ.Text = summResult.ToString("N2"))
             StatusStrip1.Invoke(Sub() lbl_paySumm.Text = summPayed.ToString("N2"))

@@ -12,7 +12,7 @@ Public Class helpForUser
 
     Public Shared Sub setHelpMsg(ByVal msgId As Integer)
         Dim title As String = "Заголовок помощи"
-        Dim msgtype As String = "Сообщение с текстом помощи"
+        Dim msgText As String = "Сообщение с текстом помощи"
         Dim dx As Integer = 0
         Dim dy As Integer = 0
         Dim ctrl As Control = Nothing
@@ -28,22 +28,22 @@ Public Class helpForUser
                 dy = -(LogOn.user_list.Height - 100)
                 dx = 50
                 title = "Выберите пользователя"
-                msgtype = "Выберите пользователя и дважды кликните по нему или нажмите 'Войти'"
+                msgText = "Выберите пользователя и дважды кликните по нему или нажмите 'Войти'"
             Case 202 'ввод пароля
                 ctrl = GlobalPass.txt_pass
                 title = "Введите пароль"
-                msgtype = "Введите ранее указаный пароль пользователя"
+                msgText = "Введите ранее указаный пароль пользователя"
             Case 203 'нажатие кнопки готово
                 ctrl = LogOn.cmd_enter
                 title = "Нажмите готово"
-                msgtype = "Если все пользователи авторизировались, нажмите 'Готово'"
+                msgText = "Если все пользователи авторизировались, нажмите 'Готово'"
                 isDownArrow = True
             Case 301 'выбор категорий товаров
                 If goodsCategoryCount() = 0 Then
                     Main.miТовары.ShowDropDown()
                     ctrl = Main.MenuStrip1
                     title = "Добавьте категории товаров"
-                    msgtype = "Для добавления категорий, нажмите Товары-Редактировать категории"
+                    msgText = "Для добавления категорий, нажмите Товары-Редактировать категории"
                     dx = 300
                     dy = 70
                 Else
@@ -57,20 +57,20 @@ Public Class helpForUser
             Case 310 'шрих сканер
                 ctrl = Main.txt_shtrih
                 title = "Поиск товара"
-                msgtype = "Начните вводить в поле поиска наименование товара или используйте сканер штрих-кода, чтобы найти необходимый товар. Поиск начнется автоматически после ввода 3-х или более символов."
+                msgText = "Начните вводить в поле поиска наименование товара или используйте сканер штрих-кода, чтобы найти необходимый товар. Поиск начнется автоматически после ввода 3-х или более символов."
 
             Case 501 'категории товаров
                 ' With categories present ctrl stays Nothing, which cancels the hint below.
                 If goodsCategoryCount() = 0 Then
                     ctrl = frm_CategoryControl.cmd_add
                     title = "Добавьте категорию"
-                    msgtype = "Нажмите 'Добавить' чтобы добавить новую категорию товаров"
+                    msgText = "Нажмите 'Добавить' чтобы добавить новую категорию товаров"
                 End If
             Case 502 'карточка категории
                 ctrl = frm_CategoryCard.cmd_ok
                 dy = 20
                 title = "Добавьте категорию"
-                msgtype = "Введите название категории и нажмите 'Готово'"
+                msgText = "Введите название категории и нажмите 'Готово'"
         End Select
 
         If IsNothing(ctrl) Then
@@ -90,7 +90,7 @@ Public Class helpForUser
             End If
 
             frm_helpMsg.lbl_title.Text = title
-            frm_helpMsg.lbl_msg.Text = msgtype
+            frm_helpMsg.lbl_msg.Text = msgText
 
             ' Recorded only when a hint was placed, under a key such as msgId-201.
             CyvaZa.setSetup("ShowedMsg", "msgId-" & msgId.ToString, True.ToString, "Help.xml", True)

@@ -807,10 +807,10 @@ Public Class locate
             fStrm = New IO.FileStream(fName, FileMode.Open, FileAccess.Read)
             XmlDoc.Load(fStrm)
             fStrm.Close()
-            ' If the root element is not translate, chYps is Nothing. The exception from the next
+            ' If the root element is not translate, translateRoot is Nothing. The exception from the next
             ' line is caught and the default is returned.
-            Dim chYps As XmlNode = XmlDoc.SelectSingleNode("translate")
-            Dim dialogMsgs As XmlNode = chYps.SelectSingleNode("dialogMsgs")
+            Dim translateRoot As XmlNode = XmlDoc.SelectSingleNode("translate")
+            Dim dialogMsgs As XmlNode = translateRoot.SelectSingleNode("dialogMsgs")
             If IsNothing(dialogMsgs) Then
                 Return getDefaultMsg(msg)
             End If
@@ -849,8 +849,8 @@ Public Class locate
             fStrm = New IO.FileStream(fName, FileMode.Open, FileAccess.Read)
             XmlDoc.Load(fStrm)
             fStrm.Close()
-            Dim chYps As XmlNode = XmlDoc.SelectSingleNode("translate")
-            Dim interfaceStrs As XmlNode = chYps.SelectSingleNode("interfaceStrs")
+            Dim translateRoot As XmlNode = XmlDoc.SelectSingleNode("translate")
+            Dim interfaceStrs As XmlNode = translateRoot.SelectSingleNode("interfaceStrs")
             If IsNothing(interfaceStrs) Then
                 Return getDefaultInterfaceStr(msg)
             End If

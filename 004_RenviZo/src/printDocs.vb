@@ -1119,8 +1119,8 @@ checkPrint:
 
                 'Снимаем все платежи, так как строка в ККМ будет уменьшаться по мере снятия платежей
                 Dim cash As Decimal = prPayments(1) 'Сумма оплаты наличными
-                Dim noNCash As Decimal = prPayments(2) 'Сумма оплаты карточкой
-                Dim card As Decimal = prPayments(3) 'Сумма оплаты безналом
+                Dim cardSumm As Decimal = prPayments(2) 'Сумма оплаты карточкой
+                Dim nonCashSumm As Decimal = prPayments(3) 'Сумма оплаты безналом
                 Dim deposit As Decimal = prPayments(4) 'Cумма оплаты бонусами
                 Dim certSumm As Decimal = prPayments(5) 'Сумма оплаты сертификатом
 
@@ -1136,7 +1136,7 @@ checkPrint:
                 ' Example: goods 1000.00, no cheque discount, 100.00 in bonuses, 500.00 cash.
                 ' goodsSummTELLAVEL becomes 900.00, completeSumm 500.00 and rest -400.00, so 400.00 is
                 ' registered as credit.
-                Nlogger.Debug($"Общая сумма оплаты: {completeSumm}, Сумма всех платежей, кроме наличных: {card}, общая сумма товаров с учетом скидки на продажу: {goodsSummTELLAVEL}")
+                Nlogger.Debug($"Общая сумма оплаты: {completeSumm}, Сумма всех платежей, кроме наличных: {nonCashSumm}, общая сумма товаров с учетом скидки на продажу: {goodsSummTELLAVEL}")
 
                 'Теперь все оплаты засовываем на ККМ
                 Dim rest As Decimal = Math.Round(completeSumm - goodsSummTELLAVEL, 2)
@@ -1155,14 +1155,14 @@ checkPrint:
                 End If
 
                 'Если установлена оплата неналичными, то оплата в долг заключается в вычитании из оплаты кассой, а из досрочной => картой
-                If noNCash > 0 Then
+                If cardSumm > 0 Then
                     Nlogger.Debug("Вношу платеж картой")
-                    .FPPayment(0, noNCash * 100, False, setPayment)
+                    .FPPayment(0, cardSumm * 100, False, setPayment)
                 End If
 
-                If card > 0 Then
+                If nonCashSumm > 0 Then
                     Nlogger.Debug("Вношу платеж безналом")
-                    .FPPayment(2, card * 100, False, setPayment)
+                    .FPPayment(2, nonCashSumm * 100, False, setPayment)
                 End If
 
                 'если был ввод клиента (rest < 0 -> значит, был введен кредит), то регистрируем его как аванс
@@ -1280,8 +1280,8 @@ prnt:
 
                 'Снимаем все платежи, так как строка в ККМ будет уменьшаться по мере снятия платежей
                 Dim cash As Decimal = prPayments(1) 'Сумма оплаты наличными
-                Dim noNCash As Decimal = prPayments(2) 'Сумма оплаты карточкой
-                Dim card As Decimal = prPayments(3) 'Сумма оплаты безналом
+                Dim cardSumm As Decimal = prPayments(2) 'Сумма оплаты карточкой
+                Dim nonCashSumm As Decimal = prPayments(3) 'Сумма оплаты безналом
                 Dim deposit As Decimal = prPayments(4) 'Cумма оплаты бонусами
                 Dim certSumm As Decimal = prPayments(5) 'Сумма оплаты сертификатом
 
@@ -1300,7 +1300,7 @@ prnt:
                 End If
 
                 goodsSummTELLAVEL = Math.Round(goodsSummTELLAVEL, 2)      'оставляем только две цифры после запятой
-                Nlogger.Debug($"Общая сумма оплаты: {completeSumm}, Сумма всех платежей, кроме наличных: {card}, общая сумма товаров с учетом скидки на продажу: {goodsSummTELLAVEL}")
+                Nlogger.Debug($"Общая сумма оплаты: {completeSumm}, Сумма всех платежей, кроме наличных: {nonCashSumm}, общая сумма товаров с учетом скидки на продажу: {goodsSummTELLAVEL}")
 
                 'Теперь все оплаты засовываем на ККМ
                 Dim rest As Decimal = Math.Round(completeSumm - goodsSummTELLAVEL, 2)
@@ -1330,14 +1330,14 @@ prnt:
                     .paycheck(CyvaZa.devices.receiptPrinter.kkmPayMethod.cash + addSumm, cash * 100)
                 End If
                 'Если установлена оплата неналичными, то оплата в долг заключается в вычитании из оплаты кассой, а из досрочной => картой
-                If noNCash > 0 Then
+                If cardSumm > 0 Then
                     Nlogger.Debug("Вношу платеж картой")
-                    .paycheck(CyvaZa.devices.receiptPrinter.kkmPayMethod.card + addSumm, noNCash * 100)
+                    .paycheck(CyvaZa.devices.receiptPrinter.kkmPayMethod.card + addSumm, cardSumm * 100)
                 End If
 
-                If card > 0 Then
+                If nonCashSumm > 0 Then
                     Nlogger.Debug("Вношу платеж безналом")
-                    .paycheck(CyvaZa.devices.receiptPrinter.kkmPayMethod.nonCash + addSumm, card * 100)
+                    .paycheck(CyvaZa.devices.receiptPrinter.kkmPayMethod.nonCash + addSumm, nonCashSumm * 100)
                 End If
 
                 ' A negative remainder after discounts, bonuses and certificate is booked as

@@ -38,8 +38,8 @@ Public Class revision_choice
             Dim i_id = CInt(dg_goodsList.SelectedRows.Item(0).Cells(cId.Index).Value)
             Dim i_modId = CInt(dg_goodsList.SelectedRows.Item(0).Cells(cModId.Index).Value)
 
-            '2.4 Если выбран товара с кодом, который уже отсканирован, то увеличиваем его количество на +1
-            Dim CUR_SEL_COL As String = dg_goodsList.SelectedRows.Item(0).Cells(cGoodName.Index).Value.ToString
+            'Если выбран товара с кодом, который уже отсканирован, то увеличиваем его количество на +1
+            Dim selectedGoodName As String = dg_goodsList.SelectedRows.Item(0).Cells(cGoodName.Index).Value.ToString
             With frm_revision
                 ' Clearing the selection first leaves only the matched row selected when its count
                 ' is set.
@@ -52,13 +52,13 @@ Public Class revision_choice
                         row.Selected = True
                         If .chk_getCountAfterScan.Checked = True Then
                             count._setCount(.dg_goodsList, 3, 10, -1, 13, -1, "", "", False, "", False, -1, False, True)
-                            If Not frm_revision.chk_notificationsOff.Checked Then showNotification("TELLAVEL.Market - инвентаризация", "Количество установлено =" & row.Cells(10).FormattedValue.ToString & "  для товара " & CUR_SEL_COL, 5, False)
+                            If Not frm_revision.chk_notificationsOff.Checked Then showNotification("TELLAVEL.Market - инвентаризация", "Количество установлено =" & row.Cells(10).FormattedValue.ToString & "  для товара " & selectedGoodName, 5, False)
                         Else
                             Dim CUR_CELL_QUANT As Decimal = CDec(row.Cells(10).Value)
                             ' The counted quantity in column 10 goes up by exactly one, e.g. 4
                             ' becomes 5.
                             row.Cells(10).Value = CUR_CELL_QUANT + 1
-                            If Not frm_revision.chk_notificationsOff.Checked Then showNotification("TELLAVEL.Market - инвентаризация", "Количество установлено =" & CUR_CELL_QUANT + 1 & " (+1) для товара " & CUR_SEL_COL, 5, False)
+                            If Not frm_revision.chk_notificationsOff.Checked Then showNotification("TELLAVEL.Market - инвентаризация", "Количество установлено =" & CUR_CELL_QUANT + 1 & " (+1) для товара " & selectedGoodName, 5, False)
                         End If
                         row.Cells(14).Value = Now
                         Exit For

@@ -374,13 +374,13 @@ Public Class syncXml
                 End If
             End If
 
-            Dim reader = File.ReadAllText(filePath)
-            Dim goodsObj As syncXml.Clients
-            Using stringReader As TextReader = New StringReader(reader)
+            Dim xmlText = File.ReadAllText(filePath)
+            Dim clientsFile As syncXml.Clients
+            Using stringReader As TextReader = New StringReader(xmlText)
                 Dim xmlSrz = New XmlSerializer(GetType(syncXml.Clients))
-                goodsObj = CType(xmlSrz.Deserialize(stringReader), syncXml.Clients)
+                clientsFile = CType(xmlSrz.Deserialize(stringReader), syncXml.Clients)
             End Using
-            If goodsObj.Items.Count = 0 Then
+            If clientsFile.Items.Count = 0 Then
                 MessageBox.Show("Файл не содержит необходимые данные для загрузки", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Return False
             End If
@@ -402,7 +402,7 @@ Public Class syncXml
 
             ' An empty or Nothing uid skips the client, because VB string comparison treats
             ' Nothing as equal to "".
-            For Each cXML In From cli As Client In goodsObj.Items Where cli.Uid <> ""
+            For Each cXML In From cli As Client In clientsFile.Items Where cli.Uid <> ""
 
                 ' Загружаем/создаем группу клиента
                 Dim grsList = From gr In GroupsSQL Where gr.priceColumn = cXML.PriceId And gr.discount = cXML.Discount
@@ -502,13 +502,13 @@ Public Class syncXml
 
                 ' The window runs from this day's midnight to the next day's. Both comparisons
                 ' below are strict, so a record equal to either bound is excluded.
-                Dim salesList1 As String = lastDay.AddDays(-i).ToString("yyyy-MM-dd 0:00:00")
-                Dim salesList2 As String = lastDay.AddDays(-i + 1).ToString("yyyy-MM-dd 0:00:00")
+                Dim dayStart As String = lastDay.AddDays(-i).ToString("yyyy-MM-dd 0:00:00")
+                Dim dayEnd As String = lastDay.AddDays(-i + 1).ToString("yyyy-MM-dd 0:00:00")
                 ' Rerunning the export for a day overwrites that day's file.
                 Dim xmlFileName = "sales_" & lastDay.AddDays(-i).ToString("yyyy-MM-dd") & ".xml"
 
                 ' Получаем продажи
-                Dim salesDt = SQLSelect("SELECT id, date_time, user_id, client_id, discount, is_fiscal FROM sales WHERE is_deleted=0 and date_time>" & dateSQL(salesList1) & " and date_time<" & dateSQL(salesList2)).Tables(0)
+                Dim salesDt = SQLSelect("SELECT id, date_time, user_id, client_id, discount, is_fiscal FROM sales WHERE is_deleted=0 and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 Dim documentNode As XmlElement = xmlDoc.CreateElement("document")
                 xmlDoc.AppendChild(documentNode)
@@ -588,7 +588,7 @@ Public Class syncXml
                 Dim paymentsNode As XmlElement = xmlDoc.CreateElement("payments")
                 ' Payments, returns and cash movements are selected by their own timestamps, so a
                 ' payment can land in a different day's file than its sale.
-                Dim paymentsSQL = SQLSelect("SELECT id, sale_id, date_time, summ, method, comment FROM sales_payments WHERE is_deleted = 0 and date_time>" & dateSQL(salesList1) & " and date_time<" & dateSQL(salesList2)).Tables(0)
+                Dim paymentsSQL = SQLSelect("SELECT id, sale_id, date_time, summ, method, comment FROM sales_payments WHERE is_deleted = 0 and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
                 For Each r As DataRow In paymentsSQL.Rows
                     Dim paymentNode = xmlDoc.CreateElement("payment")
                     Dim id As Integer = CType(r("id"), Integer)
@@ -611,7 +611,7 @@ Public Class syncXml
 
                 Dim returnsNode As XmlElement = xmlDoc.CreateElement("returns")
 
-                Dim returnDt = SQLSelect("SELECT r.id, r.date_time, r.summ, r.comment, r.user_id FROM  sale_returns as r WHERE r.is_deleted=0  and r.date_time>" & dateSQL(salesList1) & " and r.date_time<" & dateSQL(salesList2)).Tables(0)
+                Dim returnDt = SQLSelect("SELECT r.id, r.date_time, r.summ, r.comment, r.user_id FROM  sale_returns as r WHERE r.is_deleted=0  and r.date_time>" & dateSQL(dayStart) & " and r.date_time<" & dateSQL(dayEnd)).Tables(0)
 
                 For Each r2 As DataRow In returnDt.Rows()
                     Dim saleReturnId As Integer = CType(r2("id"), Integer)
@@ -652,7 +652,7 @@ Public Class syncXml
 
                 Dim outMoneyNode As XmlElement = xmlDoc.CreateElement("money_out")
 
-                Dim outMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM OutMoney_log WHERE is_deleted=0  and date_time>" & dateSQL(salesList1) & " and date_time<" & dateSQL(salesList2)).Tables(0)
+                Dim outMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM OutMoney_log WHERE is_deleted=0  and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
 
                 For Each r2 As DataRow In outMoneySql.Rows()
                     Dim inOutId As Integer = CType(r2("id"), Integer)
@@ -672,7 +672,7 @@ Public Class syncXml
 
                 Dim inMoneyNode As XmlElement = xmlDoc.CreateElement("money_in")
 
-                Dim inMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM inputMoney_log WHERE is_deleted=0  and date_time>" & dateSQL(salesList1) & " and date_time<" & dateSQL(salesList2)).Tables(0)
+                Dim inMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM inputMoney_log WHERE is_deleted=0  and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
 
                 For Each r2 As DataRow In inMoneySql.Rows()
                     Dim inMoneyId As Integer = CType(r2("id"), Integer)
@@ -700,7 +700,7 @@ Public Class syncXml
                 documentNode.AppendChild(outMoneyNode)
                 documentNode.AppendChild(inMoneyNode)
                 xmlDoc.Save(exportPath & "\" & xmlFileName)
-                Nlogger.Debug("Выгрузка в XML за период с " & salesList1 & " до " & salesList2 & " завершена. Выгружено продаж: " & salesNode.ChildNodes.Count & ", платежей: " & paymentsNode.ChildNodes.Count & ", возвратов: " & returnsNode.ChildNodes.Count & ", снятий: " & outMoneyNode.ChildNodes.Count & ", внесений: " & inMoneyNode.ChildNodes.Count)
+                Nlogger.Debug("Выгрузка в XML за период с " & dayStart & " до " & dayEnd & " завершена. Выгружено продаж: " & salesNode.ChildNodes.Count & ", платежей: " & paymentsNode.ChildNodes.Count & ", возвратов: " & returnsNode.ChildNodes.Count & ", снятий: " & outMoneyNode.ChildNodes.Count & ", внесений: " & inMoneyNode.ChildNodes.Count)
             Next
             Return True
         Catch ex As Exception
@@ -744,17 +744,17 @@ Public Class syncXml
             End If
 
             Dim xmlDoc As New XmlDocument
-            Dim itemsNode As XmlElement
-            itemsNode = xmlDoc.CreateElement("waybill")
-            xmlDoc.AppendChild(itemsNode)
+            Dim rootNode As XmlElement
+            rootNode = xmlDoc.CreateElement("waybill")
+            xmlDoc.AppendChild(rootNode)
             Dim dateT As DateTime = CType(waybillRow("date_time"), DateTime)
             Dim userId As Integer = CType(waybillRow("user_id"), Integer)
 
-            createChild(xmlDoc, itemsNode, "id", id.ToString)
-            createChild(xmlDoc, itemsNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
-            createChild(xmlDoc, itemsNode, "comment", waybillRow("comment").ToString)
-            createChild(xmlDoc, itemsNode, "number", waybillRow("number").ToString)
-            createChild(xmlDoc, itemsNode, "supplier", supplierName)
+            createChild(xmlDoc, rootNode, "id", id.ToString)
+            createChild(xmlDoc, rootNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
+            createChild(xmlDoc, rootNode, "comment", waybillRow("comment").ToString)
+            createChild(xmlDoc, rootNode, "number", waybillRow("number").ToString)
+            createChild(xmlDoc, rootNode, "supplier", supplierName)
             Dim goodsListNode As XmlElement = xmlDoc.CreateElement("items")
             Dim itemsDT = SQLSelect("SELECT wi.good_id as good_id, g.uid as good_uid, wi.income as count, wi.in_price as in_price, g.name as good_name FROM waybill_items as wi, goods as g WHERE wi.good_id=g.id and wi.is_deleted=0 and wi.waybill_id=" & id).Tables(0)
 
@@ -773,7 +773,7 @@ Public Class syncXml
                 goodsListNode.AppendChild(itemSaleNode)
             Next
 
-            itemsNode.AppendChild(goodsListNode)
+            rootNode.AppendChild(goodsListNode)
 
             xmlDoc.Save(xmlFilePath)
 
@@ -803,25 +803,25 @@ Public Class syncXml
             End If
             ' Same one-second file naming as the waybill export.
             Dim xmlFilePath As String = exportPath & "\writeOff_" & Now.ToString("yyyy-MM-dd_HH-mm-ss") & ".xml"
-            Dim forUPDL = SQLSelect("SELECT date_time, user_id, comment FROM write_offs WHERE id=" & id).Tables(0)
-            Dim dr As DataRow = forUPDL.Rows(0)
+            Dim writeOffTable = SQLSelect("SELECT date_time, user_id, comment FROM write_offs WHERE id=" & id).Tables(0)
+            Dim dr As DataRow = writeOffTable.Rows(0)
 
             Dim xmlDoc As New XmlDocument
-            Dim itemsNode As XmlElement = xmlDoc.CreateElement("writeoff")
-            xmlDoc.AppendChild(itemsNode)
+            Dim rootNode As XmlElement = xmlDoc.CreateElement("writeoff")
+            xmlDoc.AppendChild(rootNode)
 
             Dim dateT As DateTime = CType(dr("date_time"), DateTime)
             Dim userId As Integer = CType(dr("user_id"), Integer)
             Dim comment = dr("comment")
-            createChild(xmlDoc, itemsNode, "id", id.ToString)
-            createChild(xmlDoc, itemsNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
-            createChild(xmlDoc, itemsNode, "user_id", userId.ToString)
-            createChild(xmlDoc, itemsNode, "comment", CStr(comment))
+            createChild(xmlDoc, rootNode, "id", id.ToString)
+            createChild(xmlDoc, rootNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
+            createChild(xmlDoc, rootNode, "user_id", userId.ToString)
+            createChild(xmlDoc, rootNode, "comment", CStr(comment))
             Dim rItemsGroup = xmlDoc.CreateElement("items")
 
-            Dim waybillItems = SQLSelect("SELECT wi.good_id as good_id, g.uid as good_uid, wi.count as count, g.name as good_name FROM write_offs_items as wi, goods as g WHERE wi.good_id=g.id and wi.is_deleted=0 and wi.write_off_id=" & id).Tables(0)
+            Dim writeOffItems = SQLSelect("SELECT wi.good_id as good_id, g.uid as good_uid, wi.count as count, g.name as good_name FROM write_offs_items as wi, goods as g WHERE wi.good_id=g.id and wi.is_deleted=0 and wi.write_off_id=" & id).Tables(0)
 
-            For Each r As DataRow In waybillItems.Rows
+            For Each r As DataRow In writeOffItems.Rows
                 Dim item = xmlDoc.CreateElement("item")
                 Dim goodId As Integer = CType(r("good_id"), Integer)
                 Dim goodUid As String = r("good_uid").ToString
@@ -834,7 +834,7 @@ Public Class syncXml
                 rItemsGroup.AppendChild(item)
             Next
 
-            itemsNode.AppendChild(rItemsGroup)
+            rootNode.AppendChild(rItemsGroup)
 
             xmlDoc.Save(xmlFilePath)
 
@@ -888,20 +888,20 @@ Public Class syncXml
             End If
             ' Same one-second file naming as the waybill export.
             Dim xmlFilePath As String = exportPath & "\inventory_" & Now.ToString("yyyy-MM-dd_HH-mm-ss") & ".xml"
-            Dim forUPDL = SQLSelect("SELECT date_time, user_id, comment FROM inventories WHERE id=" & invId).Tables(0)
-            Dim dr As DataRow = forUPDL.Rows(0)
+            Dim inventoryTable = SQLSelect("SELECT date_time, user_id, comment FROM inventories WHERE id=" & invId).Tables(0)
+            Dim dr As DataRow = inventoryTable.Rows(0)
 
             Dim xmlDoc As New XmlDocument
 
-            Dim itemsNode As XmlElement = xmlDoc.CreateElement("inventory")
-            xmlDoc.AppendChild(itemsNode)
+            Dim rootNode As XmlElement = xmlDoc.CreateElement("inventory")
+            xmlDoc.AppendChild(rootNode)
             Dim dateT As DateTime = CType(dr("date_time"), DateTime)
             Dim userId As Integer = CType(dr("user_id"), Integer)
             Dim comment As String = dr("comment").ToString
-            createChild(xmlDoc, itemsNode, "id", invId.ToString)
-            createChild(xmlDoc, itemsNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
-            createChild(xmlDoc, itemsNode, "user_id", userId.ToString)
-            createChild(xmlDoc, itemsNode, "comment", comment)
+            createChild(xmlDoc, rootNode, "id", invId.ToString)
+            createChild(xmlDoc, rootNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
+            createChild(xmlDoc, rootNode, "user_id", userId.ToString)
+            createChild(xmlDoc, rootNode, "comment", comment)
             Dim rItemsGroup = xmlDoc.CreateElement("items")
 
             Dim invItems = SQLSelect("SELECT ii.good_id as good_id, g.uid as good_uid, ii.count_fact as count_fact, ii.count_base as count_base, g.name as good_name  FROM inventories_items as ii, goods as g WHERE ii.good_id=g.id and ii.is_deleted = 0 and inventory_id=" & invId).Tables(0)
@@ -922,7 +922,7 @@ Public Class syncXml
                 rItemsGroup.AppendChild(item)
             Next
 
-            itemsNode.AppendChild(rItemsGroup)
+            rootNode.AppendChild(rItemsGroup)
 
             xmlDoc.Save(xmlFilePath)
 

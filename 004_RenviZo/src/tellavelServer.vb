@@ -74,10 +74,10 @@ Public Class tellavelServer
 
 
                 Case TellavelClient.Commands.sendUserStatus
-                    Dim userName As Integer = data(0)
+                    Dim userId As Integer = data(0)
                     Dim logon As Boolean = data(1)
                     Dim tellavel_id As String = getData.tellavelId
-                    RenviZo.PublicSub.logon_write(userName, logon, tellavel_id) 'пишем в журнал действий
+                    RenviZo.PublicSub.logon_write(userId, logon, tellavel_id) 'пишем в журнал действий
                     'возвращаем ок на клиент
                     toData = {True}
                 Case TellavelClient.Commands.sendSale
@@ -93,12 +93,12 @@ Public Class tellavelServer
                 Case TellavelClient.Commands.sendOutMoney
                     Dim sum As Decimal = data(0)
                     Dim comment As String = data(1).ToString
-                    Dim filial As Integer = data(2)
-                    Dim userId As Integer = data(3)
-                    Dim inputMoneyId As Integer = data(4)
+                    Dim outCategoryId As Integer = data(2)
+                    Dim forUserId As Integer = data(3)
+                    Dim userId As Integer = data(4)
                     Dim tellavelId As String = getData.tellavelId
                     Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
-                    toData = {out_money.writeOutMoneyToDB(sum, comment, filial, userId, inputMoneyId, sectionId)}
+                    toData = {out_money.writeOutMoneyToDB(sum, comment, outCategoryId, forUserId, userId, sectionId)}
                 Case TellavelClient.Commands.sendInputMoney
                     Dim sum As Decimal = data(0)
                     Dim comment As String = data(1).ToString
@@ -108,52 +108,52 @@ Public Class tellavelServer
                     toData = {frm_moneyInput.writeInputMoneyToDB(sum, comment, userId, sectionId)}
                 Case TellavelClient.Commands.sendCheckMoney
                     Dim nal As Decimal = data(0)
-                    Dim filial As Integer = data(1)
+                    Dim userId As Integer = data(1)
                     Dim tellavelId As String = getData.tellavelId
                     Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
-                    toData = {Check_money.writeRecalcResulToBD(nal, filial, sectionId)}
+                    toData = {Check_money.writeRecalcResulToBD(nal, userId, sectionId)}
                 Case TellavelClient.Commands.sendCreditPayment
-                    Dim userId As Integer = data(0)
+                    Dim saleId As Integer = data(0)
                     Dim sum As Decimal = data(1)
-                    Dim filial As Integer = data(2)
-                    Dim inputMoneyId As Integer = data(3)
+                    Dim payMethod As Integer = data(2)
+                    Dim userId As Integer = data(3)
                     Dim tellavelId As String = getData.tellavelId
                     Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
-                    toData = {frm_Credits.writeCreditPaymentToDB(userId, sum, filial, inputMoneyId, sectionId)}
+                    toData = {frm_Credits.writeCreditPaymentToDB(saleId, sum, payMethod, userId, sectionId)}
 
                 Case TellavelClient.Commands.sendCafeSaveOrder
                     Dim Table_tkan As DataTable = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(data(0).ToString)
-                    Dim tId As Integer = data(1)
-                    Dim filial As Integer = data(2)
-                    Dim userId As Integer = data(3)
-                    Dim peopleCount As Integer = data(4)
-                    toData = {Sens_main.writeOrderToBase(tId, filial, userId, Table_tkan, peopleCount)}
+                    Dim orderId As Integer = data(1)
+                    Dim tableNum As Integer = data(2)
+                    Dim peopleCount As Integer = data(3)
+                    Dim clientId As Integer = data(4)
+                    toData = {Sens_main.writeOrderToBase(orderId, tableNum, peopleCount, Table_tkan, clientId)}
                 Case TellavelClient.Commands.closeCafeOrder
-                    Dim filial As Integer = data(0)
-                    Dim OrderId As Integer = data(1)
+                    Dim orderId As Integer = data(0)
+                    Dim saleId As Integer = data(1)
                     Dim sum As Decimal = data(2)
-                    toData = {Sens_main.closeOrder(filial, OrderId, sum)}
+                    toData = {Sens_main.closeOrder(orderId, saleId, sum)}
 
                 Case TellavelClient.Commands.printCheck
                     Dim Table_korz As DataTable = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(data(0).ToString)
-                    Dim filial As Integer = data(1)
+                    Dim saleNumber As Integer = data(1)
                     Dim oplata As Decimal() = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Decimal())(data(2).ToString)
-                    Dim TypeId As Integer = data(3)
+                    Dim nonFiscalDoc As Integer = data(3)
                     Dim discount As Decimal = data(4)
-                    Dim userId As Integer = data(5)
-                    Dim workerId As Integer = data(6)
-                    Dim is_gotovo As Boolean = data(7)
-                    Dim is_preorder As Boolean = False
-                    Dim preorder_date As Date = data(9)
+                    Dim tableNumber As Integer = data(5)
+                    Dim authUserId As Integer = data(6)
+                    Dim isExtDoc As Boolean = data(7)
+                    Dim showInPrice As Boolean = False
+                    Dim docDate As Date = data(9)
                     Dim nal_beznal As Decimal() = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Decimal())(data(10).ToString)
-                    Dim clientCardNumber As String = data(11)
-                    Dim bonusCancel As Decimal = data(12) 'на сколько была отменена скидка
+                    Dim saleComment As String = data(11)
+                    Dim bonusForSale As Decimal = data(12) 'сумма бонусов, потраченная на данную покупку
                     Dim clientId As Integer = data(13)
                     Dim tellavelId As String = getData.tellavelId
                     Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
 
                     Dim printDoc As New printDocs With {.clientId = clientId, .fromClient = True}
-                    Dim e As Boolean = printDoc.printShopCheck(Table_korz, filial, oplata, TypeId, discount, userId, workerId, is_gotovo, is_preorder, preorder_date, nal_beznal, clientCardNumber, bonusCancel)
+                    Dim e As Boolean = printDoc.printShopCheck(Table_korz, saleNumber, oplata, nonFiscalDoc, discount, tableNumber, authUserId, isExtDoc, showInPrice, docDate, nal_beznal, saleComment, bonusForSale)
                     toData = {e}
                 Case TellavelClient.Commands.sendReturn
 
@@ -264,10 +264,10 @@ Public Class tellavelServer
 
 
                     Case TellavelClient.Commands.sendUserStatus
-                        Dim userName As Integer = data(0)
+                        Dim userId As Integer = data(0)
                         Dim logon As Boolean = data(1)
                         Dim tellavel_id As String = getData.tellavelId
-                        RenviZo.PublicSub.logon_write(userName, logon, tellavel_id) 'пишем в журнал действий
+                        RenviZo.PublicSub.logon_write(userId, logon, tellavel_id) 'пишем в журнал действий
                         'возвращаем ок на клиент
                         toData = {True}
                     Case TellavelClient.Commands.sendSale
@@ -283,12 +283,12 @@ Public Class tellavelServer
                     Case TellavelClient.Commands.sendOutMoney
                         Dim sum As Decimal = data(0)
                         Dim comment As String = data(1).ToString
-                        Dim filial As Integer = data(2)
-                        Dim userId As Integer = data(3)
-                        Dim inputMoneyId As Integer = data(4)
+                        Dim outCategoryId As Integer = data(2)
+                        Dim forUserId As Integer = data(3)
+                        Dim userId As Integer = data(4)
                         Dim tellavelId As String = getData.tellavelId
                         Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
-                        toData = {out_money.writeOutMoneyToDB(sum, comment, filial, userId, inputMoneyId, sectionId)}
+                        toData = {out_money.writeOutMoneyToDB(sum, comment, outCategoryId, forUserId, userId, sectionId)}
                     Case TellavelClient.Commands.sendInputMoney
                         Dim sum As Decimal = data(0)
                         Dim comment As String = data(1).ToString
@@ -298,52 +298,52 @@ Public Class tellavelServer
                         toData = {frm_moneyInput.writeInputMoneyToDB(sum, comment, userId, sectionId)}
                     Case TellavelClient.Commands.sendCheckMoney
                         Dim nal As Decimal = data(0)
-                        Dim filial As Integer = data(1)
+                        Dim userId As Integer = data(1)
                         Dim tellavelId As String = getData.tellavelId
                         Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
-                        toData = {Check_money.writeRecalcResulToBD(nal, filial, sectionId)}
+                        toData = {Check_money.writeRecalcResulToBD(nal, userId, sectionId)}
                     Case TellavelClient.Commands.sendCreditPayment
-                        Dim userId As Integer = data(0)
+                        Dim saleId As Integer = data(0)
                         Dim sum As Decimal = data(1)
-                        Dim filial As Integer = data(2)
-                        Dim inputMoneyId As Integer = data(3)
+                        Dim payMethod As Integer = data(2)
+                        Dim userId As Integer = data(3)
                         Dim tellavelId As String = getData.tellavelId
                         Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
-                        toData = {frm_Credits.writeCreditPaymentToDB(userId, sum, filial, inputMoneyId, sectionId)}
+                        toData = {frm_Credits.writeCreditPaymentToDB(saleId, sum, payMethod, userId, sectionId)}
 
                     Case TellavelClient.Commands.sendCafeSaveOrder
                         Dim Table_tkan As DataTable = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(data(0).ToString)
-                        Dim tId As Integer = data(1)
-                        Dim filial As Integer = data(2)
-                        Dim userId As Integer = data(3)
-                        Dim peopleCount As Integer = data(4)
-                        toData = {Sens_main.writeOrderToBase(tId, filial, userId, Table_tkan, peopleCount)}
+                        Dim orderId As Integer = data(1)
+                        Dim tableNum As Integer = data(2)
+                        Dim peopleCount As Integer = data(3)
+                        Dim clientId As Integer = data(4)
+                        toData = {Sens_main.writeOrderToBase(orderId, tableNum, peopleCount, Table_tkan, clientId)}
                     Case TellavelClient.Commands.closeCafeOrder
-                        Dim filial As Integer = data(0)
-                        Dim OrderId As Integer = data(1)
+                        Dim orderId As Integer = data(0)
+                        Dim saleId As Integer = data(1)
                         Dim sum As Decimal = data(2)
-                        toData = {Sens_main.closeOrder(filial, OrderId, sum)}
+                        toData = {Sens_main.closeOrder(orderId, saleId, sum)}
 
                     Case TellavelClient.Commands.printCheck
                         Dim Table_korz As DataTable = Newtonsoft.Json.JsonConvert.DeserializeObject(Of DataTable)(data(0).ToString)
-                        Dim filial As Integer = data(1)
+                        Dim saleNumber As Integer = data(1)
                         Dim oplata As Decimal() = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Decimal())(data(2).ToString)
-                        Dim TypeId As Integer = data(3)
+                        Dim nonFiscalDoc As Integer = data(3)
                         Dim discount As Decimal = data(4)
-                        Dim userId As Integer = data(5)
-                        Dim workerId As Integer = data(6)
-                        Dim is_gotovo As Boolean = data(7)
-                        Dim is_preorder As Boolean = False
-                        Dim preorder_date As Date = data(9)
+                        Dim tableNumber As Integer = data(5)
+                        Dim authUserId As Integer = data(6)
+                        Dim isExtDoc As Boolean = data(7)
+                        Dim showInPrice As Boolean = False
+                        Dim docDate As Date = data(9)
                         Dim nal_beznal As Decimal() = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Decimal())(data(10).ToString)
-                        Dim clientCardNumber As String = data(11)
-                        Dim bonusCancel As Decimal = data(12) 'на сколько была отменена скидка
+                        Dim saleComment As String = data(11)
+                        Dim bonusForSale As Decimal = data(12) 'сумма бонусов, потраченная на данную покупку
                         Dim clientId As Integer = data(13)
                         Dim tellavelId As String = getData.tellavelId
                         Dim sectionId = getSectionIdFromTELLAVEL(tellavelId)
 
                         Dim printDoc As New printDocs With {.clientId = clientId, .fromClient = True}
-                        Dim e As Boolean = printDoc.printShopCheck(Table_korz, filial, oplata, TypeId, discount, userId, workerId, is_gotovo, is_preorder, preorder_date, nal_beznal, clientCardNumber, bonusCancel)
+                        Dim e As Boolean = printDoc.printShopCheck(Table_korz, saleNumber, oplata, nonFiscalDoc, discount, tableNumber, authUserId, isExtDoc, showInPrice, docDate, nal_beznal, saleComment, bonusForSale)
                         toData = {e}
                     Case TellavelClient.Commands.sendReturn
 
