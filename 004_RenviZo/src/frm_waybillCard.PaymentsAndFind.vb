@@ -744,7 +744,7 @@ Partial Public Class frm_waybillCard
 
 
 #Region "Поиск вверх"
-    Private Sub cmd_findDown_Click(sender As Object, e As EventArgs) Handles cmd_findUp.Click
+    Private Sub cmd_findUp_Click(sender As Object, e As EventArgs) Handles cmd_findUp.Click
         findInDg(txt_find.Text, dg_goodsList, cGoodName.Index, True)
     End Sub
 #End Region

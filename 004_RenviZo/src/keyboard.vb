@@ -74,7 +74,7 @@ Public Class keyboard
     ''' <summary>
     ''' Runs on Activated, so focus returns to the text box every time the dialog is shown again.
     ''' </summary>
-    Private Sub keyboard_Load(sender As Object, e As System.EventArgs) Handles Me.Activated
+    Private Sub keyboard_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
         focusTxt()
     End Sub
 
@@ -85,7 +85,7 @@ Public Class keyboard
         txt_text.SelectionLength = 0
     End Sub
 
-    Private Sub keyboard_Load1(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub keyboard_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             Me.BackColor = CyvaZa.design.backColor
             ' translateForm rewrites Me.Text, so the caller's title is saved and restored

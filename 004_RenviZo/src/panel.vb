@@ -308,7 +308,7 @@ Public Class panel
         End If
     End Sub
 
-    Private Sub lbl_minus_nal_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_balance.LinkClicked
+    Private Sub lbl_balance_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_balance.LinkClicked
         Dim userId As Integer = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_totalReport_edit, _autheredUserId, False)
         If userId = -1 Then Exit Sub
 

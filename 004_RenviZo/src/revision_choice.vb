@@ -1,7 +1,7 @@
 Namespace RenviZo
 Public Class revision_choice
 
-    Private Sub revision_choice_Activated(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub revision_choice_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         setButtonStyle(cmd_ok, cmd_cancel, Nothing, Nothing)
         Me.BackColor = design.backColor

@@ -52,7 +52,7 @@ Public Class DGViews
         End Try
     End Sub
 
-    Public Shared Sub colMenu_click(sender As Object, e As ToolStripDropDownClosingEventArgs) Handles colMenu.Closing
+    Public Shared Sub colMenu_Closing(sender As Object, e As ToolStripDropDownClosingEventArgs) Handles colMenu.Closing
         saveDGCollumnsVisible(colMenu, zFrm.Name & If(zFrmSecondName.Length > 0, "-" & zFrmSecondName, ""), zDg)
         ' Cancelling on item click keeps the menu open so several columns can be toggled. Any
         ' other close reason stops the save timer.
