@@ -97,7 +97,7 @@ Public Class frm_waybillAddFromEgais
                     ' comparison.
                     existGoodDT = SQL.SQLSelect("SELECT g.id, gc.name, g.price, g.group_id, g.barcode FROM goods as g, alcohol_goods as ag, goodsCategories as gc WHERE gc.id=g.group_id and ag.good_id=g.id and g.is_deleted=0 and CAST(ag.alcCode as INTEGER)='" & good.alcCode.Replace("'", "''") & "' ORDER by g.id DESC").Tables(0)
                 End If
-                goodFound = If(existGoodDT.Rows.Count > 0, True, False)
+                goodFound = existGoodDT.Rows.Count > 0
                 Dim existGoodRow As DataRow = If(goodFound, existGoodDT.Rows(0), Nothing)
 
                 ' -1 marks a new good. Its id cell is left empty instead of holding -1.

@@ -387,7 +387,7 @@ Public Class frm_waybillsJournal
                 Return
             End If
 
-            Dim level As Integer = frm_usersRules.getLevel(frm_usersRules.actions.waybill_delete.ToString)
+            Dim level As Integer = frm_usersRules.getLevel(frm_usersRules.actions.waybill_delete)
             Dim userLevel As Integer = frm_usersRules.getUserRuleAccess(autheredUserId)
             ' The user is asked to authorise again only if the current level is below the delete
             ' level. On a refusal, the -1 result also replaces autheredUserId for this form.

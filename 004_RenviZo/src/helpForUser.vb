@@ -102,11 +102,9 @@ Public Class helpForUser
     End Function
 
     Public Shared Sub setImgArrow(Optional isUpArrow As Boolean = True)
-        Dim isDownArrow As Boolean = True
-
         frm_helpMsg.img_up.Visible = isUpArrow
-        ' isDownArrow is always True, so exactly one arrow shows: down only when up is hidden.
-        frm_helpMsg.img_down.Visible = isUpArrow Xor isDownArrow
+        ' Exactly one arrow shows: down only when up is hidden.
+        frm_helpMsg.img_down.Visible = Not isUpArrow
     End Sub
 
 End Class

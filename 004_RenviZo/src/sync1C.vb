@@ -157,15 +157,15 @@ Public Class sync1C
             For dateCounter As Integer = 0 To 6
                 ' The window runs from that day's midnight to the next midnight. The bounds are
                 ' strict, so a record stamped exactly at midnight falls into neither day.
-                Dim beginData As String = CDate(Now.AddDays(0 - dateCounter)).ToString("yyyy-MM-dd 0:00:00")
-                Dim EndDate As String = CDate(Now.AddDays(0 - dateCounter + 1)).ToString("yyyy-MM-dd 0:00:00")
+                Dim beginData As String = Now.AddDays(0 - dateCounter).ToString("yyyy-MM-dd 0:00:00")
+                Dim EndDate As String = Now.AddDays(0 - dateCounter + 1).ToString("yyyy-MM-dd 0:00:00")
                 Dim xmlPath As String = remoteControl.dataPath & "\1C\out\" & getTellavelID("key.tellavel")
                 If iPath.Length > 0 Then
                     xmlPath = iPath
                 End If
                 ' The file name depends only on the day, so an existing file for that day is
                 ' overwritten.
-                Dim xmlName As String = "sales_" & CDate(Now.AddDays(0 - dateCounter)).ToString("yyyy-MM-dd") & ".xml"
+                Dim xmlName As String = "sales_" & Now.AddDays(0 - dateCounter).ToString("yyyy-MM-dd") & ".xml"
                 If Directory.Exists(xmlPath) = False Then
                     Directory.CreateDirectory(xmlPath)
                 End If
@@ -200,7 +200,7 @@ Public Class sync1C
                         Dim count As Decimal = CDec(item("count"))
                         Dim price As Decimal = CDec(item("price"))
                         Dim discount As Decimal = CDec(item("discount"))
-                        createChild(xmlDoc, xmlItem, "good_uid", good_uid.ToString)
+                        createChild(xmlDoc, xmlItem, "good_uid", good_uid)
                         createChild(xmlDoc, xmlItem, "count", decToXml(count))
                         createChild(xmlDoc, xmlItem, "price", decToXml(price))
                         createChild(xmlDoc, xmlItem, "discount", decToXml(discount))
@@ -225,7 +225,7 @@ Public Class sync1C
                     createChild(xmlDoc, xmlPayment, "date_time", date_time.ToString("yyyy-MM-dd HH-mm-ss"))
                     createChild(xmlDoc, xmlPayment, "summ", decToXml(summ))
                     createChild(xmlDoc, xmlPayment, "method", method.ToString)
-                    createChild(xmlDoc, xmlPayment, "comment", comment.ToString)
+                    createChild(xmlDoc, xmlPayment, "comment", comment)
                     xmlPayments.AppendChild(xmlPayment)
                 Next
 

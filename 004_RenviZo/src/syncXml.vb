@@ -603,7 +603,7 @@ Public Class syncXml
                     createChild(xmlDoc, paymentNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
                     createChild(xmlDoc, paymentNode, "summ", decToXml(summ))
                     createChild(xmlDoc, paymentNode, "method", method.ToString)
-                    createChild(xmlDoc, paymentNode, "comment", comment.ToString)
+                    createChild(xmlDoc, paymentNode, "comment", comment)
 
                     paymentsNode.AppendChild(paymentNode)
 
