@@ -62,7 +62,7 @@ Public Class frm_suppliersSelect
     End Sub
 
     Private Sub lbl_edit_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lbl_edit.LinkClicked
-        Auth_user.doAuth(20, "unknown")
+        Auth_user.doAuth(User_access.manager, "unknown")
         If Auth_user.authSuccess Then
             frm_suppliersList.ShowDialog()
 

@@ -41,13 +41,13 @@ Public Class frm_userCard
             Dim rule As Integer
             Select Case cmo_rules.SelectedIndex
                 Case 0
-                    rule = 10
+                    rule = User_access.seller
                 Case 1
-                    rule = 20
+                    rule = User_access.manager
                 Case 2
-                    rule = 30
+                    rule = User_access.admin
                 Case 3
-                    rule = 100
+                    rule = User_access.all
             End Select
             Dim dte As DateTime = "01.01.2001 00:00:00"
             Dim is_kick As Integer = 0
@@ -128,13 +128,13 @@ Public Class frm_userCard
                 chk_cick.Checked = _isKicked
 
                 Select Case _rule
-                    Case 10
+                    Case User_access.seller
                         cmo_rules.SelectedIndex = 0
-                    Case 20
+                    Case User_access.manager
                         cmo_rules.SelectedIndex = 1
-                    Case 30
+                    Case User_access.admin
                         cmo_rules.SelectedIndex = 2
-                    Case 100
+                    Case User_access.all
                         cmo_rules.SelectedIndex = 3
                         PublicSub.Nlogger.Debug(_rule)
                 End Select

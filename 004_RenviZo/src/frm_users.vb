@@ -24,13 +24,13 @@ Public Class frm_users
                 ' empty.
                 Select Case userSelected.rules
 
-                    Case 10
+                    Case User_access.seller
                         UserView = locate.getStr(locate.strs.продавец)
-                    Case 20
+                    Case User_access.manager
                         UserView = locate.getStr(locate.strs.менеджер)
-                    Case 30
+                    Case User_access.admin
                         UserView = locate.getStr(locate.strs.администратор)
-                    Case 100
+                    Case User_access.all
                         UserView = locate.getStr(locate.strs.суперадминистратор)
 
                 End Select

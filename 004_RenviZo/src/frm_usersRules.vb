@@ -214,11 +214,11 @@ Public Class frm_usersRules
             ' the strictest level. An action with no row in the table defaults to 10, the same
             ' fallback getLevel uses.
             If IsNothing(data) Then
-                rul.level = 100
+                rul.level = User_access.all
             Else
                 Dim foundedRows As DataRow() = data.Tables(0).[Select]("action='" & rul.dbName & "'")
                 If foundedRows.Count = 0 Then
-                    rul.level = 10
+                    rul.level = User_access.seller
                 Else
                     rul.level = foundedRows(0)("level")
                 End If
@@ -526,10 +526,10 @@ Public Class frm_usersRules
             If getLevel(ruleAccess) > getUserRuleAccess(authUserId) Then
                 Dim levelNeed As Integer = getLevel(ruleAccess)
                 ' With allowIfLevel10, actions at the default level 10 pass without a prompt.
-                If allowIfLevel10 And levelNeed = 10 Then Return defs.authUserId_allOk
+                If allowIfLevel10 And levelNeed = User_access.seller Then Return defs.authUserId_allOk
                 ' Levels below 10 never require authorization, even when the user's level is
                 ' lower.
-                If levelNeed < 10 Then Return defs.authUserId_allOk
+                If levelNeed < User_access.seller Then Return defs.authUserId_allOk
                 ' Every enum value has a rule in allRules, so First() finds the caption shown in
                 ' the authorization prompt.
                 Auth_user.doAuth(levelNeed, allRules.Where(Function(y) y.action = ruleAccess).First().name)
@@ -568,12 +568,12 @@ Public Class frm_usersRules
             ' authorization passes.
             If IsNothing(dt) Then
                 PublicSub.Nlogger.Error("Таблица с правами доступна возвращена пустой")
-                Return 100
+                Return User_access.all
             End If
 
             ' An action with no stored row requires level 10.
             If dt.Rows.Count = 0 Then
-                Return 10
+                Return User_access.seller
             Else
                 Return CInt(dt.Rows(0)(0))
             End If
@@ -582,7 +582,7 @@ Public Class frm_usersRules
             Dim message = "Ошибка при получении уровня доступа действия"
             frm_errorMsg.error(message, ex, True)
             ' An exception also yields 100, the strictest level.
-            Return 100
+            Return User_access.all
         End Try
     End Function
 
@@ -684,11 +684,11 @@ Public Class frm_usersRules
                 ' as admin.
                 Select Case rul.level
 
-                    Case 100
+                    Case User_access.all
                         myComBo = cSuperadmin
-                    Case Is >= 30
+                    Case Is >= User_access.admin
                         myComBo = cAdmin
-                    Case Is >= 20
+                    Case Is >= User_access.manager
                         myComBo = cMenedjer
                     Case Else
                         myComBo = cProdav
@@ -751,13 +751,13 @@ Public Class frm_usersRules
                     ' entries used in loadRules_new.
                     Select Case dgr.Cells(cRule.Index).Value.ToString
                         Case cSuperadmin
-                            level = 100
+                            level = User_access.all
                         Case cAdmin
-                            level = 30
+                            level = User_access.admin
                         Case cMenedjer
-                            level = 20
+                            level = User_access.manager
                         Case Else
-                            level = 10
+                            level = User_access.seller
 
                     End Select
 
