@@ -17,7 +17,7 @@ Partial Public Class frm_waybillAddFromExcel
             txt_pathToExcelFile.Select()
             ' A result of -1 means no access. Exit Sub is needed because Close alone would let the
             ' rest of Load run.
-            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_add, -1, False) = -1 Then Me.Close() : Exit Sub
+            If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_add, -1, False) = defs.authUserId_cancel Then Me.Close() : Exit Sub
 
             'фиксируем параметры
             Dim comboBoxesForReady() As ComboBox = {cmo_match1, cmo_match2, cmo_match3, cmo_match4}

@@ -349,7 +349,7 @@ Partial Public Class frm_waybillCard
             If fromOtherPoint Then
                 ' Waybills that came from another point need the waybill_editMoved access level,
                 ' and -1 means access was refused. The same check guards adding goods.
-                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_editMoved, _autheredUserId, False) = -1 Then
+                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_editMoved, _autheredUserId, False) = defs.authUserId_cancel Then
                     Return False
                 End If
             End If
@@ -393,7 +393,7 @@ Partial Public Class frm_waybillCard
     Private Sub addItem() Handles miFromCatalog.Click
         Try
             If fromOtherPoint Then
-                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_editMoved, _autheredUserId, False) = -1 Then
+                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_editMoved, _autheredUserId, False) = defs.authUserId_cancel Then
                     Exit Sub
                 End If
             End If
@@ -415,7 +415,7 @@ Partial Public Class frm_waybillCard
         goodsToRowsAdd = SQLSelect("SELECT g.name, g.barcode, gc.name, g.ext1, g.ext2, g.ext3, g.ext4, g.ext5, gc.digits, gc.goods_type , gc.id, g.price, gwip.in_price, g.set_status, g.id as good_id FROM goods as g, goodsCategories as gc, active_goods_with_lastinPrice as gwip WHERE g.group_id=gc.id and gwip.id=g.id").Tables(0).AsEnumerable.ToList
         Try
             If fromOtherPoint Then
-                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_editMoved, _autheredUserId, False) = -1 Then
+                If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_editMoved, _autheredUserId, False) = defs.authUserId_cancel Then
                     Exit Sub
                 End If
             End If

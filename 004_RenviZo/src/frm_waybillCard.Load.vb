@@ -94,7 +94,7 @@ Partial Public Class frm_waybillCard
             ' check below uses it. A result of -1 closes the form.
             If frm_usersRules.getLevel(action) > frm_usersRules.getUserRuleAccess(_autheredUserId) Then
                 _autheredUserId = frm_usersRules.doWithLevelAccess(action, -1, False)
-                If _autheredUserId = -1 Then
+                If _autheredUserId = defs.authUserId_cancel Then
                     Me.Close()
                     Return
                 End If

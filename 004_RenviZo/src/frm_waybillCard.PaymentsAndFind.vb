@@ -242,7 +242,7 @@ Partial Public Class frm_waybillCard
 
         If fromOtherPoint Then
             ' Editing a moved waybill needs waybill_editMoved access; -1 means refused.
-            If frm_usersRules.doWithLevelAccess(actions.waybill_editMoved, _autheredUserId, False) = -1 Then
+            If frm_usersRules.doWithLevelAccess(actions.waybill_editMoved, _autheredUserId, False) = defs.authUserId_cancel Then
                 Exit Sub
             End If
         End If
@@ -661,7 +661,7 @@ Partial Public Class frm_waybillCard
         ' Leaving the first tab on a moved waybill needs edit access; otherwise the first tab is
         ' reselected.
         If Not TabControl1.SelectedIndex = 0 And fromOtherPoint Then
-            If doWithLevelAccess(actions.waybill_editMoved, _autheredUserId, False) = -1 Then
+            If doWithLevelAccess(actions.waybill_editMoved, _autheredUserId, False) = defs.authUserId_cancel Then
                 TabControl1.SelectedIndex = 0
                 Exit Sub
             End If

@@ -273,7 +273,7 @@ Public Class frm_waybillsJournal
         ' A result of -1 means access was refused, and the form closes before anything loads.
         autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_journal, -1, False)
 
-        If autheredUserId = -1 Then
+        If autheredUserId = defs.authUserId_cancel Then
             Me.Close()
             Return
         End If
@@ -395,7 +395,7 @@ Public Class frm_waybillsJournal
                 autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.waybill_delete, -1, False)
 
                 ' Ничего не делаем, если не авторизован
-                If autheredUserId = -1 Then Return
+                If autheredUserId = defs.authUserId_cancel Then Return
             End If
 
             'Выбираем записи

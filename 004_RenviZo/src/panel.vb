@@ -6,7 +6,7 @@ Public Class panel
             ' Returns -1 when access is refused. Otherwise it returns the user who confirmed the
             ' edit, and the log entry records that user.
             Dim userId As Integer = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_totalReport_edit, _autheredUserId, False)
-            If userId = -1 Then Exit Sub
+            If userId = defs.authUserId_cancel Then Exit Sub
 
             If CyvaZa.netWork.state = CyvaZa.netWorkState.server Then
                 ' On a server the shown cash is the sum over all sections, so it cannot be edited
@@ -71,7 +71,7 @@ Public Class panel
         ' Without report rights the form closes straight from Load. The access result is also
         ' reused later as the default user for edit checks.
         _autheredUserId = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_totalReport, -1, False)
-        If _autheredUserId = -1 Then
+        If _autheredUserId = defs.authUserId_cancel Then
             Me.Close()
             Exit Sub
         End If
@@ -310,7 +310,7 @@ Public Class panel
 
     Private Sub lbl_balance_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_balance.LinkClicked
         Dim userId As Integer = frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_totalReport_edit, _autheredUserId, False)
-        If userId = -1 Then Exit Sub
+        If userId = defs.authUserId_cancel Then Exit Sub
 
         If CyvaZa.netWork.state = CyvaZa.netWorkState.server Then
             showTip("Это общая сумма баланса", "Редактирование общей суммы недоступно. Нажмите ""Информация по отделам""" & vbCrLf & "и выберите необходимый отдел для редактирования.", lbl_balance, ToolTipIcon.Info, False, TipPosition.bottom)
@@ -518,7 +518,7 @@ Public Class panel
     Private Sub lbl_sections_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_sections.LinkClicked
         ' Opening sections requires edit rights. The refresh afterwards picks up the changed
         ' section sums for the cash and balance totals.
-        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_totalReport_edit, _autheredUserId, False) = -1 Then Exit Sub
+        If frm_usersRules.doWithLevelAccess(frm_usersRules.actions.reports_totalReport_edit, _autheredUserId, False) = defs.authUserId_cancel Then Exit Sub
         frm_sections.ShowDialog()
         lbls_gen()
     End Sub
