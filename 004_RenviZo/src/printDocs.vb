@@ -149,11 +149,11 @@ Public Class printDocs
             Dim chequeToPrint As New tellavel.devices.kkm.chequeData  'Чек, который необходимо напечатать
 
             Select Case nonFiscalDoc
-                Case 0      'Фискальный чек
+                Case tellavel.devices.kkm.chequeFiscalTypes.fiscalCheque      'Фискальный чек
                     chequeToPrint.fiscalType = tellavel.devices.kkm.chequeFiscalTypes.fiscalCheque
-                Case 1      'Нефискальный чек
+                Case tellavel.devices.kkm.chequeFiscalTypes.nonFiscalCheque      'Нефискальный чек
                     chequeToPrint.fiscalType = tellavel.devices.kkm.chequeFiscalTypes.nonFiscalCheque
-                Case 2      'Сервисный чек
+                Case tellavel.devices.kkm.chequeFiscalTypes.serviceCheque      'Сервисный чек
                     chequeToPrint.fiscalType = tellavel.devices.kkm.chequeFiscalTypes.serviceCheque
 
             End Select
@@ -351,11 +351,11 @@ Public Class printDocs
 
             Case CyvaZa.devices.receiptPrinter.types.mgtKKM
                 Select Case nonFiscalDoc
-                    Case 0  'Фискальный
+                    Case tellavel.devices.kkm.chequeFiscalTypes.fiscalCheque  'Фискальный
                         printOnMGTkkm(False)
-                    Case 1  'Нефискальный
+                    Case tellavel.devices.kkm.chequeFiscalTypes.nonFiscalCheque  'Нефискальный
                         printNonFiscalDocoument()
-                    Case 2  'Сервисный чек (по сути - фискальный)
+                    Case tellavel.devices.kkm.chequeFiscalTypes.serviceCheque  'Сервисный чек (по сути - фискальный)
                         ' Same call as case 0. The service flag is applied inside printOnMGTkkm
                         ' through nonFiscalDoc.
                         printOnMGTkkm()
@@ -479,7 +479,7 @@ Public Class printDocs
             End If
 
             ' Outside shop mode the cashier line appears only when nonFiscalDoc = 1.
-            If CyvaZa.main.workMode = CyvaZa.workModes.shop Or nonFiscalDoc = 1 Then
+            If CyvaZa.main.workMode = CyvaZa.workModes.shop Or nonFiscalDoc = tellavel.devices.kkm.chequeFiscalTypes.nonFiscalCheque Then
                 printNonFiscalString(" ")
                 printNonFiscalString("Кассир: ____________  (" & userName & ")")
             End If
@@ -1145,7 +1145,7 @@ checkPrint:
                 Dim setPayment As Boolean = True
                 ' A service cheque (2) sends payments with the last flag False. Value 1 still
                 ' sends it True.
-                If nonFiscalDoc = 2 Then
+                If nonFiscalDoc = tellavel.devices.kkm.chequeFiscalTypes.serviceCheque Then
                     setPayment = False
                 End If
                 'наличные
@@ -1310,7 +1310,7 @@ prnt:
 
                 'Если это сервисный или нефискальный чек, системная сумма начала регистрации платежа увеличивается на 64 - чеки не уходят в ОФД
                 Dim addSumm As Integer = 0
-                If nonFiscalDoc = 2 Then
+                If nonFiscalDoc = tellavel.devices.kkm.chequeFiscalTypes.serviceCheque Then
                     addSumm = 64
                 End If
 
