@@ -54,7 +54,7 @@ Public Class frm_waybillAddFromEgais
                 Dim group_type As Integer = goodTypeDT.Rows(0)("goods_type")
                 ' Only category types 4, 5 and 6 are accepted. On rejection the previous selection
                 ' is kept.
-                If Not group_type = 4 And Not group_type = 5 And Not group_type = 6 Then
+                If Not group_type = tellavel.db.goodsAndCategories.goodsTypes.alcohol And Not group_type = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv And Not group_type = tellavel.db.goodsAndCategories.goodsTypes.strongAlcohol Then
                     MessageBox.Show("Для алкогольной продукции можно присвоить только ту категорию, для которой тип товаров указан 'Алкоголь (штучный)' или 'Алкоголь (разливной)'", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
@@ -164,7 +164,7 @@ Public Class frm_waybillAddFromEgais
                         ' happens.
                         If goodsTypeDT.Rows.Count > 0 Then goodsType = goodsTypeDT.Rows(0)("goods_type")
 
-                        If goodsType = 5 Then newPrice = newPrice / 10
+                        If goodsType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then newPrice = newPrice / 10
                     End If
                     Debug.WriteLine("Устанавливаю новую цену на позицию: " & newPrice)
                     addedRow.Cells(waybillForm.cGoodPrice.Index).Value = newPrice

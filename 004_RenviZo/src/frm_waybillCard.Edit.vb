@@ -400,7 +400,7 @@ Partial Public Class frm_waybillCard
 
             edited = True
             notFromCatalog = False
-            frm_goodsSearch._showMe(dg_goodsList, "", False, True, False, True, False, True, -1, New Integer() {7})
+            frm_goodsSearch._showMe(dg_goodsList, "", False, True, False, True, False, True, -1, New Integer() {tellavel.db.goodsAndCategories.goodsTypes.certificates})
             reCalcGoodsList()
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при добавлении товара в накладную", ex, True)

@@ -263,7 +263,7 @@ Partial Public Class frm_waybillCard
                 ' When stockDraftBeerInDal is on, rows whose type cell holds 5 add ten times count
                 ' by sale price to the sale total. For example, count 2 at price 50 adds 1000
                 ' instead of 100.
-                If stockDraftBeer And intType = 5 Then currenPriceSumm *= 10
+                If stockDraftBeer And intType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then currenPriceSumm *= 10
                 priceSumm += currenPriceSumm
                 goodsSumm += currGoodsSumm
                 ' A row without a good id is a new good. Its barcode and name become editable and

@@ -151,7 +151,7 @@ Partial Public Class frm_waybillCard
 
                 ' Draft beer (type 5) price is divided by ten when stockDraftBeerInDal is set; for
                 ' example, 150.00 becomes 15.00. The count is left unchanged.
-                If stockDraftBeerInDal And goodType = 5 Then
+                If stockDraftBeerInDal And goodType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then
                     price /= 10
                 End If
 
@@ -334,7 +334,7 @@ Partial Public Class frm_waybillCard
                 If lastGoodId2 <> lastGoodId Then
 
                     ' Goods with set_status 1 or 2 go into the catalog but not into the waybill.
-                    If setStatus = 1 Or setStatus = 2 Then
+                    If setStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.Set Or setStatus = tellavel.db.goodsAndCategories.goodsSetStatuses.Bundle Then
                         MessageBox.Show("Товар добавлен в каталог, но не может быть добавлен в накладную, т.к. это составной товар.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Else
                         ' Only the id is filled; RowsAdded fills the rest.

@@ -64,7 +64,7 @@ Partial Public Class frm_waybillCard
                 digits = rowToAdd(8)
                 goods_type = rowToAdd(9)
                 ' Type 7 rows are hidden rather than removed, like every other rejected line here.
-                If (goods_type = 7) Then
+                If (goods_type = tellavel.db.goodsAndCategories.goodsTypes.certificates) Then
                     MessageBox.Show("Товар данного типа не может быть добавлен в накладную.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     dg_goodsList.Rows(rowIndex).Visible = False
                     Exit Sub
@@ -125,7 +125,7 @@ Partial Public Class frm_waybillCard
                 If Not notFromCatalog = True Then
                     ' set_status 3 requires a modification. Cancelling the choice hides the line
                     ' and calls reCalcGoodsList.
-                    If setStat = 3 Then
+                    If setStat = tellavel.db.goodsAndCategories.goodsSetStatuses.Assortiment Then
                         Dim frm As New frm_selecModificators
                         Dim mod_ As frm_selecModificators.good_modificator = frm._show(id_row)
                         If IsNothing(mod_) Then
@@ -475,7 +475,7 @@ Partial Public Class frm_waybillCard
                 gr.Cells(cGoodInPrice.Index).Style.BackColor = Color.White
                 ' Types 3 and 5 are exempt. Example: purchase 80 against retail 75 turns the cell
                 ' red; purchase 75 against retail 75 does not.
-                If setInPrice > setPrice And Not goodType = 3 And Not goodType = 5 Then
+                If setInPrice > setPrice And Not goodType = tellavel.db.goodsAndCategories.goodsTypes.parts And Not goodType = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then
                     gr.Cells(cGoodInPrice.Index).Style.BackColor = Color.Red
                     forChange += 1
                 End If

@@ -630,7 +630,7 @@ Public Class frm_waybillsJournal
                     Dim goodTypeBeer As Integer = row("goods_type")
                     ' When stockDraftBeerInDal is on, goods of type 5 print ten times the sale
                     ' price. Example: 120 prints as 1200.
-                    If goodTypeBeer = 5 Then
+                    If goodTypeBeer = tellavel.db.goodsAndCategories.goodsTypes.pivoRazliv Then
                         salePrice = salePrice * 10
                     End If
                 End If
