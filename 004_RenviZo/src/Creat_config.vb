@@ -184,7 +184,7 @@ Module Creat_config
                                 If Not IsNothing(xmlSection) And sectionChanded = False And Trim(row).Length > 0 Then
                                     ' A line without "=" has no data(1) and throws. The whole file
                                     ' then counts as failed.
-                                    Dim data() As String = row.Split("=")
+                                    Dim data() As String = row.Split(New Char() {"="c}, 2)
                                     Dim parameter As String = Trim(data(0))
                                     Dim value As String = Trim(data(1))
 
