@@ -394,7 +394,7 @@ Module Creat_db
             ' returns NULL.
             SQLInsertUpdate("CREATE VIEW IF Not EXISTS sales_with_returns AS " &
                 "SELECT si.id, si.Price as price, si.count As count,si.discount, si.good_id good_id, TOTAL(sri.count) As returnCount" &
-                " From sales As s, sale_items As si Left Join  sale_return_items as sri ON sri.sale_item_id=si.id" &
+                " From sales As s, sale_items As si Left Join  sale_return_items as sri ON sri.sale_item_id=si.id And sri.is_deleted=0 And sri.return_id IN (SELECT id FROM sale_returns WHERE is_deleted=0)" &
                 " WHERE si.is_deleted = 0 And si.sale_id = s.id" & _
                 " GROUP by si.id", True)
             ' Deposit points are prorated by the share of items not returned, then reduced by all
@@ -533,7 +533,7 @@ Module Creat_db
 
             '############ UKRAINE 
             existColumnInTable("goodsCategories", "is_ukr_excise", "INTEGER Default 0")
-            existColumnInTable("goodsCategories", "ukr_uktzed", "TEXT ''")
+            existColumnInTable("goodsCategories", "ukr_uktzed", "TEXT DEFAULT ''")
 
 
             existColumnInTable("goods", "minimum_stock", "NUMERIC Default 0.00")
@@ -742,6 +742,7 @@ Module Creat_db
 
     ''' <summary>Конвертирует таблицу клиентов в новый формат</summary>
     Private Function correctClientsTable() As Boolean
+        Dim began As Boolean = False
         Try
             Dim lastVersion As Integer = CInt(SQL.SQLSelect("PRAGMA user_version").Tables(0).Rows(0)(0))
             ' Like correctConfigsTable, this is gated on a stored version below 35 and on
@@ -758,6 +759,7 @@ Module Creat_db
                     Dim dti As DataTable = SQL.SQLSelect("SELECT id as id, name as name, phone as phone, email as email, discount as discount, date_in as date_in, comment as comment, extPriceId as extPriceId, card_barcode as cardBarcode, address as address, ext1 as ext1, ext2 as ext2, ext3 as ext3, inn as inn, kpp as kpp, rs as rs, ks as ks, bank as bank, bik as bik, nonUseBonus as nonUseBonus, is_deleted as is_deleted, uid as uid FROM clients_old").Tables(0)
 
                     SQL.SQLbegin()
+                    began = True
                     For Each row As DataRow In dti.Rows
                         Dim id As Integer = CInt(row("id"))
                         Dim name As String = row("name").ToString
@@ -794,12 +796,14 @@ Module Creat_db
                         ' createAndSetClientsGroups.
                         SQLInsertUpdate("INSERT INTO clients (id, name, phone, email, discount, date_in, comment, extPriceId, card_Barcode, address, ext1, ext2, ext3, inn, kpp, bank, rs, ks, nonUseBonus, is_deleted, bik, uid) VALUES (" & id & ", '" & TextSQL(name) & "', '" & TextSQL(phone) & "', '" & TextSQL(email) & "', " & SummSQL(discount) & ", " & dateSQL(dateIn) & ", '" & TextSQL(comment) & "', " & extPriceId & ", '" & TextSQL(cardBarcode) & "', '" & TextSQL(address) & "' , '" & TextSQL(ext1) & "' , '" & TextSQL(ext2) & "', '" & TextSQL(ext3) & "', '" & TextSQL(inn) & "', '" & TextSQL(kpp) & "', '" & TextSQL(bank) & "', '" & TextSQL(rs) & "', '" & TextSQL(ks) & "', " & noneBonus & "," & isDeleted & ", '" & TextSQL(bik) & "', '" & TextSQL(uid) & "')", True)
                     Next
+                    SQLInsertUpdate("UPDATE clients SET startSaleSumm=IFNULL((SELECT o.startSaleSumm FROM clients_old as o WHERE o.id=clients.id),0), birthday=IFNULL((SELECT o.birthday FROM clients_old as o WHERE o.id=clients.id),'1900-01-01')", True)
                     SQL.SQlcommit()
                 End If
 
             End If
             Return True
         Catch ex As Exception
+            If began Then SQL.SQLrollback()
             frm_errorMsg.error("Ошибка конвертирования таблицы клиентов", ex, True)
             Return False
         End Try
