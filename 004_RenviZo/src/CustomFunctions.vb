@@ -30,7 +30,15 @@ Public Class RoundAccounting
         If Decimal.TryParse(args(0).ToString(), a) AndAlso Integer.TryParse(args(1).ToString(), b) Then
             ' Midpoints round away from zero: RoundAway(2.5, 0) = 3, RoundAway(-2.5, 0) = -3. Text
             ' that does not parse gives 0.
-            Return Math.Round(a, b, MidpointRounding.AwayFromZero)
+            If b < -28 Then Return 0
+            If b < 0 Then
+                Dim s As Decimal = 1D
+                For i As Integer = 1 To -b
+                    s *= 10D
+                Next
+                Return Math.Round(a / s, 0, MidpointRounding.AwayFromZero) * s
+            End If
+            Return Math.Round(a, Math.Min(b, 28), MidpointRounding.AwayFromZero)
         End If
         Return 0
     End Function
