@@ -155,9 +155,12 @@ Public Class CyvaZa
                     Continue For
                 Else
                     Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                    xd.Load(fl)
-                    fl.Close()
-                    fl.Dispose()
+                    Try
+                        xd.Load(fl)
+                    Finally
+                        fl.Close()
+                        fl.Dispose()
+                    End Try
 
                     Select Case file
                         Case localConfig
@@ -202,9 +205,12 @@ Public Class CyvaZa
                         ' the file open for writing, as setSetup does. The exception is caught
                         ' below and the caller gets errValue.
                         Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        xd.Load(fl)
-                        fl.Close()
-                        fl.Dispose()
+                        Try
+                            xd.Load(fl)
+                        Finally
+                            fl.Close()
+                            fl.Dispose()
+                        End Try
                         zLocalConfigXml = xd
                     Else
                         xd = zLocalConfigXml
@@ -214,9 +220,12 @@ Public Class CyvaZa
                         If Not IO.File.Exists(path) Then Return errValue
 
                         Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        xd.Load(fl)
-                        fl.Close()
-                        fl.Dispose()
+                        Try
+                            xd.Load(fl)
+                        Finally
+                            fl.Close()
+                            fl.Dispose()
+                        End Try
                         zDevicesXml = xd
                     Else
                         xd = zDevicesXml
@@ -226,9 +235,12 @@ Public Class CyvaZa
                         If Not IO.File.Exists(path) Then Return errValue
 
                         Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        xd.Load(fl)
-                        fl.Close()
-                        fl.Dispose()
+                        Try
+                            xd.Load(fl)
+                        Finally
+                            fl.Close()
+                            fl.Dispose()
+                        End Try
                         zDesignXml = xd
                     Else
                         xd = zDesignXml
@@ -238,9 +250,12 @@ Public Class CyvaZa
                         If Not IO.File.Exists(path) Then Return errValue
 
                         Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        xd.Load(fl)
-                        fl.Close()
-                        fl.Dispose()
+                        Try
+                            xd.Load(fl)
+                        Finally
+                            fl.Close()
+                            fl.Dispose()
+                        End Try
                         zConfigXml = xd
                     Else
                         xd = zConfigXml
@@ -250,9 +265,12 @@ Public Class CyvaZa
                         If Not IO.File.Exists(path) Then Return errValue
 
                         Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        xd.Load(fl)
-                        fl.Close()
-                        fl.Dispose()
+                        Try
+                            xd.Load(fl)
+                        Finally
+                            fl.Close()
+                            fl.Dispose()
+                        End Try
                         zNetWorkXml = xd
                     Else
                         xd = zNetWorkXml
@@ -263,9 +281,12 @@ Public Class CyvaZa
                     If Not IO.File.Exists(path) Then Return errValue
 
                     Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                    xd.Load(fl)
-                    fl.Close()
-                    fl.Dispose()
+                    Try
+                        xd.Load(fl)
+                    Finally
+                        fl.Close()
+                        fl.Dispose()
+                    End Try
             End Select
 
             Dim razdNode As XmlNode
