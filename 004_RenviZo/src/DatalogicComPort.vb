@@ -25,13 +25,18 @@ Public Class DatalogicComPort
 
             Dim readBuff As Byte() = New Byte(20) {}
             ' Reads at most 19 bytes into the 21-byte buffer and throws after 3000 ms with no
-            ' data.
-            sPort.Read(readBuff, 0, 19)
+            ' data. Later parts of the reply are collected while more bytes keep arriving.
+            Dim total As Integer = sPort.Read(readBuff, 0, 19)
+            Do While total < 19
+                Threading.Thread.Sleep(300)
+                If sPort.BytesToRead = 0 Then Exit Do
+                total += sPort.Read(readBuff, total, 19 - total)
+            Loop
 
             Dim as1 As String = BitConverter.ToString(readBuff)
             PublicSub.Nlogger.Debug("as1: " & as1)
 
-            Dim st As String = System.Text.Encoding.ASCII.GetString(readBuff).Trim()
+            Dim st As String = System.Text.Encoding.ASCII.GetString(readBuff, 0, total).Trim()
             PublicSub.Nlogger.Debug("st:" & st)
             sPort.Close()
 
