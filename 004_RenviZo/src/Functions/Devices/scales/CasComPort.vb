@@ -51,7 +51,13 @@ Public Class CasComPort
                     sPort.Write(aWrite2, 0, 1)
 
                     Threading.Thread.Sleep(300)
-                    sPort.Read(aREAD, 0, aREAD.Length - 1)
+                    Array.Clear(aREAD, 0, aREAD.Length)
+                    Dim iRead As Integer = sPort.Read(aREAD, 0, aREAD.Length - 1)
+                    Do While iRead < aREAD.Length - 1
+                        Threading.Thread.Sleep(300)
+                        If sPort.BytesToRead = 0 Then Exit Do
+                        iRead += sPort.Read(aREAD, iRead, aREAD.Length - 1 - iRead)
+                    Loop
                 End If
 
                 as1 = ""
