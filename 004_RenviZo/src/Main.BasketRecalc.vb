@@ -38,7 +38,7 @@ Partial Public Class Main
 
                 If Main._clientId <> -1 And Not Main.savePriceFromOrder Then
                     Dim c = tellavel.db.clientsAndGroups.client.getClientById(Main._clientId)
-                    Dim g = tellavel.db.clientsAndGroups.group.getGroupById(c.groupId)
+                    Dim g = If(IsNothing(c), Nothing, tellavel.db.clientsAndGroups.group.getGroupById(c.groupId))
 
                     If IsNothing(c) Or IsNothing(g) Then
                         ' Retry restarts the whole pass from scratch. Cancel leaves the method
@@ -194,10 +194,11 @@ Partial Public Class Main
                                 row.Visible = False
                                 MessageBox.Show("Продажа создана из заказа\резерва и не может быть оплачена подарочным сертификатом.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                 reCalc()
+                                Continue For
                             End If
 
-                            ' The status stays -1 when the query fails or does not return exactly
-                            ' one row. That falls to Case Else, which zeroes and hides the row.
+                            ' The status stays -1 when the query fails. That falls to Case Else,
+                            ' which zeroes and hides the row.
                             Dim cStatus As Integer = -1
                             Dim certificateStatus = SQLSelect("SELECT status FROM certificates WHERE good_id=" & id)
                             If IsNothing(certificateStatus) Then
@@ -209,6 +210,7 @@ Partial Public Class Main
                                     row.Visible = False
                                     MessageBox.Show("Данный товар не является сертификатом.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                     reCalc()
+                                    Continue For
                                 Else
                                     cStatus = c.Rows(0)("status")
                                 End If
@@ -227,9 +229,12 @@ Partial Public Class Main
                                     ' certificatesInBasket makes the activation notice appear only
                                     ' once per certificate, however many passes run.
                                     If Not Main.certificatesInBasket.Contains(id) Then
-                                        Main.certificatesInBasket.Add(id)
-                                        Dim nominal As Decimal = SQLSelect("SELECT nominal FROM certificates WHERE good_id=" & id).Tables(0).Rows(0)(0)
-                                        showNotification("Активирован сертификат", "Для оплаты товаров активирован сертификат на сумму: " & nominal.ToString("N2"), 10, False)
+                                        Dim nominalData = SQLSelect("SELECT nominal FROM certificates WHERE good_id=" & id)
+                                        If Not IsNothing(nominalData) Then
+                                            Main.certificatesInBasket.Add(id)
+                                            Dim nominal As Decimal = nominalData.Tables(0).Rows(0)(0)
+                                            showNotification("Активирован сертификат", "Для оплаты товаров активирован сертификат на сумму: " & nominal.ToString("N2"), 10, False)
+                                        End If
                                     End If
                                     row.Cells(Main.cGoodPrice.Index).Value = 0
                                     row.Visible = False
