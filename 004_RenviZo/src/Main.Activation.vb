@@ -113,6 +113,8 @@ Partial Public Class Main
 			notRequestCount = False
 			Return True
 		Catch ex As Exception
+			notRequestCount = False
+			clientOrder = Nothing
 			frm_errorMsg.error("Ошибка при загрузке продажи из заказа", ex, True)
 			Return False
 		End Try
@@ -316,10 +318,10 @@ Partial Public Class Main
     Private Sub Main_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Nlogger.Debug("Закрытие формы")
         Try
-            ' Cancel is set on every close. The form closes only through exit_app,
-            ' Environment.Exit or Application.Exit, so for any close reason other than these two
-            ' the window stays open.
-            e.Cancel = True '	отменяем немедленное закрытие формы, которое происходит по умолчанию
+            ' Cancel is set on every close except an Application.Exit call. The form closes only
+            ' through exit_app, Environment.Exit or Application.Exit, so for any close reason other
+            ' than these two the window stays open.
+            If e.CloseReason <> CloseReason.ApplicationExitCall Then e.Cancel = True '	отменяем немедленное закрытие формы, которое происходит по умолчанию
             If e.CloseReason = CloseReason.UserClosing Then
                 'Нажата клавиша закрытия окна
                 SelectExitMode()
