@@ -214,11 +214,11 @@ Partial Public Class Main
             'проверяем акционные скидки
             Dim da2 As DataTable = SQLSelect("SELECT discount FROM config_discountrules WHERE type=0 and startSumm<=" + SummSQL(clientSumms.salesSumm) + " ORDER by startSumm DESC LIMIT 1").Tables(0)
             Dim stepDiscount As Decimal = 0
-            Nlogger.Debug(" discount by rule: " & stepDiscount)
 
             If da2.Rows.Count > 0 Then
                 stepDiscount = da2.Rows(0)(0)
             End If
+            Nlogger.Debug(" discount by rule: " & stepDiscount)
             ' Discounts are never added together. The client gets the largest of the group, tier
             ' and birthday discounts.
             If stepDiscount > _clientDiscount Then _clientDiscount = stepDiscount
