@@ -40,6 +40,7 @@ Partial Public Class Main
                 d.PreviewSettings.ShowInTaskbar = True
 
                 Dim report As New FastReport.Report
+                Try
 
                 report.RegisterData(ds)
 
@@ -50,8 +51,10 @@ Partial Public Class Main
                 report.Load(templatePath + "/" + reportCh)
                 report.Show()
 
+                Finally
                 report.Dispose()
                 ds.Dispose()
+                End Try
             End If
 
 
