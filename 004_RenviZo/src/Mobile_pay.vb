@@ -15,6 +15,11 @@ Public Class Mobile_pay
             Exit Sub
         End If
 
+        If txt_phone.Mask <> "(999)000-00-00" Then
+            MsgBox("Оплата через эту форму доступна только для номера телефона.")
+            Exit Sub
+        End If
+
         ' Each payment appends one line, e.g. "<date> (912)345-67-89 200 руб", before the browser
         ' step runs.
         Dim log As String = CStr(Now) & " " & txt_phone.Text & " " & txt_summ.Text & " " & "руб" & vbNewLine
@@ -34,9 +39,9 @@ Public Class Mobile_pay
             ' "(912)345-67-89" gives prefix "912" and number "3456789".
             Dim prefix As String = Mid(txt_phone.Text, 2, 3)
             Dim number As String = Replace(Mid(txt_phone.Text, 6), "-", "")
-            ' The sum sent is the amount after the 5% fee, as formatted by FormatNumber in the
-            ' current culture, e.g. 200 is sent as 190.00 with the culture's separators.
-            Dim summ As String = lbl_to.Text
+            ' The sum sent is the amount after the 5% fee shown in lbl_to, written with a dot
+            ' and no group separators, e.g. 200 is sent as 190.00.
+            Dim summ As String = CDbl(lbl_to.Text).ToString("0.00", System.Globalization.CultureInfo.InvariantCulture)
             Dim payUri As Uri = New Uri("https://money.yandex.ru/shops-phone.xml?ctid=157291&phone-prefix=" & prefix & "&phone-number=" & number & "&sum=" & summ & "&FormComment=Оплата сотовой связи")
             browser2.WebBrowser1.Url = payUri
             browser2.Location = Drawing.Point.Empty
@@ -117,15 +122,23 @@ Public Class Mobile_pay
                 Exit Sub
             End If
 
-            ' SendKeys treats + ^ % ~ ( ) { } [ ] as key codes, so a password containing them is
-            ' not typed literally.
-            SendKeys.Send(payPass)
+            ' SendKeys treats + ^ % ~ ( ) { } [ ] as key codes, so they are wrapped in braces to
+            ' be typed literally.
+            SendKeys.Send(sendKeysText(payPass))
             Application.DoEvents()
             System.Threading.Thread.Sleep(500)
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при проведении платежа", ex, True)
         End Try
     End Sub
+
+    Private Shared Function sendKeysText(text As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In text
+            If "+^%~(){}[]".IndexOf(c) >= 0 Then sb.Append("{").Append(c).Append("}") Else sb.Append(c)
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub txt_summ_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txt_summ.KeyPress
         e.Handled = CheckValues.numericInTextbox(sender, e, 5, False, 2)
@@ -134,9 +147,10 @@ Public Class Mobile_pay
     Private Sub txt_summ_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_summ.TextChanged
         Try
             ' For example, 200 becomes "190.00". When the box is empty or not a number, CDbl
-            ' throws and lbl_to keeps its last value.
+            ' throws and lbl_to is cleared.
             lbl_to.Text = FormatNumber(CDbl(txt_summ.Text) * 0.95, 2)
         Catch
+            lbl_to.Text = String.Empty
         End Try
 
     End Sub
@@ -273,12 +287,12 @@ Public Class Mobile_pay
 
         ' Credentials are typed only if the login page is still shown; if the site lands
         ' elsewhere, nothing is typed.
-        If browser2.WebBrowser1.ReadyState = WebBrowserReadyState.Complete And browser2.WebBrowser1.Url.ToString Like "https://passport.yandex.ru/passport?mode=auth*" Then
+        If Not IsNothing(browser2.WebBrowser1.Url) AndAlso browser2.WebBrowser1.ReadyState = WebBrowserReadyState.Complete AndAlso browser2.WebBrowser1.Url.ToString Like "https://passport.yandex.ru/passport?mode=auth*" Then
             If browser2.WebBrowser1.Focused = False Then
                 Exit Sub
             End If
             ' Login, TAB, password, ENTER follow the field order of the login form.
-            SendKeys.Send(login)
+            SendKeys.Send(sendKeysText(login))
             Application.DoEvents()
             System.Threading.Thread.Sleep(500)
 
@@ -292,7 +306,7 @@ Public Class Mobile_pay
             If browser2.WebBrowser1.Focused = False Then
                 Exit Sub
             End If
-            SendKeys.Send(pass)
+            SendKeys.Send(sendKeysText(pass))
             Application.DoEvents()
             System.Threading.Thread.Sleep(500)
 
