@@ -29,12 +29,12 @@ Public Class SQLLCase
 
     Public Overrides Function Invoke(args() As Object) As Object
         Try
-            ' NULL or missing input yields an empty string, not NULL.
+            ' Missing input yields an empty string; NULL input yields NULL.
             If args Is Nothing Or IsDBNull(args) Then Return String.Empty
             If args.Length = 0 Then Return String.Empty
-            If args(0) Is Nothing Or IsDBNull(args(0)) Then Return String.Empty
-            ' A non-string argument ends in the Catch and also yields an empty string.
-            Return TryCast(args(0), String).ToLower()
+            If args(0) Is Nothing Or IsDBNull(args(0)) Then Return DBNull.Value
+            ' A non-string argument is lowercased as its text.
+            Return Convert.ToString(args(0), System.Globalization.CultureInfo.InvariantCulture).ToLower()
         Catch ex As Exception
             Return String.Empty
         End Try
