@@ -19,7 +19,7 @@ Public Class SalePoint
     ''' Needs a selected item. MultiSelect is off, so item 0 is the only selection.
     ''' </summary>
     Private Sub poin_list_KeyDown(sender As Object, e As KeyEventArgs) Handles poin_list.KeyDown
-        If (e.KeyCode = Keys.Enter) Then
+        If (e.KeyCode = Keys.Enter) AndAlso poin_list.SelectedItems.Count > 0 Then
             writeSelectedPointId()
             loadPoint()
         End If
@@ -56,8 +56,8 @@ Public Class SalePoint
 
             If Not IO.Directory.Exists(remoteControl.dataPath) Then
                 MessageBox.Show("Указанная для обмена данными папка не найдена. Перейдите в настройки программы и укажите папку обмена данными. ", "Внимание!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                remoteControl.dataPath = Paths.AppDataPath & "\Sync"
                 Nlogger.Error("Не найдена папка, указанная в настройках: " & remoteControl.dataPath)
+                remoteControl.dataPath = Paths.AppDataPath & "\Sync"
                 Me.Close()
                 Exit Sub
             End If
@@ -111,10 +111,10 @@ Public Class SalePoint
             Dim pointName As String = UCase(poin_list.SelectedItems.Item(0).SubItems(1).Text)
 
             Nlogger.Debug("Загрузка выбранной точки ID:" & pointId & ", name: " & pointName)
-            Main.Text = "TELLAVEL.MARKET :  " & pointName
             ' The dialog closes only on success. On failure it stays open so the user can retry or
             ' pick another point.
             If loadPointInfo(pointId) = True Then
+                Main.Text = "TELLAVEL.MARKET :  " & pointName
                 Me.Close()
             Else
                 Nlogger.Error("Не удалось загрузить данные из торговой точки")
@@ -149,8 +149,8 @@ Public Class SalePoint
 
             If archiveExists Then
                 Nlogger.Debug("Файл архива для точки найден")
-                ' The main window is disabled while its database is swapped. It is re-enabled on
-                ' success and in the outer Catch.
+                ' The main window is disabled while its database is swapped. It is re-enabled
+                ' before each return below and in the outer Catch.
                 Main.Enabled = False
                 'Определяем - когда последний раз архив был изменен
                 Dim f As New FileInfo(arcFileName)
@@ -170,6 +170,7 @@ Public Class SalePoint
                 Nlogger.Debug("7z exists: " & istheres)
                 If Not istheres Then
                     Nlogger.Error("Не найден файл 7za.exe")
+                    Main.Enabled = True
                     Return False
                 End If
                 If IO.File.Exists(cachePath & "\main.db") Then
@@ -178,10 +179,16 @@ Public Class SalePoint
                 End If
 
                 'Распаковываем архив в папку
-                Dim cmd As String = Paths.z7 & " x """ & arcFileName & """ ""-o" & cachePath & "\"" -p" & KEY.key_ArchPass & " -aoa"
-                ' Wait=True blocks until 7z exits, so the unpacked main.db is complete before it
+                Dim z7Args As String = "x """ & arcFileName & """ ""-o" & cachePath & """ -p" & KEY.key_ArchPass & " -aoa"
+                ' WaitForExit blocks until 7z exits, so the unpacked main.db is complete before it
                 ' is copied. -aoa overwrites files already in the cache folder.
-                Shell(cmd, AppWinStyle.Hide, True)
+                Dim z7Proc As Process = Process.Start(New ProcessStartInfo(Replace(Paths.z7, """", ""), z7Args) With {.UseShellExecute = False, .CreateNoWindow = True})
+                z7Proc.WaitForExit()
+                If z7Proc.ExitCode <> 0 Then
+                    Nlogger.Error("Не удалось распаковать архив точки, код 7z: " & z7Proc.ExitCode)
+                    Main.Enabled = True
+                    Return False
+                End If
 
                 'Отключаемся от базы главной базы, т.к. нужно заменить файл базы и конфига
                 If (Main.mainBaseConnection IsNot Nothing) Then
@@ -208,7 +215,10 @@ Public Class SalePoint
                 Catch ex As Exception
                     showNotification("TELLAVEL.Market - ошибка загрузки данных", "При загрузки данных из торговой точки произошла ошибка. Не все данные удалось обновить.", 10, False)
                     Nlogger.Error(ex, "Ошибка загрузки данных из точки: Не удалось скопировать main.db или config.xml в рабочую папку")
-                    ' Returns with mainBaseConnection left as Nothing.
+                    ' Reconnects to the working database before returning.
+                    Main.mainBaseConnection = SQL.ConnectSQL(Paths.AppDataPath & "\main.db", True)
+                    Main.mainBaseCommandStr = Main.mainBaseConnection.CreateCommand
+                    Main.Enabled = True
                     Return False
                 End Try
 
@@ -227,7 +237,10 @@ Public Class SalePoint
                 Dim crDB As Boolean = CreateDataBases()
 
                 ' Stops before updating the sale number if the schema check or upgrade fails.
-                If Not crDB Then Return False
+                If Not crDB Then
+                    Main.Enabled = True
+                    Return False
+                End If
 
                 'Обновляем лайбл номера текущей продажи на главной
                 Main.lbl_sale_num.Text = (Funcs.lastSaleNumber + 1).ToString
