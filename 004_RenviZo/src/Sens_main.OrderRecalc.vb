@@ -32,6 +32,10 @@ Namespace RenviZo
                 Nlogger.Debug("Начат пересчет заказа")
                 Dim maxDiscountValue As Decimal = CyvaZa.discount.maxDiscount
                 Dim disableDiscountOverProfit = CyvaZa.discount.disableDiscountOverProfit
+                If dg_basket.Rows.Count > 20 Then
+                    Dim EventHandle As New Thread(AddressOf wait.ShowSplashScreen) With {.IsBackground = True}
+                    EventHandle.Start()
+                End If
                 'Пересчёт суммы заказа 
 start:
                 ' These accumulators sit below the start label on purpose: a GoTo start must reset
@@ -55,10 +59,6 @@ start:
                 Dim chequeDiscount As Decimal = getChequeDiscount()
 
                 'Перебираем все строки и пересчитываем сумму
-                If dg_basket.Rows.Count > 20 Then
-                    Dim EventHandle As New Thread(AddressOf wait.ShowSplashScreen) With {.IsBackground = True}
-                    EventHandle.Start()
-                End If
 
                 'выбираем данные о товарах
                 Dim parsedPosition As Integer = 0
@@ -251,6 +251,7 @@ start:
                 wait.CloseSplashScreen()
                 Nlogger.Debug("Персчет заказа завершен")
             Catch ex As Exception
+                wait.CloseSplashScreen()
                 frm_errorMsg.error("Ошибка при пересчете заказа", ex, True)
             End Try
         End Sub
@@ -512,8 +513,8 @@ retry:
                                  "ORDER by startSumm DESC LIMIT 1").Tables(0)
 
                     Dim clientSummDiscount As Decimal = 0D
-                    Nlogger.Debug("discount by rule: " & CStr(clientSummDiscount))
                     If ratesTable.Rows.Count > 0 Then clientSummDiscount = ratesTable.Rows(0)(0)
+                    Nlogger.Debug("discount by rule: " & CStr(clientSummDiscount))
 
                     If clientSummDiscount > _clientDiscount Then
                         _clientDiscount = clientSummDiscount
@@ -525,10 +526,16 @@ retry:
                     ' A year of 1900 or earlier is treated as no birthday set.
                     If dateOfBirth.Year() > 1900 Then
                         If CyvaZa.discount.birthdayDiscount > 0D Then
-                            ' The birthday is moved to the current year. A day that does not exist
+                            ' The birthday is moved to the current year, or to the adjacent year
+                            ' when that is nearer to today. A day that does not exist
                             ' that year is clamped, so 29 February becomes 28 February in a
                             ' non-leap year.
                             dateOfBirth = New Date(Now.Year, dateOfBirth.Month, Math.Min(dateOfBirth.Day, Date.DaysInMonth(Now.Year, dateOfBirth.Month)))
+                            If dateOfBirth < Now.Date.AddMonths(-6) Then
+                                dateOfBirth = dateOfBirth.AddYears(1)
+                            ElseIf dateOfBirth > Now.Date.AddMonths(6) Then
+                                dateOfBirth = dateOfBirth.AddYears(-1)
+                            End If
                             ' The discount applies within birthdayPeriod days before or after the
                             ' birthday, both ends included.
                             If dateOfBirth.AddDays(CyvaZa.discount.birthdayPeriod).Date >= Now.Date _
