@@ -65,7 +65,8 @@ Public Class Tables
     End Sub
 
     Private Sub changePersonsCount(ByVal isPlus As Boolean)
-        Dim currentValue As Integer = CInt(txt_peoples.Text)
+        Dim currentValue As Integer = 0
+        Integer.TryParse(txt_peoples.Text, currentValue)
         If isPlus Then
             currentValue = currentValue + 1
         Else
