@@ -53,7 +53,7 @@ Public Class client
         ' server or standalone mode writes to the local database.
         If CyvaZa.main.workMode = CyvaZa.workModes.home Then
             'режим домашнего менеджера
-            sendFromHome()
+            Return sendFromHome()
         ElseIf CyvaZa.netWork.state = CyvaZa.netWorkState.client Then
             'режим клиент
             Return TellavelClient.sendClientToSErver(Me)
@@ -61,8 +61,7 @@ Public Class client
             'режим сервер или автономно
             Return writeToDb()
         End If
-        ' Reached only in home mode, because the other branches return their own result. The
-        ' result of sendFromHome is not passed on here.
+        ' Not reached, because every branch returns its own result.
         Return True
     End Function
     Private Function sendFromHome() As Boolean
@@ -168,7 +167,7 @@ Public Class client
                     Case CyvaZa.clients.syncClientsKeys.phone
                         ' The length check counts every character, not only digits, so "(12) 3"
                         ' passes.
-                        If phone.Length > 5 Then
+                        If phone.Length > 5 AndAlso phone.Any(Function(c) Char.IsDigit(c)) Then
                             Dim items = (From points In list
                                          From point In points
                                          Where phoneEqual(point.client.phone) And point.client.isDeleted = False
