@@ -97,11 +97,15 @@ Partial Structure goods
             Next
             Debug.WriteLine("Заполнены товары " & stW.Elapsed.TotalSeconds.ToString("N4"))
             stW.Restart()
-            ' ToList takes a snapshot before the loop; because good is a class, changes to g also
-            ' change the same object in res. A part that is itself composite gives whatever stock
-            ' it has at that moment: its database value if it comes after g in res, its computed
-            ' value if it comes before.
-            For Each g As good In res.Where(Function(x) x.setStauts <> goodsSetStatuses.single).ToList
+            ' The ordered list is built before the loop; because good is a class, changes to g also
+            ' change the same object in res. Composite parts are placed before the goods that
+            ' contain them, so a part that is itself composite gives its computed stock.
+            Dim ordered As New List(Of good)
+            Dim visited As New HashSet(Of good)
+            For Each c As good In res.Where(Function(x) x.setStauts <> goodsSetStatuses.single).ToList
+                addWithParts(c, res, visited, ordered)
+            Next
+            For Each g As good In ordered
                 Dim tmpStock As Decimal = 0
                 Select Case g.setStauts
                     Case goodsSetStatuses.Assortiment
@@ -148,6 +152,15 @@ Partial Structure goods
         End Try
 
     End Function
+
+    Private Shared Sub addWithParts(g As good, res As List(Of good), visited As HashSet(Of good), ordered As List(Of good))
+        If Not visited.Add(g) Then Return
+        Dim partIds As List(Of Integer) = g.goodsInSetList.Select(Function(x) x.goodId).Concat(g.goodsInBundleList.Select(Function(x) x.goodId)).ToList
+        For Each p As good In res.Where(Function(y) y.setStauts <> goodsSetStatuses.single AndAlso partIds.Contains(y.id)).ToList
+            addWithParts(p, res, visited, ordered)
+        Next
+        ordered.Add(g)
+    End Sub
 
 #End Region
 
