@@ -29,11 +29,12 @@ Public Class TellavelClient
     ''' <param name="data">Данные, передаваемые на сервер</param>
     ''' <param name="timeout">Время в секундах в течение которого ожидается ответ. По умолчанию 60.</param>
     Private Shared Function sendData2(ByVal data As networkData, Optional timeout As Integer = 60) As networkData
+        Dim newSocket As Socket = Nothing
         Try
             PublicSub.Nlogger.Debug("Начинаю обмен данными с сервером. Отправляю команду: " + data.command.ToString())
             Dim ipAddress As IPAddress = System.Net.IPAddress.Parse(Main.serverIpAddress)
             Dim remoteEP As New IPEndPoint(ipAddress, 6110)
-            Dim newSocket As New Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp) With {.ReceiveTimeout = (timeout * 1000), .SendTimeout = (timeout * 1000)}
+            newSocket = New Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp) With {.ReceiveTimeout = (timeout * 1000), .SendTimeout = (timeout * 1000)}
             Try
                 newSocket.Connect(remoteEP)
             Catch ex As Exception
@@ -66,6 +67,7 @@ Public Class TellavelClient
                 Do
                     Dim myReadBuffer As Byte() = New Byte(bufferSize - 1) {}
                     numberOfBytesRead = myReadNetworkStream.Read(myReadBuffer, 0, bufferSize)
+                    If numberOfBytesRead = 0 Then Throw New System.IO.IOException("Соединение закрыто сервером до получения всех данных")
                     If byteReceived = 0 And numberOfBytesRead >= 10 Then
                         byteReceived = CInt(System.Text.Encoding.UTF8.GetString(myReadBuffer.Take(10).ToArray()))
                         myReadBuffer = myReadBuffer.Skip(10).ToArray()
@@ -89,12 +91,14 @@ Public Class TellavelClient
             PublicSub.Nlogger.Error(ex, "Ошибка обмена данными с сервером")
             ZidiumHelper.sendError(ex, "Ошибка обмена данными с сервером")
             Return New networkData() With {.sendToServerResult = False}
+        Finally
+            If newSocket IsNot Nothing Then newSocket.Close()
         End Try
     End Function
 
     Public Shared Function sendData(data As networkData, Optional timeOutSec As Integer = 60) As networkData
         data.tellavelId = KEY.getTellavelID("key.tellavel")
-        Return sendData2(data)
+        Return sendData2(data, timeOutSec)
     End Function
 
     Public Shared Function getUsersList() As List(Of RenviZo.entity.user)
@@ -229,8 +233,7 @@ Public Class TellavelClient
             My.Forms.frm_Credits.sendCreditPaymentToKkm(saleId, summ, payMethod, userId)
             PublicSub.Nlogger.Debug("Отправка платежа по кредиту на сервер")
             Dim data() As Object = {saleId, summ, payMethod, userId, KEY.getTellavelID("key.tellavel")}
-            sendData(New networkData() With {.command = Commands.sendCreditPayment, .data = data})
-            Return True
+            Return sendData(New networkData() With {.command = Commands.sendCreditPayment, .data = data}).sendToServerResult
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при отправке платежа по задолженности на сервер", ex, True)
             Return False
