@@ -24,9 +24,8 @@ Public Class TellavelClientServer
             Return JsonConvert.DeserializeObject(Of networkData)(buff)
         Catch ex As Exception
             Nlogger.Error(ex, "Ошибка десериализации данных (массив байт в данные). ")
-            ' On failure this returns an empty networkData, not Nothing, so a null check cannot
-            ' detect the failure.
-            Return New networkData
+            ' On failure this returns Nothing, so callers can detect the failure with a null check.
+            Return Nothing
         End Try
     End Function
 
