@@ -57,7 +57,14 @@ Public Class tellavelShop
                 ' With no resolver, external DTDs and entities referenced in the file are not
                 ' fetched.
                 xmlDoc.XmlResolver = Nothing
-                xmlDoc.Load(xmlStream)
+                Try
+                    xmlDoc.Load(xmlStream)
+                Catch exLoad As XmlException
+                    xmlStream.Close()
+                    Nlogger.Error(exLoad, "Дельта-файл " & fDelta.Name & " имеет некорректный формат, разбор прерван")
+                    File.Move(fDelta.FullName, fDelta.FullName & "_error_" & Now.ToString("yyyy_MM_dd-HH_mm_ss"))
+                    Continue For
+                End Try
 
                 Dim solvingResult As Boolean = parseDelta(xmlDoc)
                 xmlStream.Close()
@@ -414,7 +421,7 @@ Public Class tellavelShop
             If newGoodNode.SelectNodes("setStatus").Count = 1 Then setStatus = newGoodNode.SelectSingleNode("setStatus").InnerText
 
             Dim newId As Integer = frm_goodCard.createNewGood(name, barCode, groupId, price, price1, price2, price3, priceC, ext1, ext2, ext3, ext4, ext5, stock, minStock, comment, setStatus, 0, 0)
-            If setStatus > 0 Then
+            If setStatus > 0 AndAlso newId <> -1 Then
                 ' Set rows are written only when exactly one "set" element exists. Their results
                 ' do not change the returned id.
                 If newGoodNode.SelectNodes("set").Count = 1 Then
