@@ -34,7 +34,7 @@ Public Class Ticket
                 Dim authUser As String = userAlias(authUserId)
                 Dim env As New FastReport.EnvironmentSettings
                 env.PreviewSettings.Buttons = FastReport.PreviewButtons.Print Or FastReport.PreviewButtons.Save Or FastReport.PreviewButtons.PageSetup
-                Dim ticket As New FastReport.Report()
+                Using ticket As New FastReport.Report()
                 With ticket
                     .Load(Funcs.Paths.AppDataPath & "\TemplatesFR\tandem\ticket.frx")
                     .SetParameterValue("ticketNum", lbl_number.Text)
@@ -54,8 +54,8 @@ Public Class Ticket
                     ' The counter is advanced only after the preview call returns, whether or not
                     ' the ticket was printed from it.
                     .Show()
-                    .Dispose()
                 End With
+                End Using
                 'Записать номер тикета на 1 больше
                 setSetup("Mod_Ticket", "ticket_number", (CInt(getSetup("Mod_Ticket", "ticket_number", "config.xml", True)) + 1).ToString, "config.xml", True)
                 Me.Close()
