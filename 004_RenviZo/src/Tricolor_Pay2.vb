@@ -13,6 +13,7 @@ Public Class Tricolor_Pay2
             Dim total_full As Decimal = 0D
             Dim pack_count As Integer = 0
 
+            dg_packList.EndEdit()
             For Each r As DataGridViewRow In dg_packList.Rows
                 ' Cell 0 is the cChk checkbox. Only ticked rows are paid.
                 If CBool(r.Cells(0).Value) Then
@@ -271,6 +272,23 @@ Public Class Tricolor_Pay2
 
     Private Sub cmd_cancel_Click(sender As Object, e As EventArgs) Handles cmd_cancel.Click
         Me.Close()
+    End Sub
+
+    Private Sub Tricolor_Pay2_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then
+            timer1.Start()
+        Else
+            timer1.Stop()
+        End If
+    End Sub
+
+    Private Sub Tricolor_Pay2_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        timer1.Stop()
+    End Sub
+
+    Private Sub Tricolor_Pay2_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        timer1.Stop()
+        timer1.Dispose()
     End Sub
 
     Private Sub cmd_remove_Click(sender As Object, e As EventArgs) Handles cmd_remove.Click
