@@ -46,14 +46,14 @@ Public Class UserCabinet
             totalSalary = 0.0
             Dim balance As Double = 0.0
             Dim intCounter As Integer
-            ' Months are counted as elapsed days divided by 30. From 1.01 to 15.03 that is 73 /
-            ' 30, truncated to 2, so months 0..2 are Jan, Feb and Mar.
-            For intCounter = 0 To CInt(Fix((Now - dateStart).TotalDays / 30))
+            ' Months are counted by calendar month from the start month to the current month.
+            ' From 1.01 to 15.03 that gives months 0..2, so Jan, Feb and Mar.
+            For intCounter = 0 To (Now.Year - dateStart.Year) * 12 + Now.Month - dateStart.Month
                 Application.DoEvents()
                 salaryMonthCalc(dateStart.AddMonths(intCounter).Month, dateStart.AddMonths(intCounter).Year, userId)
             Next
             Dim startBalance As Single = INIs.GetINIsetup("user" & userId, "balance", CyvaZa.remoteControl.dataPath & "\salary\" & pointId & "\start.ini", False)
-            lbl_balance.Text = (totalSalary).ToString("N2")
+            lbl_balance.Text = (startBalance + totalSalary).ToString("N2")
             ' This runs after lbl_balance is set, so the monthly labels end on the current month.
             salaryMonthCalc(Now.Month, Now.Year, userId)
         Catch ex As Exception
