@@ -168,6 +168,7 @@ Public Class displays
                 Return True
             Catch ex As Exception
                 Nlogger.Error(ex, "Ошибка отправки текста на ESC\POS дисплей")
+                If .IsOpen Then .Close()
                 Return False
             End Try
         End With
