@@ -177,10 +177,10 @@ Public Class exportData
             If filePath.Length > 0 Then
 
                 ' FileMode.Create replaces any existing file.
-                Dim xo As New IO.FileStream(filePath, IO.FileMode.Create, IO.FileAccess.Write)
-                wb.Write(xo)
+                Using xo As New IO.FileStream(filePath, IO.FileMode.Create, IO.FileAccess.Write)
+                    wb.Write(xo)
 
-                xo.Close()
+                End Using
                 Return True
             Else
                 Return False
@@ -208,7 +208,7 @@ Public Class exportData
             ' The new-row placeholder is skipped. A Nothing value becomes an empty field without
             ' quotes.
             Dim rows = From row As DataGridViewRow In dg.Rows.Cast(Of DataGridViewRow)() Where Not row.IsNewRow Select Array.ConvertAll(
-                    (From cell As DataGridViewCell In row.Cells.Cast(Of DataGridViewCell)() Select cell).ToArray, (Function(c) If(c.Value IsNot Nothing, (If(userQuotes, """", "") & c.Value.ToString() & If(userQuotes, """", "")), "")))
+                    (From cell As DataGridViewCell In row.Cells.Cast(Of DataGridViewCell)() Select cell).ToArray, (Function(c) If(c.Value IsNot Nothing, csvField(c.Value.ToString(), userQuotes, separatorUser), "")))
 
             Using sw As IO.StreamWriter = New IO.StreamWriter(filePath)
                 sw.WriteLine(String.Join(separatorUser, headers))
@@ -223,6 +223,14 @@ Public Class exportData
             Return False
         End Try
 
+    End Function
+
+    Private Shared Function csvField(text As String, userQuotes As Boolean, separatorUser As String) As String
+        If userQuotes OrElse (separatorUser.Length > 0 AndAlso text.Contains(separatorUser)) OrElse
+            text.Contains("""") OrElse text.Contains(vbCr) OrElse text.Contains(vbLf) Then
+            Return """" & text.Replace("""", """""") & """"
+        End If
+        Return text
     End Function
 End Class
 End Namespace
