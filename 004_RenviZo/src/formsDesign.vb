@@ -146,7 +146,7 @@ Public Class formsDesign
 
             ' Width and height are saved only for a normal window, so the stored size stays the
             ' last normal size. A maximized form keeps its earlier size keys.
-            If iForm.WindowState <> FormWindowState.Maximized Then
+            If iForm.WindowState = FormWindowState.Normal Then
                 CyvaZa.setSetup("FormSize", formName & ".Width", iForm.Width.ToString, "Design.xml", True)
                 CyvaZa.setSetup("FormSize", formName & ".Height", iForm.Height.ToString, "Design.xml", True)
 
