@@ -5,7 +5,7 @@ Public Class frm_AddCredit
     ''' <summary>
     ''' _isClosed True means the dialog was cancelled; _clientId -1 means no client is chosen.
     ''' </summary>
-    Public _isClosed As Boolean = False
+    Public _isClosed As Boolean = True
     Public _clientId As Integer = -1
     Public _comment As String = String.Empty
 
@@ -49,6 +49,7 @@ Public Class frm_AddCredit
         formsDesign.setButtonStyle(cmd_ok, cmd_cancel, Nothing, Nothing)
 
         txt_comm.Clear()
+        _isClosed = True
     End Sub
 
     Private Sub frm_AddCredit_Shown(sender As Object, e As EventArgs) Handles Me.Shown
