@@ -303,7 +303,8 @@ Public Class frm_ClientCard
     End Sub
 
     Private Sub date_birthday_GotFocus(sender As Object, e As EventArgs) Handles date_birthday.GotFocus
-        date_birthday.CustomFormat = "dd MMMM yyyy"
+        ' Focus alone keeps a blank picker blank; a key press or the drop-down shows the date.
+        If date_birthday.CustomFormat <> " " Then date_birthday.CustomFormat = "dd MMMM yyyy"
     End Sub
 End Class
 End Namespace
