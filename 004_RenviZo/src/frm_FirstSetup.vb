@@ -87,6 +87,7 @@ Public Class frm_FirstSetup
                                     endOfSetup = True
                                 Catch ex As Exception
                                     frm_errorMsg.error("Ошибка восстановления данных из резервной копии", ex, False)
+                                    endOfSetup = True
                                     MessageBox.Show("Не удалось восстановить данные из архива резервной копии. " & vbNewLine & vbNewLine & "Попробуйте распаковать архив вручную в папку с данными или обратитесь в службу технической поддержки. ", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                                 Me.Close()
@@ -175,8 +176,8 @@ Public Class frm_FirstSetup
                 Nlogger.Error(ex, "Не удалось получить внешний IP-адрес")
             End Try
             Dim m_strUrl As String
-            Dim eMail As String = txt_email.Text
-            Dim Name As String = Replace(txt_superAdminName.Text, " ", "%20")
+            Dim eMail As String = Uri.EscapeDataString(txt_email.Text)
+            Dim Name As String = Uri.EscapeDataString(txt_superAdminName.Text)
 
 
             Dim p = New ParnterInfo
@@ -212,8 +213,12 @@ Public Class frm_FirstSetup
             Dim s As IO.Stream = webRequest.GetRequestStream()
             Dim bytes As Byte() = System.Text.Encoding.UTF8.GetBytes(m_strUrl)
             s.Write(bytes, 0, bytes.Length) : s.Close()
-            Dim webResponse = DirectCast(webRequest.GetResponse(), Net.HttpWebResponse)
-            Dim txt As String : txt = (New IO.StreamReader(webResponse.GetResponseStream())).ReadToEnd()
+            Dim txt As String
+            Using webResponse = DirectCast(webRequest.GetResponse(), Net.HttpWebResponse)
+                Using sr = New IO.StreamReader(webResponse.GetResponseStream())
+                    txt = sr.ReadToEnd()
+                End Using
+            End Using
             Nlogger.Debug(txt)
             If txt Like "*person_id*" Then
             Else
