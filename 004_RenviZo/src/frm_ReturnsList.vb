@@ -18,7 +18,7 @@ Public Class frm_ReturnsList
                                             " FROM " & _
                                             "sale_returns as sr, sale_return_items as sri " & _
                                             "WHERE " & _
-                                            "sr.is_deleted=0 and sri.is_deleted=0 and sri.return_id=sr.id and sr.date_time > " & _
+                                            "sr.is_deleted=0 and sri.is_deleted=0 and sri.return_id=sr.id and sr.date_time >= " & _
                                             dateSQL(startRetDate) & " and " & dateSQL(endRetDate) & " > sr.date_time " & _
                                             " GROUP by sr.id ORDER by sr.id " & If(design.descOrderSotr, "DESC", "")).Tables(0)
 
