@@ -11,6 +11,7 @@ Namespace RenviZo
 ''' </summary>
 Public Class frm_actionsHistory
     Public currentAction As frm_goodsListForActions.actionsWithGoods
+    Private _rollbackFailed As Boolean
     ''' <summary>
     ''' Resets every per-journal control first, because the same instance can be reused for a
     ''' different action. An access check that returns -1 exits before Show(), so the form is never
@@ -322,11 +323,11 @@ Public Class frm_actionsHistory
             Dim _set As New EnvironmentSettings
             _set.PreviewSettings.Buttons = PreviewButtons.Print Or PreviewButtons.Save Or PreviewButtons.PageSetup
             _set.PreviewSettings.ShowInTaskbar = True
-            Dim rep As New Report
             Dim path = Paths.AppDataPath & "\TemplatesFR\clientOrders"
             ' An empty file name means the template choice was cancelled, and nothing is printed.
             Dim file As String = frm_selectFRtemplate._show(path, False)
             If file.Length = 0 Then Exit Sub
+            Using rep As New Report
             With rep
                 .Load(path & "\" & file)
                 ' The registered names "orders" and "orderItems" must match the data sources
@@ -338,6 +339,7 @@ Public Class frm_actionsHistory
                 .Show()
                 rep.Dispose()
             End With
+            End Using
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при печати списка заказов", ex, True)
         End Try
@@ -751,6 +753,7 @@ Public Class frm_actionsHistory
             Dim isComplete As Boolean = CInt(inventoryDetail.Rows(0)(0)) = 1
             If isComplete Then
                 rollbackInventory(invId)
+                If _rollbackFailed Then Exit Sub
             End If
             SQLInsertUpdate("UPDATE inventories SET is_deleted=1 WHERE id=" & invId, True)
         Catch ex As Exception
@@ -762,6 +765,7 @@ Public Class frm_actionsHistory
     ''' inside one transaction. A splash screen runs on a background thread meanwhile.
     ''' </summary>
     Private Sub rollbackInventory(ByVal invId As Integer)
+        _rollbackFailed = False
         Try
             Dim thr As New Thread(AddressOf wait.ShowSplashScreen)
             thr.IsBackground = True
@@ -781,6 +785,7 @@ Public Class frm_actionsHistory
             SQlcommit()
             wait.CloseSplashScreen()
         Catch ex As Exception
+            _rollbackFailed = True
             ' The splash screen is closed before the rollback and the error message, so it does
             ' not stay over the dialog.
             wait.CloseSplashScreen()
