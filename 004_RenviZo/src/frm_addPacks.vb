@@ -9,8 +9,8 @@ Public Class frm_addPacks
                 Exit Sub
             End If
 
-            ' Only emptiness is checked; price and commission are saved as typed text.
-            If (txt_comis.TextLength < 1 Or txt_summ.TextLength < 1) Then
+            ' Price and commission must be numeric; they are saved as typed text.
+            If (txt_comis.TextLength < 1 Or txt_summ.TextLength < 1 OrElse Not IsNumeric(txt_comis.Text) OrElse Not IsNumeric(txt_summ.Text)) Then
                 MsgBox("Неверно указана сумма или комиссия")
                 Exit Sub
             End If
