@@ -29,9 +29,9 @@ Public Class frm_clentsSearch
                                Where cc.email.ToLower.Contains(q))
                 End If
                 If inExt Then
-                    ' ContainsValue matches a whole value, not a substring as the other fields do.
+                    ' Extra fields match a whole value, not a substring as the other fields do.
                     l.AddRange(From cc In c
-                               Where cc.extFields.ContainsValue(q))
+                               Where cc.extFields.Values.Any(Function(v) v IsNot Nothing AndAlso v.ToLower = q))
                 End If
             Else
                 ' An empty or blank query returns every client.
@@ -53,6 +53,7 @@ Public Class frm_clentsSearch
 
     Private Sub searchClient()
         Dim tmr As Stopwatch
+        Dim imported As Boolean = False
         Try
             ' After a client is imported from another outlet, the loop reruns the local search so
             ' the new record shows up. Every other path leaves after one pass.
@@ -88,13 +89,14 @@ Public Class frm_clentsSearch
                 Next
                 clientsList.Items.AddRange(item.ToArray)
                 'Двигаемся к поиску по другим точкам
-                If clientsList.Items.Count = 0 Then
+                If clientsList.Items.Count = 0 AndAlso Not imported Then
                     PublicSub.Nlogger.Debug("В списке нет результатов, переходим к поиску в других точках")
                     Dim cId = searchClientOnOtherPoint(txt_search.Text)
                     If cId <> -1 Then
                         ' The next pass calls BeginUpdate again, so the update is closed here to
                         ' keep the calls paired.
                         clientsList.EndUpdate()
+                        imported = True
                         Continue Do
                     End If
                 End If
