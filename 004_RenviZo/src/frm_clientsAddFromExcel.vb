@@ -108,13 +108,13 @@ Public Class frm_clientsAddFromExcel
 
 		Try
 			Try
-				Dim file As New IO.FileStream(Me.tempExcelFilePath, IO.FileMode.Open, IO.FileAccess.Read)
+				Using file As New IO.FileStream(Me.tempExcelFilePath, IO.FileMode.Open, IO.FileAccess.Read)
 				If Me.tempExcelFilePath.EndsWith(".xlsx") Then
 					MyExcelDoc = New NPOI.XSSF.UserModel.XSSFWorkbook(file)
 				Else
 					MyExcelDoc = New NPOI.HSSF.UserModel.HSSFWorkbook(file)
 				End If
-				file.Close()
+				End Using
 			Catch ex As Exception
 				frm_errorMsg.error("Ошибка при открытии файла накладной", ex, True)
 				Exit Sub
