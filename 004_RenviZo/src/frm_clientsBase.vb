@@ -233,9 +233,9 @@ Public Class frm_clientsBase
             Return _clients.Count
 
         Catch ex As SQLite.SQLiteException
-            ' Only "incomplete input" errors are logged. Any other SQLite error ends the load with
-            ' -1 and no message.
-            If ex.Message.ToLower.Contains("incomplete input") Then Nlogger.Error(ex, "incomplete imput")
+            ' Only "incomplete input" errors are logged. Any other SQLite error is shown to the user
+            ' and ends the load with -1.
+            If ex.Message.ToLower.Contains("incomplete input") Then Nlogger.Error(ex, "incomplete imput") Else frm_errorMsg.error("Ошибка при загрузке базы покупателей", ex, True)
             asyncLoadState = asyncLoadStates.Stopped
             Return -1
         Catch ex As ObjectDisposedException
