@@ -42,8 +42,8 @@ Public Class frm_disconnect
 
     Private Sub OrdersSummReCalc()
         Try
-            Dim sumOrder1 As Single = 0
-            Dim sumOrder2 As Single = 0
+            Dim sumOrder1 As Decimal = 0
+            Dim sumOrder2 As Decimal = 0
 
             For Each row As DataGridViewRow In dg_list1.Rows
                 Dim Price As Decimal = row.Cells(cGoodPrice.Index).Value
