@@ -15,7 +15,7 @@ Public Class frm_egaisReturn
                 Exit Sub
             End If
             'Проверяем чтоб были только циферки
-            If Not IsNumeric(txt_ttnNumber.Text) Then
+            If Not txt_ttnNumber.Text.All(Function(c) c >= "0"c AndAlso c <= "9"c) Then
                 'Подсказка
                 showTip("Неверный номер", "Номер накладной должен содержать только цифры!", txt_ttnNumber, ToolTipIcon.Error, False, TipPosition.bottom)
                 'Выделяем тескст в поле
