@@ -199,6 +199,12 @@ Public Class frm_favorites
             If IsNothing(dg_favs.Rows(rowIndex).Cells(1).Value) Then
                 Dim defaultName As String = SQL.SQLSelect("SELECT name FROM goods WHERE id=" & CStr(goodID)).Tables(0).Rows(0).Item(0).ToString
                 Dim initText As String = InputBox(locate.getMsg(locate.stringsForMsgs.введитеНазвание), "TELLAVEL.Market - " & Me.Text, defaultName)
+                ' InputBox returns an empty string on Cancel, so Cancel and a blank name both add
+                ' nothing, and the reload drops the picked row from the grid.
+                If initText.Length = 0 Then
+                    loadFavs()
+                    Exit Sub
+                End If
                 dg_favs.Rows(rowIndex).Cells(2).Value = initText
                 SQL.SQLInsertUpdate("INSERT INTO favorites (good_id, name, is_deleted) VALUES (" & CStr(goodID) & ", '" & Funcs.TextSQL(initText) & "', 0)", True)
                 loadFavs()
