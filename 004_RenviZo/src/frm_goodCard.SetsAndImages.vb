@@ -211,8 +211,10 @@ Partial Public Class frm_goodCard
                     'группа не выбрана, ничего не показываем
                 Case 2, 3
                     pagesToShow = {page_main, page_advInfo, page_images, page_history} 'комплект и модификация
+                    txt_name.ReadOnly = False
                 Case GoodTypes.alcohol, GoodTypes.beer, GoodTypes.tobacco
                     pagesToShow = {page_main, page_advInfo, page_images, page_alcohol, page_history} 'алкоголь товар, бар-товар и табачная продукция
+                    txt_name.ReadOnly = False
                     ' These labels are changed only here and are not set back by the other cases.
                     If CyvaZa.main.egais.stockDraftBeerInDal And selectedGoodType = GoodTypes.beer Then
                         lbl_price.Text = "Цена (за 1 литр)"
@@ -485,6 +487,7 @@ Partial Public Class frm_goodCard
                             row.Visible = False
                         End If
                     Next
+                    reCalcGoodsInSet()
                 End If
             End If
         Catch ex As Exception
