@@ -187,7 +187,7 @@ Partial Public Class frm_goodCard
                 ' and refuses the change.
                 Dim oldSetStatus As Integer = goods.Where(Function(g) g.id = _goodId).Select(Function(g) g.setStauts).First
                 ' The checks run in order: history, own modifications, bundles or components, then
-                ' set and bundle entries whose parentId is this product. Any hit refuses the
+                ' set and bundle entries that name this product as a component. Any hit refuses the
                 ' change.
                 If Me.cmo_setStatus.SelectedIndex <> oldSetStatus Then
                     'Проверяем наличие истории товара
@@ -197,11 +197,11 @@ Partial Public Class frm_goodCard
                             'Смотрим, не включен ли товар в какой-нибудь состав
                             If Not goods.
                                 SelectMany(Function(g) g.goodsInSetList, Function(g, gis) New With {.g = g, .gis = gis}).
-                                 Where(Function(b) b.gis.parentId = _goodId).Select(Function(b) b.gis.Id).Any Then
+                                 Where(Function(b) b.gis.goodId = _goodId AndAlso Not b.gis.isDeleted).Select(Function(b) b.gis.Id).Any Then
                                 'Смотрим, не включен ли товар в какой-нибудь набор
                                 If Not goods.
                                     SelectMany(Function(g) g.goodsInBundleList, Function(g, gib) New With {.g = g, .gib = gib}).
-                                    Where(Function(b) b.gib.parentId = _goodId).Select(Function(b) b.gib.Id).Any Then
+                                    Where(Function(b) b.gib.goodId = _goodId AndAlso Not b.gib.isDeleted).Select(Function(b) b.gib.Id).Any Then
                                     'Можно менять
                                     Return True
                                 End If
