@@ -37,7 +37,7 @@ Public Class frm_goodDiscount
 
                         ' Marks the discount as set by the cashier, but only on the two basket
                         ' grids.
-                        If DGView Is Main.dg_basket Or DGView Is Sens_main.dg_basket Then _
+                        If (DGView Is Main.dg_basket Or DGView Is Sens_main.dg_basket) And onenewPercent <> -1 Then _
                             .Cells(discountColumn).Tag = "user"
 
                     End With
@@ -277,7 +277,7 @@ Public Class frm_goodDiscount
         txt_discountSumm.Click, txt_priceWithDiscount.GotFocus, txt_priceWithDiscount.Click, txt_percent.GotFocus, _
         txt_percent.Click, txt_summWithDiscount.GotFocus, txt_summWithDiscount.Click
         Dim t As TextBox = DirectCast(sender, TextBox)
-        If Not t.Focused Then t.SelectAll()
+        t.SelectAll()
     End Sub
 
     Private Sub changeValues(sender As Object, e As EventArgs) Handles txt_discountSumm.TextChanged, _
