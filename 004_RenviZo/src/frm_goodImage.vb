@@ -88,6 +88,7 @@ Public Class frm_goodImage
                     Dim myData() As Byte = Reader.ReadBytes(CInt(Reader.BaseStream.Length))
                     Dim stream As New System.IO.MemoryStream(myData, 0, myData.Length)
                     stream.Write(myData, 0, myData.Length)
+                    stream.Position = 0
                     Reader.Dispose()
                     myData = Nothing
                     Dim fullImage As Image = Image.FromStream(stream)
