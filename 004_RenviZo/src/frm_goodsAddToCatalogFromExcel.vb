@@ -293,7 +293,7 @@ Public Class frm_goodsAddToCatalogFromExcel
         Try
             Dim wb As NPOI.SS.UserModel.IWorkbook
             Dim sheet As NPOI.SS.UserModel.ISheet
-            Dim excelStream As FileStream
+            Dim excelStream As FileStream = Nothing
             '' открываем файл
             Try
                 ' This opens tempExcelFilePath, the path returned by getSheetsFromDocument, not
@@ -304,6 +304,7 @@ Public Class frm_goodsAddToCatalogFromExcel
                 If tempExcelFilePath.EndsWith(".xlsx") Then wb = New NPOI.XSSF.UserModel.XSSFWorkbook(excelStream) Else wb = New NPOI.HSSF.UserModel.HSSFWorkbook(excelStream)
                 excelStream.Close()
             Catch ex As Exception
+                If excelStream IsNot Nothing Then excelStream.Close()
                 MessageBox.Show("При открытии документа Excel возникла ошибка: " & ex.ToString & vbCrLf & vbCrLf & _
                     "Откройте документ в Excel, сохраните его под другим именем и попробуйте снова.", "TELLAVEL.Market - добавление товаров в каталог из Excel", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 nlogger.Error(ex, "Ошибка при открытии документа Excel при добавлении товаров в каталог.")
