@@ -33,6 +33,7 @@ Partial Public Class frm_goodsCatalog
             ald = Now
             If Me.Visible = False Then
                 System.Diagnostics.Debug.Write("Закрыто окно")
+                asyncLoadState = asyncLoadStates.Stopped
                 Exit Sub
             End If
             ' Row auto-sizing is off during the bulk add and restored to DisplayedCells after the
