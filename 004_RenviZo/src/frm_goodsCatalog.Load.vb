@@ -105,6 +105,7 @@ Partial Public Class frm_goodsCatalog
                     frm_CategoryControl.ShowDialog()
                 End If
                 Me.Close()
+                Return
             End If
 
             'Права доступа пользователя
@@ -180,6 +181,7 @@ Partial Public Class frm_goodsCatalog
                     ' All soft deletes share one transaction, and each id also gets its own
                     ' history entry.
                     SQL.SQLbegin()
+                    Try
                     For Each r As DataGridViewRow In dg_goodsList.SelectedRows
                         Dim delId As Integer = r.Cells(0).Value
                         ' This is a soft delete. The row stays in the table with is_deleted=1, so
@@ -199,6 +201,11 @@ Partial Public Class frm_goodsCatalog
                         h.save()
                     Next
                     SQL.SQLcommit()
+                    Catch
+                        SQL.SQLrollback()
+                        loadGoodsList()
+                        Throw
+                    End Try
                 End If
             End If
 
