@@ -643,10 +643,10 @@ Public Class frm_goodsListForActions
             Next
             newDocument = Replace(newDocument, "#CONSIGNEE#", shipper)
 
-            ' The answer is inserted as is. An empty answer, including Cancel, gives an empty
-            ' base.
+            ' The answer is inserted with XML special characters escaped. An empty answer,
+            ' including Cancel, gives an empty base.
             Dim reason As String = InputBox("Введите причину\основание возврата")
-            newDocument = Replace(newDocument, "#BASE#", reason)
+            newDocument = Replace(newDocument, "#BASE#", System.Security.SecurityElement.Escape(reason))
 
             Dim goods As Xml.XmlNode = waybill.GetElementsByTagName("wb:Content")(0)
             Dim newGoods As String = String.Empty
@@ -881,10 +881,12 @@ Public Class frm_goodsListForActions
 
             Else
                 SQLrollback()
+                Return False
             End If
 
             Return True
         Catch ex As Exception
+            SQLrollback()
             frm_errorMsg.error("Ошибка при попытке отправить товары", ex, True)
             Return False
         End Try
@@ -992,8 +994,12 @@ Public Class frm_goodsListForActions
             frm_errorMsg.error("Ошибка при подготовке накладной на перемещение товаров", ex, True)
             ' On failure the transaction in the file is rolled back and so is the main database
             ' transaction.
-            comm.CommandText = "ROLLBACK;"
-            comm.ExecuteNonQuery()
+            Try
+                comm.CommandText = "ROLLBACK;"
+                comm.ExecuteNonQuery()
+            Catch ex2 As Exception
+                Nlogger.Error(ex2, "Ошибка отката транзакции в файле накладной на перемещение")
+            End Try
             SQLrollback()
             conn.Close()
             Return False
@@ -1117,6 +1123,7 @@ Public Class frm_goodsListForActions
             Return True
 
         Catch ex As Exception
+            SQLrollback()
             frm_errorMsg.error("Ошибка создания нового списания", ex, True)
             Return False
         End Try
