@@ -59,7 +59,7 @@ Public Class frm_msgToSupport
                 "<br>" & "#email:" & userEmail &
                 "<br>" & "#message_start#<br>" & "TELLAVEL.ID: " + KEY.getTellavelID("key.tellavel") + "<br>" & "<b>Сообщение:</b>" & "<br>" & Replace(userMsg, vbNewLine, "<br>") & "<br>" &
                 "<hr>" &
-                If(0 < errMsg.Length, "<b>Текст ошибки:</b><br>" & Replace(errMsg, vbNewLine, "<br>") & "<br>", "#message_end#")
+                If(0 < errMsg.Length, "<b>Текст ошибки:</b><br>" & Replace(errMsg, vbNewLine, "<br>") & "<br>", "") & "#message_end#"
 
             E_mail.sendMail_viaSMTP(fromMail, msgSubject, msgBody, "")
 
