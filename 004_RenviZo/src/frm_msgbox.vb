@@ -81,9 +81,10 @@ Public Class frm_msgbox
         If cmd2Text.Length > 0 Then cmd_2.Text = cmd2Text
         If cmd3Text.Length > 0 Then cmd_3.Text = cmd3Text
 
-        ' The returned answer is taken from the system message box shown with the same arguments,
-        ' not from _result.
-        _show = MessageBox.Show(messge, title, buttns, icon)
+        ' The returned answer is taken from _result, set by the button clicked on this form.
+        _result = DialogResult.None
+        Me.ShowDialog()
+        _show = _result
 
     End Function
 
