@@ -179,7 +179,10 @@ result:
             If _fixOrderId = -1 Then _fixOrderId = SQL.SQLSelect("SELECT id FROM orders ORDER by id DESC LIMIT 1").Tables(0).Rows(0)(0)
 
             'сохраняем платежи
-            savePayments(_fixOrderId)
+            If savePayments(_fixOrderId) = False Then
+                r = False
+                GoTo result
+            End If
 
             For Each row As DataGridViewRow In dg_goodsList.Rows 'перебираем позиции в заказе
                 Dim isDeleted As Boolean = Not (row.Visible)
