@@ -794,6 +794,7 @@ Public Class frm_revision
                 End If
                 Return True
             Catch ex As Exception
+                SQL.SQLrollback()
                 frm_errorMsg.error("Ошибка записи инвентаризации в базу данных", ex, True)
                 Return False
             End Try
