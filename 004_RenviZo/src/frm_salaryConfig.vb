@@ -207,6 +207,10 @@ Public Class frm_salaryConfig
     End Sub
 
     Private Sub cmd_bonusConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_bonusConfig.Click
+        If Me.cmo_users.SelectedIndex = -1 Then
+            MessageBox.Show("Необходимо выбрать сотрудника для настройки. ", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return
+        End If
         Dim user_id = id_from_active_user(Me.cmo_users.SelectedIndex)
         Dim cfrm = New frm_salaryBonusList(user_id)
         cfrm.ShowDialog()
