@@ -72,6 +72,7 @@ Public Class frm_salaryGroupConfig
         selectedGroups.Clear()
         selectedGroups.Add(groupId)
         cmd_group.Text = goodGroupName(groupId)
+        loadGroupInfo()
 
     End Sub
 
