@@ -40,7 +40,7 @@ Public Class frm_salerReport
     End Sub
 
     ''' <summary>
-    ''' This runs on Load, on DateSelected, and from DateChanged when today is picked. It pings the
+    ''' This runs on Load, on DateSelected, and from DateChanged on every date change. It pings the
     ''' server again each time.
     ''' </summary>
     Private Sub getInfo() Handles calend_1.DateSelected
@@ -85,12 +85,12 @@ Public Class frm_salerReport
                     Dim startTime = CyvaZa.main.startWortTime
                     ' The report day starts at the configured work start time, not at midnight.
                     ' For example, a start time of 08:30 on 5 March gives a window from 08:30 on 5
-                    ' March to 08:30 on 6 March. The comparisons are strict, so a record stamped
-                    ' exactly at either bound is not counted.
+                    ' March to 08:30 on 6 March. A record stamped exactly at the start is counted
+                    ' for this day; one stamped exactly at the end belongs to the next day.
                     Dim time_1 = Me.calend_1.SelectionStart.Date.AddHours(startTime.Hour).AddMinutes(startTime.Minute)
                     Dim time_2 = time_1.AddDays(1)
                     'Запрос данных о снятиях
-                    Dim outysql As String = "SELECT TOTAL(summ) FROM outmoney_log WHERE is_deleted=0 and section_id=" & section1 & " and date_time>" & Funcs.dateSQL(time_1) & " and date_time<" & Funcs.dateSQL(time_2)
+                    Dim outysql As String = "SELECT TOTAL(summ) FROM outmoney_log WHERE is_deleted=0 and section_id=" & section1 & " and date_time>=" & Funcs.dateSQL(time_1) & " and date_time<" & Funcs.dateSQL(time_2)
                     Nlogger.Debug("Запрос данных о снятиях")
                     Dim dsout = SQL.SQLSelect(outysql)
                     ' Returning here leaves the deposit, return and payment labels with the values
@@ -104,7 +104,7 @@ Public Class frm_salerReport
                     End If
 
                     'Запрос данных о внесениях
-                    Dim insysql As String = "SELECT TOTAL(summ) FROM inputmoney_log WHERE is_deleted=0 and section_id=" & section1 & " and date_time>" & Funcs.dateSQL(time_1) & " and date_time<" & Funcs.dateSQL(time_2)
+                    Dim insysql As String = "SELECT TOTAL(summ) FROM inputmoney_log WHERE is_deleted=0 and section_id=" & section1 & " and date_time>=" & Funcs.dateSQL(time_1) & " and date_time<" & Funcs.dateSQL(time_2)
                     Nlogger.Debug("Запрос данных о внесениях")
                     Dim dsin = SQL.SQLSelect(insysql)
                     If IsNothing(dsin) Then
@@ -115,7 +115,7 @@ Public Class frm_salerReport
                         Me.lbl_inputMoneySumm.Text = CDec(dsin.Tables(0).Rows(0).Item(0)).ToString("N2")
                     End If
 
-                    Dim returnsSQL As String = "SELECT count(id) FROM sale_returns WHERE is_deleted=0 and section_id=" & section1 & " and date_time>" & Funcs.dateSQL(time_1) & " and date_time<" & Funcs.dateSQL(time_2)
+                    Dim returnsSQL As String = "SELECT count(id) FROM sale_returns WHERE is_deleted=0 and section_id=" & section1 & " and date_time>=" & Funcs.dateSQL(time_1) & " and date_time<" & Funcs.dateSQL(time_2)
                     Dim returnsDS = SQL.SQLSelect(returnsSQL)
                     If IsNothing(returnsDS) Then
                         Nlogger.Error("Получены пустые данные в запросе возвратов")
@@ -173,8 +173,8 @@ Public Class frm_salerReport
     End Sub
 
     Private Sub calend_1_DateChanged(sender As Object, e As DateRangeEventArgs) Handles calend_1.DateChanged
-        ' Only a change to today refreshes here. Other days refresh through DateSelected.
-        If calend_1.SelectionEnd.Date = Now.Date Then
+        ' Every change refreshes here, including keyboard moves that do not raise DateSelected.
+        If calend_1.SelectionEnd.Date <= Now.Date Then
             'Можно соединиться и обновить данные
             getInfo()
         End If
