@@ -183,6 +183,7 @@ Partial Public Class frm_sales
             Dim allDiscounts As DataSet = SQLSelect("SELECT total(sl.discount) FROM (SELECT s.discount " & If(_payMethod <> -1, ", count(distinct sp.method) as methodsCount, sp.method ", "") & sqlFrom_str & sqlWhere & " GROUP by s.id " & sqlPayMethodFilter & ") as sl")
             If IsNothing(allDiscounts) Then
                 Nlogger.Error("Пустые данные в ответе на получение общей суммы скидки в журнале продаж")
+                wait.CloseSplashScreen()
                 Exit Sub
             Else
                 summDiscount = CDec(allDiscounts.Tables(0).Rows(0).Item(0))
@@ -198,6 +199,7 @@ Partial Public Class frm_sales
                 "FROM all_goods")
                 If IsNothing(stock_dataset) Then
                     Nlogger.Error("Получены пустые данные в запросе по остаткам")
+                    wait.CloseSplashScreen()
                     Exit Sub
                 End If
                 goodsStockTable = stock_dataset.Tables(0)
