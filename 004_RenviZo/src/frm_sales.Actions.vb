@@ -38,8 +38,8 @@ Partial Public Class frm_sales
         exportData.dataGridViewToFile(dg_Sales)
     End Sub
     Private Sub ПечатьToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ПечатьToolStripMenuItem.Click
+        Dim dt As New DataTable("goods")
         Try
-            Dim dt As New DataTable("goods")
             With dt.Columns
                 .Add("name")
                 .Add("count", GetType(Decimal))
@@ -172,6 +172,11 @@ Partial Public Class frm_sales
             End With
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при печати журнала продаж", ex, True)
+        Finally
+            For Each r As DataRow In dt.Rows
+                Dim bmp = TryCast(r("goodPhoto"), Bitmap)
+                If bmp IsNot Nothing Then bmp.Dispose()
+            Next
         End Try
     End Sub
     Private Sub lbl_week_LinkClicked(sender As Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lbl_week.LinkClicked
