@@ -35,7 +35,9 @@ Public Class frm_selecModificators
                 lbl_name.Text = SQL.SQLSelect("SELECT name FROM goods WHERE id=" & goodId).Tables(0).Rows(0).Item(0).ToString
                 dg_modifications.Select()
 
+                searchTimer.Start()
                 ShowDialog()
+                searchTimer.Stop()
 
                 If dg_modifications.SelectedRows.Count = 1 And Not IsNothing(selectedMod) Then Return selectedMod
 
