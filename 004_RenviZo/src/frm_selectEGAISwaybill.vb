@@ -141,6 +141,7 @@ Public Class frm_selectEGAISwaybill
         ' keep the id inside the SQL literal.
         If SQL.SQLInsertUpdate("delete from egaisTTN where regBId='" & regBId.Replace("'", "''") & "'", False) Then
             MessageBox.Show("Статус накладной сброшен", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            waybills = egais.getEgaisWaybills_new()
             loadWaybillsList()
         Else
             MessageBox.Show("Не удалось сбросить статус накладной", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
