@@ -257,8 +257,8 @@ Public Class frm_selectGroupActions
                 Dim i As Integer = 1
                 SQL.SQLbegin()
                 With frm
-                    wait.UdpateStatusText("Изменение цены товаров: " & i & "/" & .dg_goodsList.Rows.Count) : i += 1
                     For Each line As DataGridViewRow In .dg_goodsList.Rows
+                        wait.UdpateStatusText("Изменение цены товаров: " & i & "/" & .dg_goodsList.Rows.Count) : i += 1
                         'обновляем
                         Dim goodId As Integer = line.Cells(.cGoodId.Index).Value
                         SQLInsertUpdate("UPDATE goods SET price=" & Funcs.SummSQL(txt_priceSumm.Text) & " WHERE id=" & goodId, True)
@@ -403,9 +403,9 @@ Public Class frm_selectGroupActions
                 SQL.SQLbegin()
                 Dim i As Integer = 1
                 With frm
-                    wait.UdpateStatusText("Изменение цены товаров: " & i & "/" & .dg_goodsList.Rows.Count) : i += 1
 
                     For Each line As DataGridViewRow In .dg_goodsList.Rows
+                        wait.UdpateStatusText("Изменение цены товаров: " & i & "/" & .dg_goodsList.Rows.Count) : i += 1
                         'обновляем
                         Dim goodId As Integer = line.Cells(.cGoodId.Index).Value
                         ' The column name is built as "price" followed by the selected index + 1.
