@@ -564,7 +564,7 @@ Partial Class frm_settings
         '
         Me.cmo_separatorForCsv.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmo_separatorForCsv.FormattingEnabled = True
-        Me.cmo_separatorForCsv.Items.AddRange(New Object() {",", ";", ",", ";"})
+        Me.cmo_separatorForCsv.Items.AddRange(New Object() {",", ";"})
         Me.cmo_separatorForCsv.Location = New System.Drawing.Point(153, 39)
         Me.cmo_separatorForCsv.Name = "cmo_separatorForCsv"
         Me.cmo_separatorForCsv.Size = New System.Drawing.Size(39, 21)
