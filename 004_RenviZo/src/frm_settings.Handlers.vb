@@ -453,6 +453,7 @@ Partial Public Class frm_settings
             ' The goods list is read once, and only rows with set_status=0 are included. Every
             ' test sale picks from this same snapshot.
             Dim plu As DataTable = SQLSelect("SELECT id, price FROM active_goods WHERE set_status=0").Tables.Item(0)
+            Dim rnd As New Random
             For ii As Integer = 1 To countr
                 Dim goods As New DataTable
                 ' The columns are named "0" to "4" and filled by position: id, a random 1..9
@@ -462,12 +463,11 @@ Partial Public Class frm_settings
                     goods.Columns.Add(it.ToString)
                 Next
 
-                Dim rnd As New Random
                 ' The upper bound of Random.Next is exclusive, so each sale has 1 to 9 lines.
                 Dim cnt As Integer = rnd.Next(1, 10)
                 Nlogger.Debug("тестовых наименований в продаже: " & cnt)
                 For i As Integer = 1 To cnt
-                    Dim rw As Integer = rnd.Next(0, plu.Rows.Count - 1)
+                    Dim rw As Integer = rnd.Next(0, plu.Rows.Count)
                     Dim id As Integer = plu.Rows(rw).Item(0)
                     Dim price As Decimal = plu.Rows(rw).Item(1)
                     ' Values 10..99 divided by 10 give quantities from 1.0 to 9.9 in steps of 0.1.
