@@ -245,9 +245,8 @@ Partial Public Class frm_settings
         Try
             Dim dlg As New FolderBrowserDialog
             dlg.Description = "Выберите папку с изображениями для слайд-шоу"
-            dlg.ShowDialog()
-            ' Unlike the sync and export folder buttons, the result is assigned even after Cancel,
-            ' so cancelling clears the slide-show path.
+            ' Cancelling keeps the previous slide-show path.
+            If dlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return
             txt_slideShowPath.Text = dlg.SelectedPath
         Catch ex As Exception
             Dim message As String = "Ошибка при изменении папки для слайд-шоу"
