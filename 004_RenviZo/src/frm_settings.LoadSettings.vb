@@ -150,12 +150,12 @@ Partial Public Class frm_settings
                 f.cmo_taxSystem.Items.AddRange(CyvaZa.devices.receiptPrinter.taxSystems)
 
                 Dim ts As Integer = CyvaZa.devices.receiptPrinter.defaultTaxSystem
-                If ts > (f.cmo_taxSystem.Items.Count - 1) Then
+                If ts + 1 > (f.cmo_taxSystem.Items.Count - 1) Then
                     f.cmo_taxSystem.SelectedIndex = 0
                 Else
                     ' The saved tax system is offset by one when shown. With four items, 1 selects
-                    ' index 2 and -1 selects index 0. A value above the last index falls back to
-                    ' the first item.
+                    ' index 2 and -1 selects index 0. A value whose shifted index is past the last
+                    ' item falls back to the first item.
                     f.cmo_taxSystem.SelectedIndex = ts + 1
                 End If
 
