@@ -162,7 +162,7 @@ Public Class frm_userCard
             .ShowDialog()
         End With
         Dim dt = SQL.SQLSelect("SELECT name FROM Clients WHERE id='" & Me.clientId & "'").Tables(0)
-        txt_name.Text = dt.Rows(0).Item(0).ToString
+        If dt.Rows.Count > 0 Then txt_name.Text = dt.Rows(0).Item(0).ToString
     End Sub
 End Class
 End Namespace
