@@ -16,7 +16,7 @@ Public Class frm_userStatistic
             ' Example: price 200, count 3, one returned, discount 10 gives 200*2*90*0.01 = 360.
             Dim ds As DataTable = SQL.SQLSelect("Select s.user_id, COUNT(DISTINCT s.id) as salesCount, TOTAL(si.count) as goodsCount, TOTAL(si.price*(si.count-swr.returnCount)*(100.0-si.discount)*0.01) as saleSumm " & _
                                                 "FROM sales as s, sale_items as si, sales_with_returns as swr " & _
-                                                "WHERE s.id=si.sale_id and si.id=swr.id and s.date_time>" & dateSQL(dt1) & " and s.date_time<" & dateSQL(dt2) & " " & _
+                                                "WHERE s.id=si.sale_id and si.id=swr.id and s.date_time>=" & dateSQL(dt1) & " and s.date_time<" & dateSQL(dt2) & " " & _
                                                 "GROUP by s.user_id").Tables(0)
 
             For Each r As DataRow In ds.Rows
@@ -50,6 +50,8 @@ Public Class frm_userStatistic
         translateForm(Me, Nothing)
 
         Me.BackColor = CyvaZa.design.backColor
+
+        LoadInfo()
     End Sub
 End Class
 End Namespace
