@@ -7,7 +7,7 @@ Public Class frm_usersInOutJournal
             Dim d1 As Date = date_1.Value.Date & " 0:00:00"
             Dim d2 As Date = date_2.Value.Date & " 23:59:59"
 
-            Dim ds As DataSet = SQL.SQLSelect("SELECT id, date_time, user_id, status FROM InOut_log WHERE date_time >  " + Funcs.dateSQL(d1) + " and date_time <  " + Funcs.dateSQL(d2) + " ORDER by id " + If(CyvaZa.design.descOrderSotr, "DESC", ""))
+            Dim ds As DataSet = SQL.SQLSelect("SELECT id, date_time, user_id, status FROM InOut_log WHERE date_time >=  " + Funcs.dateSQL(d1) + " and date_time <  " + Funcs.dateSQL(d2.AddSeconds(1)) + " ORDER by id " + If(CyvaZa.design.descOrderSotr, "DESC", ""))
             dg_inOut.Rows.Clear()
 
             ' With no rows the upper bound is -1, which gives an empty array, so AddRange adds
