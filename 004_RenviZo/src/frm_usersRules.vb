@@ -562,7 +562,8 @@ Public Class frm_usersRules
         Try
             PublicSub.Nlogger.Debug("Запрос уровня доступна для действия" & action)
 
-            Dim dt As DataTable = SQL.SQLSelect("SELECT level FROM config_usersRules WHERE action='" & Replace(action, "'", "''") & "'").Tables(0)
+            Dim ds As DataSet = SQL.SQLSelect("SELECT level FROM config_usersRules WHERE action='" & Replace(action, "'", "''") & "'")
+            Dim dt As DataTable = If(IsNothing(ds), Nothing, ds.Tables(0))
 
             ' If the table comes back empty, 100 is returned, so only superadmin-level
             ' authorization passes.
@@ -786,9 +787,12 @@ Public Class frm_usersRules
     ''' Handler for the save button.
     ''' </summary>
     Private Sub saveSettings()
-        saveRules_new()
+        ' The window closes only when saveRules_new succeeds; otherwise the error is shown and it stays open.
+        If Not saveRules_new() Then
+            MsgBox("Ошибка при сохранении уровней доступа пользователей", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
-        ' The window closes whatever saveRules_new returns.
         Close()
     End Sub
 
