@@ -81,6 +81,7 @@ Public Class frm_waybillAddFromEgais
 
     Private Sub loadWaybillFromEgais()
 
+        Dim startRowCount As Integer = waybillForm.dg_goodsList.Rows.Count
         Try
             waybillForm.txt_comment.Text = selectedWaybill.form2.regId & vbNewLine & selectedWaybill.shipper.name
 
@@ -185,8 +186,11 @@ Public Class frm_waybillAddFromEgais
             isCancel = False
             Me.Close()
         Catch ex As Exception
-            ' On failure the dialog stays open and isCancel stays True. Rows already added to the
-            ' card remain there.
+            ' On failure the dialog stays open and isCancel stays True. Rows added to the card
+            ' during this attempt are removed.
+            While waybillForm.dg_goodsList.Rows.Count > startRowCount
+                waybillForm.dg_goodsList.Rows.RemoveAt(startRowCount)
+            End While
             PublicSub.Nlogger.Error(ex, "Ошибка при загрузке товаров из выбранной накладной")
             frm_errorMsg.error("Ошибка при загрузке товаров из выбранной накладной", ex, True)
         End Try
