@@ -289,13 +289,13 @@ Partial Public Class frm_waybillAddFromExcel
     End Sub
 
 
-    Private Sub num_match1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles num_match1.ValueChanged, num_match2.ValueChanged, num_match2.KeyUp, num_match1.KeyUp, num_match3.KeyUp, num_match3.ValueChanged, num_group.ValueChanged, num_group.KeyUp, num_inPrice.ValueChanged, num_inPrice.KeyUp, num_barcode.KeyUp, num_barcode.ValueChanged, num_count.KeyUp, num_count.ValueChanged, num_name.KeyUp, num_name.ValueChanged, num_price.KeyUp, num_price.ValueChanged, num_ext1.KeyUp, num_ext2.KeyUp, num_ext3.KeyUp, num_ext4.KeyUp, num_ext5.KeyUp, num_ext1.ValueChanged, num_ext2.ValueChanged, num_ext3.ValueChanged, num_ext4.ValueChanged, num_ext5.ValueChanged, num_price1.KeyUp, num_price2.KeyUp, num_price3.KeyUp, num_priceC.KeyUp, num_price1.ValueChanged, num_price2.ValueChanged, num_price3.ValueChanged, num_priceC.ValueChanged, num_comment.KeyUp, num_comment.ValueChanged
+    Private Sub num_match1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles num_match1.ValueChanged, num_match2.ValueChanged, num_match2.KeyUp, num_match1.KeyUp, num_match3.KeyUp, num_match3.ValueChanged, num_group.ValueChanged, num_group.KeyUp, num_inPrice.ValueChanged, num_inPrice.KeyUp, num_barcode.KeyUp, num_barcode.ValueChanged, num_count.KeyUp, num_count.ValueChanged, num_name.KeyUp, num_name.ValueChanged, num_price.KeyUp, num_price.ValueChanged, num_ext1.KeyUp, num_ext2.KeyUp, num_ext3.KeyUp, num_ext4.KeyUp, num_ext5.KeyUp, num_ext1.ValueChanged, num_ext2.ValueChanged, num_ext3.ValueChanged, num_ext4.ValueChanged, num_ext5.ValueChanged, num_price1.KeyUp, num_price2.KeyUp, num_price3.KeyUp, num_priceC.KeyUp, num_price1.ValueChanged, num_price2.ValueChanged, num_price3.ValueChanged, num_priceC.ValueChanged, num_comment.KeyUp, num_comment.ValueChanged, num_match4.ValueChanged, num_match4.KeyUp
         Dim labels() As System.Windows.Forms.Label = {lbl_nameCollumn, lbl_barcodeCollumn, lbl_groupCollumn, lbl_inPriceCollumn, lbl_countCollumn, lbl_match1column, lbl_match2column, lbl_match3column, lbl_match4column, lbl_priceCollumn, lbl_ext1Collumn, lbl_ext2Collumn, lbl_ext3Collumn, lbl_ext4Collumn, lbl_ext5Collumn, lbl_price1Collumn, lbl_price2Collumn, lbl_price3Collumn, lbl_priceCCollumn, lbl_commentCollumn}
         For Each l In labels
             ' Labels are paired to the sender by name. The text after "num_" (from character 5)
-            ' becomes the pattern "lbl_<rest>*", so num_ext1 gives "lbl_ext1*". Renaming a control
+            ' becomes the pattern "lbl_<rest>[Cc]ol*", so num_ext1 gives "lbl_ext1[Cc]ol*". Renaming a control
             ' breaks this pairing silently.
-            If l.Name Like "lbl_" & Mid(DirectCast(sender, System.Windows.Forms.NumericUpDown).Name, 5) & "*" Then
+            If l.Name Like "lbl_" & Mid(DirectCast(sender, System.Windows.Forms.NumericUpDown).Name, 5) & "[Cc]ol*" Then
                 l.Text = Funcs.Num2ABC(CInt(DirectCast(sender, System.Windows.Forms.NumericUpDown).Value))
             End If
         Next
@@ -303,7 +303,7 @@ Partial Public Class frm_waybillAddFromExcel
         For Each l In chek
             ' The same name pairing applies to the "next if empty" boxes: a box is enabled only
             ' while its column number is above zero.
-            If l.Name Like "chk_" & Mid(DirectCast(sender, System.Windows.Forms.NumericUpDown).Name, 5) & "*" Then
+            If LCase(l.Name) Like LCase("chk_" & Mid(DirectCast(sender, System.Windows.Forms.NumericUpDown).Name, 5) & "NextIfEmpty") Then
                 l.Enabled = DirectCast(sender, System.Windows.Forms.NumericUpDown).Value > 0
             End If
         Next
@@ -362,7 +362,7 @@ Partial Public Class frm_waybillAddFromExcel
                 setSetup("Main", chk.Name, chk.Checked.ToString, templatePath, False)
             Next
 
-            Dim combos() As ComboBox = {cmo_match1, cmo_match2, cmo_match3}
+            Dim combos() As ComboBox = {cmo_match1, cmo_match2, cmo_match3, cmo_match4}
             For Each c In combos
                 ' The combos are stored by SelectedIndex: -1 when nothing is chosen, and indexes
                 ' from 3 follow the extra columns switched on at save time.
