@@ -92,7 +92,7 @@ Partial Public Class frm_waybillAddFromExcel
         ' The coefficient and rounding apply only when the price is derived from the input price.
         num_priceCoef.Enabled = r_priceFromInPrice.Checked
         chk_roundPrice.Enabled = r_priceFromInPrice.Checked
-        num_roundPriceTo.Enabled = chk_roundPrice.Checked
+        num_roundPriceTo.Enabled = chk_roundPrice.Checked AndAlso r_priceFromInPrice.Checked
     End Sub
 
     Private Sub r_priceFromColumn_CheckedChanged(sender As Object, e As EventArgs) Handles r_priceFromColumn.CheckedChanged
@@ -103,7 +103,7 @@ Partial Public Class frm_waybillAddFromExcel
     End Sub
 
     Private Sub chk_roundPrice_CheckedChanged(sender As Object, e As EventArgs) Handles chk_roundPrice.CheckedChanged
-        num_roundPriceTo.Enabled = chk_roundPrice.Checked
+        num_roundPriceTo.Enabled = chk_roundPrice.Checked AndAlso r_priceFromInPrice.Checked
     End Sub
 
 End Class
