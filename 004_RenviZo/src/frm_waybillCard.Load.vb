@@ -292,9 +292,9 @@ Partial Public Class frm_waybillCard
         Try
             ' The current cell is taken rather than the event's indices.
             Dim cell As DataGridViewCell = dg_goodsList.CurrentCell
-            ' Empty, missing or non-numeric input becomes "0". Numbers are rounded to at most two
-            ' decimals and stored back as text, so "1.2345" becomes "1.23" even for a category
-            ' with more count digits.
+            ' Empty, missing or non-numeric input becomes "0". Counts are rounded to at most three
+            ' decimals, prices to two (purchase prices to four with the four-digit price option),
+            ' and stored back as text.
             If cell.ColumnIndex = cGoodPrice.Index Or cell.ColumnIndex = cGoodInPrice.Index Or cell.ColumnIndex = cGoodCount.Index Then
                 If IsNothing(cell.Value) Then
                     cell.Value = 0.ToString("###0.##")
@@ -303,7 +303,7 @@ Partial Public Class frm_waybillCard
                 If Not IsNumeric(cell.Value) Then
                     cell.Value = 0.ToString("##0.##")
                 Else
-                    cell.Value = CDec(cell.Value).ToString("##0.##")
+                    cell.Value = CDec(cell.Value).ToString(If(cell.ColumnIndex = cGoodCount.Index, "##0.###", If(CyvaZa.ext.fourDigitsInPrice And cell.ColumnIndex = cGoodInPrice.Index, "##0.####", "##0.##")))
                 End If
                 reCalcGoodsList()
                 edited = True
