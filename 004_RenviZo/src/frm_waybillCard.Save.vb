@@ -293,6 +293,9 @@ Partial Public Class frm_waybillCard
                     ' All catalog price updates run between SQLbegin and SQLcommit.
                     SQLbegin()
                     For Each gr As DataGridViewRow In dg_goodsList.Rows
+                        If Not gr.Visible Then
+                            Continue For
+                        End If
                         If Not IsNothing(gr.Cells(cGoodId.Index).Value) Then
                             Dim gId As Integer = gr.Cells(cGoodId.Index).Value
                             Dim setPrice As Decimal = gr.Cells(cGoodPrice.Index).Value
@@ -464,6 +467,9 @@ Partial Public Class frm_waybillCard
         Try
             Dim forChange As Integer = 0
             For Each gr As DataGridViewRow In dg_goodsList.Rows
+                If Not gr.Visible Then
+                    Continue For
+                End If
                 Dim setInPrice As Decimal = gr.Cells(cGoodInPrice.Index).Value
                 Dim priceValue As Object = gr.Cells(cGoodPrice.Index).Value
                 ' An empty retail price counts as 0, so any positive purchase price on that line
