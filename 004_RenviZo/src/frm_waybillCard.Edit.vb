@@ -9,8 +9,9 @@ Partial Public Class frm_waybillCard
     ''' <summary>
     ''' Добавляет новые товары в каталог
     ''' </summary>
-    Private Sub addNewGoodsToCatalog()
+    Private Function addNewGoodsToCatalog() As Boolean
         Dim lastStep As Integer = 0
+        Dim addedRows As New List(Of DataGridViewRow)
         Try
             SyncLock Main.lockObj
                 SQLbegin()
@@ -55,6 +56,7 @@ Partial Public Class frm_waybillCard
                             ' Writing the new id back into column 0 stops the row from counting as
                             ' a new good. The waybill save then stores this id in waybill_items.
                             row.Cells(0).Value = goodId
+                            addedRows.Add(row)
                             If _fromEgais Then
                                 Nlogger.Debug("Накладная получена из ЕГАИС. Делаю запись об алкогольной продукции")
                                 ' For goods from the state alcohol tracking system, the name
@@ -73,11 +75,18 @@ Partial Public Class frm_waybillCard
                 Nlogger.Debug("Добавление новых товаров из накладной в каталог завершено")
                 SQLcommit()
             End SyncLock
+            Return True
         Catch ex As Exception
+            ' The goods added in this run are rolled back, so their rows count as new again.
+            SQLrollback()
+            For Each row As DataGridViewRow In addedRows
+                row.Cells(0).Value = Nothing
+            Next
             Nlogger.Error(ex, "Ошибка добавления товара в каталог, lastStep: " & lastStep)
             frm_errorMsg.error("Ошибка при добавлении товара в каталог из накладной", ex, True)
+            Return False
         End Try
-    End Sub
+    End Function
     ''' <summary>
     ''' Добавляет новую накладную
     ''' </summary>
@@ -107,7 +116,7 @@ Partial Public Class frm_waybillCard
                     GoodsT.Rows.Add(goodID, count, summ, modId)
                 End If
             Next
-            Dim waybillId As Integer = createNewWaybill(waybillNumber, selectedSupplierId, invatetime, chk_waybillInWay.Checked, commentText, GoodsT, _autheredUserId, chk_waybillInWay.Checked)
+            Dim waybillId As Integer = createNewWaybill(waybillNumber, selectedSupplierId, invatetime, chk_waybillInWay.Checked, commentText, GoodsT, _autheredUserId, chk_withPayments.Checked)
             ' -1 means createNewWaybill rolled back. The form stays open with its rows so the user
             ' can try again.
             If waybillId = -1 Then
