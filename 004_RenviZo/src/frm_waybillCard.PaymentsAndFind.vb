@@ -31,6 +31,9 @@ Partial Public Class frm_waybillCard
 
         edited = True
 
+        Dim fromPointDB As SQLiteConnection = Nothing
+        Dim fromPointComm As SQLiteCommand = Nothing
+
         Try
 
             notFromCatalog = True
@@ -53,9 +56,9 @@ Partial Public Class frm_waybillCard
             Dim databaseFile As String = databases(0)
 
 
-            Dim fromPointDB As SQLiteConnection = ConnectSQL(databaseFile, True)
+            fromPointDB = ConnectSQL(databaseFile, True)
 
-            Dim fromPointComm As SQLiteCommand = fromPointDB.CreateCommand
+            fromPointComm = fromPointDB.CreateCommand
 
             Dim sqlText As String = "SELECT optionValue FROM options WHERE optionName='fromPoint'"
             fromPointComm.CommandText = sqlText
@@ -230,6 +233,9 @@ Partial Public Class frm_waybillCard
 
             ' Reset here too, so a failed load does not leave the flag set.
             notFromCatalog = False
+
+            If fromPointComm IsNot Nothing Then fromPointComm.Dispose()
+            If fromPointDB IsNot Nothing Then fromPointDB.Dispose()
 
             frm_errorMsg.[error]("Ошибка при загрузке товаров из накладной перемещения", ex, True)
 
