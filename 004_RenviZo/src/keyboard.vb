@@ -18,8 +18,8 @@ Public Class keyboard
         Dim btn As Button = DirectCast(sender, Button)
         txt_text.Text += btn.Text
         focusTxt()
-        ' The text is now non-empty, so the back key goes back to erasing instead of cancelling.
-        cmd_back.BackgroundImage = My.Resources.ic_chevron_left_black_48dp
+        ' Once the text is non-empty, the back key goes back to erasing instead of cancelling.
+        If txt_text.TextLength > 0 Then cmd_back.BackgroundImage = My.Resources.ic_chevron_left_black_48dp
     End Sub
 
     Private Sub cmd_back_Click(sender As System.Object, e As System.EventArgs) Handles cmd_back.Click
