@@ -94,7 +94,8 @@ Public Class panel
             chk_period.Checked = False
             Calend_2.Visible = False
             mi_uploadToXml.Visible = CyvaZa.remoteControl.syncWith1C
-            lbls_gen(Now, Now)
+            Dim loadTime As Date = Now
+            lbls_gen(loadTime, loadTime)
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при загрузке формы", ex, True)
         End Try
@@ -449,7 +450,7 @@ Public Class panel
             End With
 
             ' Загружаем выбранный шаблон отчета
-            Dim report As New FastReport.Report
+            Using report As New FastReport.Report
             Dim reportPath As String = Funcs.Paths.AppDataPath & "\TemplatesFR\Сводный отчет\"
             Dim reportFile As String = frm_selectFRtemplate._show(reportPath, False)
             ' An empty file name means no template was chosen, and nothing is printed.
@@ -490,6 +491,7 @@ Public Class panel
                 .Show()
                 .Dispose()
             End With
+            End Using
         Catch ex As Exception
             frm_errorMsg.error("Ошибка печати сводного отчета", ex, True)
         End Try
