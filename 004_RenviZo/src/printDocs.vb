@@ -74,7 +74,7 @@ Public Class printDocs
                 If CyvaZa.devices.receiptPrinter.printOnServer = True Then
                     ' Forwarding happens before any field is filled, so nothing from this call
                     ' stays on the instance. External documents are never forwarded.
-                    Return TellavelClient.sendPrintCheckToServer(iGoodsList, iSaleNum, iPayments, iNonFiscalDoc, iDiscountOnSale, iTableNumber, authUserId, isExtDoc, showInPrice, docDate, iPrePayments, iSaleComm, iBonusForSale, clientId)
+                    Return TellavelClient.sendPrintCheckToServer(iGoodsList, iSaleNum, iPayments, iNonFiscalDoc, iDiscountOnSale, iTableNumber, authUserId, iIsExtDoc, showInPrice, docDate, iPrePayments, iSaleComm, iBonusForSale, clientId)
                 End If
             End If
 
@@ -298,6 +298,10 @@ Public Class printDocs
         nonFiscalDoc = nonFiscal
         clientId = iClientId
         userName = iUserName
+        docDate = Now
+        userId = -1
+        saleNumber = 0
+        tableNumber = 0
 
         ' Registers not listed in any branch print no return and show no message.
         Select Case CyvaZa.devices.receiptPrinter.type
@@ -517,6 +521,7 @@ Public Class printDocs
             cutNonFiscalDoc()
 
         Catch ex As Exception
+            If sp IsNot Nothing AndAlso sp.IsOpen Then sp.Close()
             frm_errorMsg.error("Ошибка при печати нефискального документа", ex, True)
         End Try
     End Sub
@@ -724,13 +729,14 @@ Public Class printDocs
 ' Target of the retry at the end. A retry rebuilds everything, including the queries and the
 ' template choice.
 checkPrint:
+        Dim Fr As FastReport.Report = Nothing
         Try
             Dim fastR As New FastReport.EnvironmentSettings
             fastR.PreviewSettings.Buttons = 133 'кнопки не отображаем (добавка = 0 ), отображаем только поиск (PageNumbers(4) + Find (128))
             fastR.ReportSettings.ShowProgress = False
             fastR.PreviewSettings.ShowInTaskbar = True
 
-            Dim Fr As New FastReport.Report
+            Fr = New FastReport.Report
             Nlogger.Debug("Начинаю печать чека usualPrinter/ SaleNum: " & saleNumber)
 
             ' Rows are added by position below, so this column order must match the argument order
@@ -785,6 +791,7 @@ checkPrint:
             'Если таблицы с товарами пустые (не оказалось таковых и т.д. или ошибка), то отменямем печать и выходим
             If IsNothing(goodTablePreInfo) Or IsNothing(inPointers) Then
                 MessageBox.Show("Документ не был напечатан, т.к. не удалось получить информацию из базы данных.", "TELLAVEL.Market", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Fr.Dispose()
                 Exit Try
             End If
 
@@ -1022,6 +1029,7 @@ checkPrint:
             Fr.Dispose()
             Nlogger.Debug("Выход из метода печати")
         Catch ex As Exception
+            If Fr IsNot Nothing Then Fr.Dispose()
             frm_errorMsg.error("Ошибка печати документа", ex, True)
             Dim dr As DialogResult = MessageBox.Show("При печати документа возникла ошибка. " & vbCrLf & vbCrLf & "Попробовать еще раз?", "TELLAVEL.Market - печать чека", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             ' Yes jumps back to checkPrint and repeats the whole method.
@@ -1216,9 +1224,9 @@ prnt:
                     Dim goodId As Integer = goodRow(0)      'ИД товара
                     Dim linkedData As DataRow = SQL.SQLSelect("Select g.barcode, gc.name, g.name, g.ext1, g.ext2, g.ext3, g.ext4, g.ext5, gc.taxType as taxType FROM goods As g, goodsCategories As gc WHERE gc.id=g.group_id And g.id=" & goodId).Tables(0).Rows(0)
                     Dim goodName As String = linkedData(2).ToString     'имя товара
-                    ' Unlike the other paths, column 5 is read here without checking the column
-                    ' count. The goods table must therefore carry the modification id.
-                    Dim modId As Integer = goodRow(5)                   'ид модификации
+                    ' As in the other paths, column 5 is read only when the goods table carries
+                    ' the modification id; otherwise -1 means none.
+                    Dim modId As Integer = If(goodsTable.Columns.Count > 5, CInt(goodRow(5)), -1)                   'ид модификации
                     Dim modName As String = String.Empty                'имя модификации (по этой штуке будем проверять наличие модификации в проате)
                     If modId <> -1 Then
                         Dim mod_ As DataRow = SQL.SQLSelect("SELECT name as name FROM goods_modifications WHERE id=" & modId).Tables(0).Rows(0)
@@ -1383,8 +1391,9 @@ prnt:
                     ' goodsSummTELLAVEL is already net of the cheque discount, bonuses and certificate,
                     ' and totalDiscount holds only line and cheque discounts. E.g. gross 1000.00,
                     ' line discounts 50.00, cheque discount 30.00, bonuses 20.00: goodsSummTELLAVEL is
-                    ' 900.00, so the first line prints 980.00 and the second 80.00.
-                    printNonFiscalString("Разом без ЗНИЖКИ: " & (goodsSummTELLAVEL + totalDiscount).ToString("N2"), False, 2)
+                    ' 900.00, so with bonuses and certificate added back the first line prints
+                    ' 1000.00 and the second 80.00.
+                    printNonFiscalString("Разом без ЗНИЖКИ: " & (goodsSummTELLAVEL + totalDiscount + deposit + certSumm).ToString("N2"), False, 2)
                     printNonFiscalString("Разом ЗНИЖКА: " & totalDiscount.ToString("N2"), False, 2)
                     cutNonFiscalDoc()
                 End If
