@@ -74,7 +74,12 @@ Public Class revision_choice
         End Try
     End Sub
 
-    Public Sub Selecting_good() Handles dg_goodsList.CellDoubleClick
+    Private Sub dg_goodsList_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dg_goodsList.CellDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
+        Selecting_good()
+    End Sub
+
+    Public Sub Selecting_good()
         Try
             ' Exactly one row must be selected, because the count is set from SelectedRows(0).
             If dg_goodsList.SelectedRows.Count <> 1 Then
