@@ -32,11 +32,11 @@ Public Class sync1C
             splashScreen.Start()
             wait.UdpateStatusText("Идет загрузка товаров из 1С")
             Dim xmlDoc As New XmlDocument
-            Dim fileStrem As New FileStream(xmlPath, FileMode.Open, FileAccess.Read)
-            ' Parsing the whole document before the transaction means malformed XML fails before
-            ' any row is changed.
-            xmlDoc.Load(fileStrem)
-            fileStrem.Close()
+            Using fileStrem As New FileStream(xmlPath, FileMode.Open, FileAccess.Read)
+                ' Parsing the whole document before the transaction means malformed XML fails before
+                ' any row is changed.
+                xmlDoc.Load(fileStrem)
+            End Using
             Dim ds As New System.Data.DataSet
             ' Only Tables(0) is read below. Each of its rows is one product carrying its own
             ' group_uid and group_name.
@@ -155,8 +155,8 @@ Public Class sync1C
     Public Shared Function uploadSales(Optional iPath As String = "") As Boolean
         Try
             For dateCounter As Integer = 0 To 6
-                ' The window runs from that day's midnight to the next midnight. The bounds are
-                ' strict, so a record stamped exactly at midnight falls into neither day.
+                ' The window runs from that day's midnight to the next midnight. The lower bound is
+                ' inclusive, so a record stamped exactly at midnight falls into the day it starts.
                 Dim beginData As String = Now.AddDays(0 - dateCounter).ToString("yyyy-MM-dd 0:00:00")
                 Dim EndDate As String = Now.AddDays(0 - dateCounter + 1).ToString("yyyy-MM-dd 0:00:00")
                 Dim xmlPath As String = remoteControl.dataPath & "\1C\out\" & getTellavelID("key.tellavel")
@@ -170,7 +170,7 @@ Public Class sync1C
                     Directory.CreateDirectory(xmlPath)
                 End If
                 'продажи
-                Dim dtSales As DataTable = SQLSelect("SELECT id, date_time, user_id, client_id, discount FROM sales WHERE is_deleted=0 and date_time>" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
+                Dim dtSales As DataTable = SQLSelect("SELECT id, date_time, user_id, client_id, discount FROM sales WHERE is_deleted=0 and date_time>=" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
                 Dim xmlDoc As New XmlDocument
                 Dim xmlRoot As XmlElement = xmlDoc.CreateElement("document")
                 xmlDoc.AppendChild(xmlRoot)
@@ -213,7 +213,7 @@ Public Class sync1C
                 Dim xmlPayments As XmlElement = xmlDoc.CreateElement("payments")
                 ' Payments are filtered by their own date_time, so a payment can land in a
                 ' different day's file than its sale.
-                Dim dtPayments As DataTable = SQLSelect("SELECT sale_id, date_time, summ, method, comment FROM sales_payments WHERE is_deleted = 0 and date_time>" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
+                Dim dtPayments As DataTable = SQLSelect("SELECT sale_id, date_time, summ, method, comment FROM sales_payments WHERE is_deleted = 0 and date_time>=" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
                 For Each pmt As DataRow In dtPayments.Rows
                     Dim xmlPayment As XmlElement = xmlDoc.CreateElement("payment")
                     Dim sale_id As Integer = CInt(pmt("sale_id"))
@@ -231,7 +231,7 @@ Public Class sync1C
 
                 'возвраты
                 Dim xmlReturns As XmlElement = xmlDoc.CreateElement("returns")
-                Dim dtReturn As DataTable = SQLSelect("SELECT r.id, r.date_time, r.summ, r.comment, r.user_id FROM  sale_returns as r WHERE r.is_deleted=0 " & " and r.date_time>" & dateSQL(CDate(beginData)) & " and r.date_time<" & dateSQL(CDate(EndDate))).Tables(0)
+                Dim dtReturn As DataTable = SQLSelect("SELECT r.id, r.date_time, r.summ, r.comment, r.user_id FROM  sale_returns as r WHERE r.is_deleted=0 " & " and r.date_time>=" & dateSQL(CDate(beginData)) & " and r.date_time<" & dateSQL(CDate(EndDate))).Tables(0)
                 For Each ret As DataRow In dtReturn.Rows
                     Dim retID As Integer = CInt(ret("id"))
                     Dim xmlReturn As XmlElement = xmlDoc.CreateElement("return")
@@ -269,7 +269,7 @@ Public Class sync1C
                 Next
 
                 'выплаты
-                Dim dtMoneyOut As DataTable = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM OutMoney_log WHERE is_deleted=0 " & " and date_time>" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
+                Dim dtMoneyOut As DataTable = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM OutMoney_log WHERE is_deleted=0 " & " and date_time>=" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
                 Dim xmlMoneyOut As XmlElement = xmlDoc.CreateElement("money_out")
                 For Each OutR As DataRow In dtMoneyOut.Rows
                     Dim xmlMoneyOutLn As XmlElement = xmlDoc.CreateElement("item")
@@ -286,7 +286,7 @@ Public Class sync1C
                     xmlMoneyOut.AppendChild(xmlMoneyOutLn)
                 Next
                 'внесения
-                Dim dtMoneyIn As DataTable = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM inputMoney_log WHERE is_deleted=0 " & " and date_time>" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
+                Dim dtMoneyIn As DataTable = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM inputMoney_log WHERE is_deleted=0 " & " and date_time>=" & dateSQL(CDate(beginData)) & " and date_time<" & dateSQL(CDate(EndDate))).Tables(0)
                 Dim xmlMoneyIn As XmlElement = xmlDoc.CreateElement("money_in")
                 For Each OutR As DataRow In dtMoneyIn.Rows
                     Dim xmlMoneyInLn As XmlElement = xmlDoc.CreateElement("item")
@@ -326,9 +326,9 @@ Public Class sync1C
         parent.AppendChild(elm)
     End Sub
     Private Shared Function decToXml(value As Decimal) As String
-        ' Keeps one or two decimals, e.g. 3 gives "3.0" and 1.236 gives "1.24". A comma decimal
+        ' Keeps one to three decimals, e.g. 3 gives "3.0" and 1.236 gives "1.236". A comma decimal
         ' separator from the current culture becomes a point.
-        Return Replace(value.ToString("#0.0#"), ",", ".")
+        Return Replace(value.ToString("#0.0##"), ",", ".")
     End Function
     Private Shared Function numToSql(value As String) As String
         ' Parses with invariant culture, so "12.50" passes through unchanged, while "12,5" throws
