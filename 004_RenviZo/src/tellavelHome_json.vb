@@ -21,6 +21,13 @@ Public Class tellavelHome_json
             actions = New List(Of action)
         End Sub
 
+        <JsonConstructor>
+        Private Sub New(ByVal uid As String, ByVal [date] As DateTime)
+            _uid = uid
+            _date = [date]
+            actions = New List(Of action)
+        End Sub
+
         Enum actionTypes As Integer
             clientAddOrEdit = 0
         End Enum
@@ -85,11 +92,16 @@ Public Class tellavelHome_json
                 If Not delta.FullName.EndsWith(".json") Then Continue For
                 Main.blockForms(False)
                 Dim result As Boolean = True
-                Dim jsonText As String = IO.File.ReadAllText(delta.FullName)
-                Dim deltaDoc = JsonConvert.DeserializeObject(Of deltaDocument)(jsonText)
-                ' Only a True result deletes the file and counts it. False keeps the file under
-                ' the error name and notifies the user once per file.
-                result = parseDelta(deltaDoc)
+                Try
+                    Dim jsonText As String = IO.File.ReadAllText(delta.FullName)
+                    Dim deltaDoc = JsonConvert.DeserializeObject(Of deltaDocument)(jsonText)
+                    ' Only a True result deletes the file and counts it. False keeps the file under
+                    ' the error name and notifies the user once per file.
+                    result = parseDelta(deltaDoc)
+                Catch ex As Exception
+                    Nlogger.Error(ex)
+                    result = False
+                End Try
                 If result = True Then
                     Nlogger.Debug("Дельта-файл загружен, удаляю")
                     IO.File.Delete(delta.FullName)
@@ -113,6 +125,8 @@ Public Class tellavelHome_json
             Return True
         Catch ex As Exception
             Nlogger.Error(ex)
+            Main.blockForms(True)
+            showNotification("Не удалось загрузить изменения", "Изменения, сделанные из Дом\Офиса, не были загружены в базу из-за возникшей ошибки.", 10, False)
             Return False
         End Try
 
