@@ -22,9 +22,10 @@ Public Class tellavelServer
 
     Public Shared Sub serverAsync(ByVal ar As IAsyncResult)
         isConnected = True
+        Dim handler As Socket = Nothing
         Try
             Dim asyncState As Object = ar.AsyncState
-            Dim handler As Socket = asyncState.EndAccept(ar) 'этой командой мы отвечаем клиенту, что подсоединились
+            handler = asyncState.EndAccept(ar) 'этой командой мы отвечаем клиенту, что подсоединились
             Dim clientAddr As String = CType(handler.RemoteEndPoint, System.Net.IPEndPoint).Address.ToString
             Nlogger.Debug("Запрос от клиента с адреса: " & clientAddr)
 
@@ -38,6 +39,7 @@ Public Class tellavelServer
                 Do
                     Dim inBuffer(1024 - 1) As Byte
                     cnt = myNetworkStream.Read(inBuffer, 0, 1024)
+                    If cnt = 0 Then Throw New IO.EndOfStreamException()
                     If (waitBytes = 0 And cnt >= 10) Then
                         waitBytes = System.Text.Encoding.UTF8.GetString(inBuffer.Take(10).ToArray)
                         Nlogger.Debug("Ожидается байт с клиента: " & waitBytes)
@@ -49,6 +51,7 @@ Public Class tellavelServer
                 Loop While incomingData.Length < waitBytes 'ждём пока не придут все данные
             Catch ex As Exception
                 Nlogger.Error(ex, "Ошибка получения данных от клиента " & clientAddr & " ")
+                handler.Close()
                 newListerner()
                 Exit Sub
             End Try
@@ -198,6 +201,7 @@ Public Class tellavelServer
             Nlogger.Debug("Отправка данных на клиент " & clientAddr & "  завершена. Данные отправлены за " & stopWatch.Elapsed.TotalSeconds.ToString("N3") & " секунд")
         Catch ex As Exception
             frm_errorMsg.error("Ошибка обработки подключения от клиента", ex, False)
+            If handler IsNot Nothing Then handler.Close()
         End Try
         newListerner()
     End Sub
@@ -240,6 +244,7 @@ Public Class tellavelServer
                     Loop While incomingData.Length < waitBytes 'ждём пока не придут все данные
                 Catch ex As Exception
                     Nlogger.Error(ex, "Ошибка получения данных от клиента " & clientAddr & " ")
+                    handler.Close()
                     Continue Do
                 End Try
 
@@ -389,7 +394,6 @@ Public Class tellavelServer
             Catch ex As Exception
                 frm_errorMsg.error("Ошибка обработки подключения от клиента", ex, False)
             End Try
-            Exit Do
         Loop
 
     End Sub
