@@ -695,6 +695,7 @@ Module Creat_db
             End If
             Return True
         Catch ex As Exception
+            SQL.SQLrollback()
             frm_errorMsg.error("Ошибка конвертирования таблиц настроек", ex, True)
             Return False
         End Try
