@@ -106,4 +106,36 @@ Public Class StartTests
         Assert.Equal(1, recounts)
     End Sub
 
+    ''' <summary>A database from before version 35 keeps each client's starting sale sum and birthday when its
+    ''' clients table is rebuilt at the start.</summary>
+    <Fact>
+    Public Sub UpgradedDatabaseKeepsClientsStartSumAndBirthday()
+        TestData.UseFreshDatabase()
+        SQL.SQLInsertUpdate("DROP TABLE clients_old")
+        SQL.SQLInsertUpdateWithParams("INSERT INTO clients (name, discount, extPriceId, nonUseBonus, startSaleSumm, birthday) VALUES (@n, 0, 0, 0, 1500, @b)",
+                                      New Data.SQLite.SQLiteParameter("@n", "Иванов"), New Data.SQLite.SQLiteParameter("@b", "1985-03-02 00:00:00"))
+        SQL.SQLInsertUpdate("PRAGMA user_version=34")
+
+        Assert.True(Creat_db.CreateDataBases())
+
+        Dim row = SQL.SQLSelect("SELECT startSaleSumm, birthday FROM clients WHERE name='Иванов'").Tables(0).Rows(0)
+        Assert.Equal(1500D, CDec(row(0)))
+        Assert.Equal(New Date(1985, 3, 2), CDate(row(1)))
+    End Sub
+
+    ''' <summary>An old INI setting whose value holds "=" keeps its whole value in the XML it becomes.</summary>
+    <Fact>
+    Public Sub IniSettingWithEqualsSignIsConvertedWhole()
+        Dim dataPath = TestData.UseFreshDatabase()
+        Dim ini = IO.Path.Combine(dataPath, "configs", "old.ini")
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(ini))
+        IO.File.WriteAllText(ini, "[main]" & vbCrLf & "server=Data Source=host;Port=5" & vbCrLf, Text.Encoding.GetEncoding(1251))
+
+        Assert.True(Creat_config.moveIniSettingToXml())
+
+        Dim xd As New Xml.XmlDocument
+        xd.Load(IO.Path.Combine(dataPath, "configs", "old.xml"))
+        Assert.Equal("Data Source=host;Port=5", xd.SelectSingleNode("root/main/server").InnerText)
+    End Sub
+
 End Class
