@@ -133,6 +133,27 @@ Public Class ExchangeTests
         Return log.ToString()
     End Function
 
+    ''' <summary>A point's archive that 7z cannot unpack, while the cache holds the main.db of an earlier load.</summary>
+    <Fact>
+    Public Sub PointArchiveThatFailsToUnpackLeavesTheDatabase()
+        Assert.Equal("False 1", TestData.InOwnDomain(AddressOf loadBrokenPointHere))
+    End Sub
+
+    ''' <summary>In a domain of its own: Paths.z7 lies in Funcs.Paths.AppPath.</summary>
+    Private Shared Sub loadBrokenPointHere()
+        Dim dataPath = TestData.UseFreshDatabase()
+        Dim exchange = tempFolder("point")
+        Directory.CreateDirectory(exchange)
+        Directory.CreateDirectory(Path.Combine(dataPath, "cache", "A1"))
+        File.Copy(Path.Combine(dataPath, "Main.db"), Path.Combine(dataPath, "cache", "A1", "main.db"))
+        NewGood("Сок", NewCategory("Напитки"), 80, 3)
+        File.WriteAllBytes(Path.Combine(exchange, "A1.7z"), {55, 122, 188, 175, 39, 28, 0, 4, 1, 2, 3})
+        CyvaZa.remoteControl.dataPath = exchange
+
+        Dim loaded = SalePoint.loadPointInfo("A1")
+        AppDomain.CurrentDomain.SetData("result", loaded & " " & CLng(Scalar("SELECT COUNT(*) FROM goods WHERE name='Сок'")))
+    End Sub
+
     ''' <summary>The copy without password that goes online and to the mobile app, in WAL mode as the start sets it.</summary>
     <Fact>
     Public Sub UnencryptedCopyHoldsTheLastChanges()
