@@ -89,6 +89,31 @@ Public Class SaleTests
     End Sub
 
     <Fact>
+    Public Sub CertificateInASaleFromAnOrderAddsNothingToTheTotal()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)
+        Dim cards = frm_CategoryCard.createUpdateCategory(-1, "Сертификаты", -1, tellavel.db.goodsAndCategories.goodsTypes.certificates, "шт", 0, 100, False, 0, 1, False, 1, 0, -1, -1, 0, 0, False, "")
+        Dim card = NewGood("Сертификат", cards, 500, 1)
+        SQL.SQLInsertUpdate("INSERT INTO certificates (good_id, nominal, status) VALUES (" & card & ", 500, 0)")
+        Dim main As Main = GetType(Main).Assembly.GetType("My.MyProject").GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing).Main
+        main.dg_basket.Rows.Clear()
+
+        ' A basket made from an order; the refusal of the certificate is answered OK.
+        Main.clientOrder = New Main.ClientOrders With {.id = 1}
+        Try
+            Dialogs.Answer(DialogResult.OK, Sub()
+                                                Funcs.addFilledRow(main.dg_basket, tea, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 1)
+                                                Funcs.addFilledRow(main.dg_basket, card, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 1)
+                                                Main.basket.reCalc()
+                                            End Sub)
+            Assert.Equal(100D, CDec(main.lbl_total_summ.Text))
+        Finally
+            Main.clientOrder = Nothing
+            main.dg_basket.Rows.Clear()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WaybillGoodsGoIntoTheBasketWithTheReceivedCounts()
         TestData.UseFreshDatabase()
         Dim cat = NewCategory("Напитки")
