@@ -231,12 +231,16 @@ Partial Public Class Main
             If bday.Year > 1900 Then
                 If CyvaZa.discount.birthdayDiscount > 0 Then
                     bday = bday.Date.AddYears(Now.Year - bday.Year)
-                    ' The birthday is moved into the current year, and the discount applies within
+                    If bday < Now.Date.AddMonths(-6) Then
+                        bday = bday.AddYears(1)
+                    ElseIf bday > Now.Date.AddMonths(6) Then
+                        bday = bday.AddYears(-1)
+                    End If
+                    ' The birthday is moved into the current year, or the adjacent year when that
+                    ' is nearer to today, and the discount applies within
                     ' birthdayPeriod days either side, inclusive. For example, a birthday of 5
                     ' March with period 3 qualifies from 2 to 8 March. A 29 February birthday
-                    ' becomes 28 February in a non-leap year. The window is measured only around
-                    ' this year's date, so it does not reach into the previous or next calendar
-                    ' year.
+                    ' becomes 28 February in a non-leap year.
                     If (bday.AddDays(CyvaZa.discount.birthdayPeriod).Date >= Now.Date) AndAlso (bday.AddDays((-CyvaZa.discount.birthdayPeriod)).Date <= Now.Date) Then
                         btday = CyvaZa.discount.birthdayDiscount
                     End If
