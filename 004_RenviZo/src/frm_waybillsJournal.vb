@@ -661,7 +661,7 @@ Public Class frm_waybillsJournal
             ' An empty file name means no template was chosen, and nothing is printed.
             If file.Length = 0 Then Exit Sub
 
-            Dim report As New FastReport.Report()
+            Using report As New FastReport.Report()
             With report
                 .Load(path & "\" & file)
                 .RegisterData(gc, "goods")
@@ -673,8 +673,8 @@ Public Class frm_waybillsJournal
                 .SetParameterValue("number", wbNum)
                 .SetParameterValue("supplierName", supplierName)
                 .Show()
-                .Dispose()
             End With
+            End Using
         Catch ex As Exception
             frm_errorMsg.error("Ошибка печати документа для накладной", ex, True)
         End Try
