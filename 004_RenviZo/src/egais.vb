@@ -1572,7 +1572,7 @@ Public Class egais
                 environmentSettings.PreviewSettings.Buttons = FastReport.PreviewButtons.Print Or FastReport.PreviewButtons.Save Or FastReport.PreviewButtons.PageSetup
                 'отображение в панели задач на экране
                 environmentSettings.PreviewSettings.ShowInTaskbar = True
-                Dim report As New FastReport.Report
+                Using report As New FastReport.Report
 
                 With report
                     .Load(reportPath)
@@ -1585,8 +1585,8 @@ Public Class egais
                     .SetParameterValue("CompanyInfo", CyvaZa.company.Info)
                     .SetParameterValue("pointName", CyvaZa.company.pointName)
                     .Show()
-                    .Dispose()
                 End With
+                End Using
             End If
 
         Catch ex As Exception
