@@ -119,7 +119,7 @@ Partial Public Class frm_goodCard
             FRsettings.PreviewSettings.Buttons = FastReport.PreviewButtons.Print Or FastReport.PreviewButtons.Save Or FastReport.PreviewButtons.PageSetup
             FRsettings.PreviewSettings.ShowInTaskbar = True
 
-            Dim frReport1 As New FastReport.Report
+            Using frReport1 As New FastReport.Report
             With frReport1
                 .Load(dir & "\" & templateName)       'грузим готовый шаблон из файла
                 ' The names "goods" and "goodSet" must match the data source names used inside the
@@ -131,8 +131,8 @@ Partial Public Class frm_goodCard
 
                 .Show()         'Показываем отчет
                 ' The report is released once the preview call returns.
-                .Dispose()      'удаляем объект и очищаем память
             End With
+            End Using
 
         Catch ex As Exception
             frm_errorMsg.error("Ошибка печати карточки товара", ex, True)
