@@ -42,7 +42,7 @@ Public Class Tricolor_Pay2
 
             Dim settings As New FastReport.EnvironmentSettings
             settings.PreviewSettings.Buttons = FastReport.PreviewButtons.Print Or FastReport.PreviewButtons.Save Or FastReport.PreviewButtons.PageSetup
-            Dim rep As New FastReport.Report
+            Using rep As New FastReport.Report
 
             With rep
                 .Load(Funcs.Paths.AppDataPath & "\TemplatesFR\tandem\tricolor.frx")
@@ -55,8 +55,8 @@ Public Class Tricolor_Pay2
                 .SetParameterValue("operatorSum", total_summ)
                 .SetParameterValue("komisSum", total_komis)
                 .Show()
-                .Dispose()
             End With
+            End Using
 
 
             Dim oLOG As String = Now & " - " &
