@@ -153,7 +153,7 @@ Partial Public Class frm_sales
 
             EnvironmentSettings1.PreviewSettings.ShowInTaskbar = True
 
-            Dim Report1 As New FastReport.Report
+            Using Report1 As New FastReport.Report
 
             With Report1
                 .Load(templPath & "\" & templName)
@@ -168,8 +168,8 @@ Partial Public Class frm_sales
                 ' in the error message below.
                 .SetParameterValue("totalSales", CInt(lbl_sale_count.Text))
                 .Show()
-                .Dispose()
             End With
+            End Using
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при печати журнала продаж", ex, True)
         Finally
