@@ -237,7 +237,7 @@ Public Class Mobile_pay
             Dim envSettings = New FastReport.EnvironmentSettings()
             envSettings.PreviewSettings.Buttons = FastReport.PreviewButtons.Save Or FastReport.PreviewButtons.Print Or FastReport.PreviewButtons.PageSetup
 
-            Dim frReport = New FastReport.Report()
+            Using frReport As New FastReport.Report()
             With frReport
                 .Load(Funcs.Paths.AppDataPath & "\TemplatesFR\tandem\mobile.frx")
                 .SetParameterValue("companyName", CyvaZa.company.name)
@@ -251,8 +251,8 @@ Public Class Mobile_pay
                 .SetParameterValue("userName", userName)
 
                 .Show()
-                .Dispose()
             End With
+            End Using
         Catch ex As Exception
             frm_errorMsg.error("Ошибка при печати чека", ex, True)
         End Try
