@@ -144,4 +144,24 @@ Public Class CatalogTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SetWhosePartIsALaterSetGetsThatSetsStock()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Подарки")
+        Dim tea = NewGood("Чай", cat, 100, 10)
+        Dim gift, pack As Integer
+        Using card As New frm_goodCard
+            gift = card.createNewGood("Подарок", "", cat, 0, 0, 0, 0, 0, "", "", "", "", "", 0, 0, "", goodsAndCategories.goodsSetStatuses.Set)
+            pack = card.createNewGood("Пачка", "", cat, 0, 0, 0, 0, 0, "", "", "", "", "", 0, 0, "", goodsAndCategories.goodsSetStatuses.Set)
+        End Using
+        For Each part In {New Integer() {pack, tea, 1}, New Integer() {gift, pack, 2}}
+            SQL.SQLInsertUpdateWithParams("INSERT INTO good_sets (parent_id, good_id, count, discount, is_deleted) VALUES (@p, @g, @c, 0, 0)",
+                                          New SQLiteParameter("@p", part(0)), New SQLiteParameter("@g", part(1)), New SQLiteParameter("@c", part(2)))
+        Next
+
+        Dim goods = goodsAndCategories.goods.getGoodsList(True)
+        Assert.Equal(10D, goods.Single(Function(g) g.id = pack).stock)
+        Assert.Equal(5D, goods.Single(Function(g) g.id = gift).stock)
+    End Sub
+
 End Class
