@@ -86,6 +86,29 @@ Public Class ExchangeTests
     End Sub
 
     <Fact>
+    Public Sub BrokenDeltaFileDoesNotHoldBackTheNextOne()
+        Dim exchange = tempFolder("delta")
+        Dim shopData = TestData.UseFreshDatabase()
+        Dim shopId = KEY.getTellavelID("key.tellavel")
+        Dim groupId = NewCategory("Напитки")
+
+        TestData.UseFreshDatabase()
+        CyvaZa.remoteControl.dataPath = exchange
+        Main.selectedPoint.id = shopId
+        Assert.True(tellavelHome.newGood("Сок", "4600000000024", groupId, 80, 0, 0, 0, 0, "", "", "", "", "", 7, 0, ""))
+        ' Named to come first; it has the outer element but is cut off inside.
+        File.WriteAllText(Path.Combine(exchange, "Delta_v3", shopId, "0000-00-00.gml"), "<delta_document><Actions></delta_document>")
+
+        Main.mainBaseConnection.Close()
+        Funcs.Paths.AppDataPath = shopData
+        Main.mainBaseConnection = SQL.ConnectSQL(Path.Combine(shopData, "Main.db"), True)
+        CyvaZa.remoteControl.dataPath = exchange
+        tellavelShop.checkDeltas()
+
+        Assert.Equal(7D, Stock(CInt(Scalar("SELECT id FROM goods WHERE name='Сок'"))))
+    End Sub
+
+    <Fact>
     Public Sub ReportMailIsQueuedAndSentToTheSmtpServer()
         TestData.UseFreshDatabase()
         Dim port = freePort()
