@@ -97,5 +97,10 @@ Public Class frm_suppliersSelect
     Private Sub txt_searchQuery_TextChanged(sender As Object, e As EventArgs) Handles txt_searchQuery.TextChanged
         lastKeyDown = Now
     End Sub
+
+    Private Sub frm_suppliersSelect_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        ' The search timer ticks only while the dialog is shown, so a closed dialog is not kept alive.
+        searchTimer.Enabled = Visible
+    End Sub
 End Class
 End Namespace
