@@ -24,4 +24,37 @@ Public Class SalaryTests
         Assert.Equal(20000D, rows.Single().fixedSum)
     End Sub
 
+    ''' <summary>
+    ''' The category rate card opened for one category: another category picked in it shows that
+    ''' category's own stored rate, and saving leaves both rates as they were.
+    ''' </summary>
+    <Fact>
+    Public Sub CategoryPickedInTheRateCardShowsAndKeepsItsOwnRate()
+        TestData.UseFreshDatabase()
+        Dim tea = NewCategory("Чай")
+        Dim coffee = NewCategory("Кофе")
+        Dim db As New tellavel_marketEntities
+        db.salary_groupsConfig.Add(New salary_groupsConfig With {.user_id = 7, .group_id = tea, .salePercent = 10D})
+        db.salary_groupsConfig.Add(New salary_groupsConfig With {.user_id = 7, .group_id = coffee, .salePercent = 5D})
+        db.SaveChanges()
+
+        Using card As New frm_salaryGroupConfig(tea, 7), t As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each box In Windows.Forms.Application.OpenForms.OfType(Of frm_CategorySelect)().Where(Function(x) x.Modal).ToList
+                                       box.tree_categories.SelectedNode = box.tree_categories.Nodes.Cast(Of Windows.Forms.TreeNode)().Single(Function(n) CInt(n.Tag) = coffee)
+                                       CallPrivate(box, "cmd_ok_Click", box, EventArgs.Empty)
+                                   Next
+                               End Sub
+            t.Start()
+            CallPrivate(card, "cmd_group_Click", card, EventArgs.Empty)
+            t.Stop()
+            Assert.Equal(5D, card.num_percent.Value)
+            CallPrivate(card, "cmd_save_Click", card, EventArgs.Empty)
+        End Using
+
+        Dim rates = New tellavel_marketEntities().salary_groupsConfig.Where(Function(c As salary_groupsConfig) c.user_id = 7).ToList
+        Assert.Equal(10D, rates.Single(Function(c) c.group_id = tea).salePercent)
+        Assert.Equal(5D, rates.Single(Function(c) c.group_id = coffee).salePercent)
+    End Sub
+
 End Class
