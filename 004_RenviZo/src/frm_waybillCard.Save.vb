@@ -433,7 +433,7 @@ Partial Public Class frm_waybillCard
                     End If
                     ' New catalog goods are written before the waybill, and Main.add_zip runs
                     ' last.
-                    addNewGoodsToCatalog()
+                    If Not addNewGoodsToCatalog() Then Exit Sub
                     addNewWaybill()
                     Main.add_zip(False, False)
                 End If
@@ -446,7 +446,7 @@ Partial Public Class frm_waybillCard
                         MessageBox.Show("Загрузка данных из ЕГАИС в ранее сохраненную накладную недопустимо. Накладная не будет сохранена!", "", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
                     End If
-                    addNewGoodsToCatalog()
+                    If Not addNewGoodsToCatalog() Then Exit Sub
                     editWaybill()
                     Main.add_zip(False, False)
                 End If
