@@ -34,7 +34,7 @@ Partial Public Class frm_waybillAddFromExcel
             Dim checkBoxes() As CheckBox = {chk_countNextIfEmpty, chk_inPriceNextIfEmpty, chk_PriceNextIfEmpty, chk_ext1NextIfEmpty, chk_ext2NextIfEmpty, chk_ext3NextIfEmpty, chk_ext4NextIfEmpty, chk_ext5NextIfEmpty _
                     , chk_price1NextIfEmpty, chk_price2NextIfEmpty, chk_price3NextIfEmpty, chk_priceCNextIfEmpty, chk_commentNextIfEmpty, chk_roundPrice, chk_forOldGoodsUseOldPrice}
 
-            Dim comboBoxes() As ComboBox = {cmo_match1, cmo_match2, cmo_match3}
+            Dim comboBoxes() As ComboBox = {cmo_match1, cmo_match2, cmo_match3, cmo_match4}
 
             ' Setting Checked raises the CheckedChanged handlers below, so the enabled state of
             ' the price controls follows the template while it loads.
