@@ -164,4 +164,45 @@ Public Class CatalogTests
         Assert.Equal(5D, goods.Single(Function(g) g.id = gift).stock)
     End Sub
 
+    ''' <summary>"Да" to the retail price question takes the prices of the visible lines only: a certificate
+    ''' line, refused and hidden in the card with no price, keeps its good's catalog price.</summary>
+    <Fact>
+    Public Sub WaybillPricesToTheCatalogSkipAHiddenLine()
+        TestData.UseFreshDatabase()
+        CyvaZa.main.workMode = CyvaZa.workModes.shop
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 0)
+        Dim certificates = frm_CategoryCard.createUpdateCategory(-1, "Сертификаты", -1, goodsAndCategories.goodsTypes.certificates, "шт", 0, 100, False, 0, 1, False, 1, 0, -1, -1, 0, 0, False, "")
+        Dim certificate = NewGood("Сертификат 500", certificates, 500, 0)
+
+        Using card As New frm_waybillCard
+            SetPrivate(card, "notFromCatalog", True)
+            Assert.Equal(1, Dialogs.Answer(DialogResult.OK, Sub() Funcs.addFilledRow(card.dg_goodsList, certificate)))
+            card.dg_goodsList.Rows(Funcs.addFilledRow(card.dg_goodsList, tea)).Cells(card.cGoodPrice.Index).Value = 120D
+            Assert.Equal(1, Dialogs.Answer(DialogResult.Yes, Sub() Assert.True(CBool(CallPrivate(card, "checkPricesForExistsGoods")))))
+        End Using
+
+        Assert.Equal(120D, CDec(Scalar("SELECT price FROM goods WHERE id=@id", New SQLiteParameter("@id", tea))))
+        Assert.Equal(500D, CDec(Scalar("SELECT price FROM goods WHERE id=@id", New SQLiteParameter("@id", certificate))))
+    End Sub
+
+    ''' <summary>A new good of the waybill that cannot be written (its cleared extra field) rolls back the
+    ''' goods written before it, and their lines count as new again instead of keeping ids of goods that
+    ''' are gone.</summary>
+    <Fact>
+    Public Sub FailedNewGoodOfAWaybillLeavesNoHalfWrittenGoods()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+
+        Using card As New frm_waybillCard
+            Dim kvass = card.dg_goodsList.Rows(Funcs.addFilledRow(card.dg_goodsList, Nothing, Nothing, "", "Напитки", "Квас"))
+            kvass.Cells(card.cGoodCategory.Index).Tag = cat
+            Dim lemonade = card.dg_goodsList.Rows(Funcs.addFilledRow(card.dg_goodsList, Nothing, Nothing, "", "Напитки", "Лимонад", DBNull.Value))
+            lemonade.Cells(card.cGoodCategory.Index).Tag = cat
+            Assert.Equal(1, Dialogs.Answer(DialogResult.OK, Sub() CallPrivate(card, "addNewGoodsToCatalog")))
+
+            Assert.Equal(0L, Scalar("SELECT count(*) FROM goods"))
+            Assert.Null(kvass.Cells(card.cGoodId.Index).Value)
+        End Using
+    End Sub
+
 End Class
