@@ -18,4 +18,20 @@ Public Class ReportTests
         Assert.Equal({Tuple.Create("Еда", 60D), Tuple.Create("Напитки", 250D)}, rows)
     End Sub
 
+    ''' <summary>The users' statistics show today's sales as soon as the window opens, a sale made at
+    ''' midnight included.</summary>
+    <Fact>
+    Public Sub UserStatisticsOpenWithTodaysSalesFromMidnight()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)
+        Dim sale = Sell(200, {tea, 2, 100})
+        SQL.SQLInsertUpdateWithParams("UPDATE sales SET date_time=@d WHERE id=@id", New System.Data.SQLite.SQLiteParameter("@d", Today.ToString("yyyy-MM-dd HH:mm:ss")), New System.Data.SQLite.SQLiteParameter("@id", sale))
+
+        Using form As New frm_userStatistic
+            CallPrivate(form, "frm_userStatistic_Load", Nothing, EventArgs.Empty)
+            Dim row = form.dg_statistic.Rows.Cast(Of Windows.Forms.DataGridViewRow).Single(Function(r) Not r.IsNewRow)
+            Assert.Equal(Tuple.Create(1, 200D), Tuple.Create(CInt(row.Cells(2).Value), CDec(row.Cells(4).Value)))
+        End Using
+    End Sub
+
 End Class
