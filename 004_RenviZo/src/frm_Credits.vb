@@ -9,13 +9,13 @@ Public Class frm_Credits
         Try
             Dim sWatch As New Stopwatch : sWatch.Start()
             ' Widens the pickers to whole days, from midnight of the first date to 23:59:59 of the
-            ' second. The strict > and < in the query compare against these two bounds.
+            ' second. The query keeps both bounds, so a sale at midnight or in the last second counts.
             Dim date1 As Date = CDate(date_1.Value.Date & " 0:00:00"), date2 As Date = CDate(date_2.Value.Date & " 23:59:59")
             ' -1 means no client filter, so the query lists every client.
             Dim clientCriteria As String = If(_clientId = -1, "", " and sw.client_id=" & _clientId)
             ' dolg is sale sum minus paid sum. Sales below 0.01 are dropped here, before returns
             ' are subtracted. A null user_id comes back as -1.
-            Dim QueryString As String = "select  sw.id, sw.date_time, c.name,  sw.saleSumm-sw.payedSumm as dolg, sw.comment, (case WHEN sw.user_id is null THEN -1 ELSE sw.user_id END) as user_id, c.id as clientId FROM sales_with_payment_summ as sw, clients as c WHERE c.id=sw.client_id and dolg>=0.01 and sw.date_time>" & dateSQL(date1) & " and sw.date_time<" & dateSQL(date2) & clientCriteria & " order by sw.id" & If(CyvaZa.design.descOrderSotr, " DESC", "")
+            Dim QueryString As String = "select  sw.id, sw.date_time, c.name,  sw.saleSumm-sw.payedSumm as dolg, sw.comment, (case WHEN sw.user_id is null THEN -1 ELSE sw.user_id END) as user_id, c.id as clientId FROM sales_with_payment_summ as sw, clients as c WHERE c.id=sw.client_id and dolg>=0.01 and sw.date_time>=" & dateSQL(date1) & " and sw.date_time<" & dateSQL(date2.AddSeconds(1)) & clientCriteria & " order by sw.id" & If(CyvaZa.design.descOrderSotr, " DESC", "")
             Dim creditList As DataTable = SQLSelect(QueryString).Tables(0)
             Console.WriteLine("1: " & sWatch.ElapsedMilliseconds / 1000)
             Dim rowsCount As Integer = creditList.Rows.Count, totalOstatok As Decimal = 0
