@@ -311,7 +311,10 @@ Partial Public Class kkmPrinters
                 Exit Sub
             End If
             With Main.ikcKkm
-                connectIKCkkm()
+                If connectIKCkkm() = False Then
+                    MessageBox.Show("Не удалось подключиться к ИКС ККМ. Х-отчет не снят.", "TELLAVEL.Market - Ошибка ККМ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
                 .FPDayReport(0)
             End With
         Catch ex As Exception
