@@ -500,15 +500,15 @@ Public Class syncXml
 
             For i = 0 To j
 
-                ' The window runs from this day's midnight to the next day's. Both comparisons
-                ' below are strict, so a record equal to either bound is excluded.
+                ' The window runs from this day's midnight to the next day's. The lower bound is
+                ' inclusive, so a record stamped exactly at midnight falls into the day it starts.
                 Dim dayStart As String = lastDay.AddDays(-i).ToString("yyyy-MM-dd 0:00:00")
                 Dim dayEnd As String = lastDay.AddDays(-i + 1).ToString("yyyy-MM-dd 0:00:00")
                 ' Rerunning the export for a day overwrites that day's file.
                 Dim xmlFileName = "sales_" & lastDay.AddDays(-i).ToString("yyyy-MM-dd") & ".xml"
 
                 ' Получаем продажи
-                Dim salesDt = SQLSelect("SELECT id, date_time, user_id, client_id, discount, is_fiscal FROM sales WHERE is_deleted=0 and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
+                Dim salesDt = SQLSelect("SELECT id, date_time, user_id, client_id, discount, is_fiscal FROM sales WHERE is_deleted=0 and date_time>=" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
                 Dim xmlDoc As XmlDocument = New XmlDocument()
                 Dim documentNode As XmlElement = xmlDoc.CreateElement("document")
                 xmlDoc.AppendChild(documentNode)
@@ -588,7 +588,7 @@ Public Class syncXml
                 Dim paymentsNode As XmlElement = xmlDoc.CreateElement("payments")
                 ' Payments, returns and cash movements are selected by their own timestamps, so a
                 ' payment can land in a different day's file than its sale.
-                Dim paymentsSQL = SQLSelect("SELECT id, sale_id, date_time, summ, method, comment FROM sales_payments WHERE is_deleted = 0 and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
+                Dim paymentsSQL = SQLSelect("SELECT id, sale_id, date_time, summ, method, comment FROM sales_payments WHERE is_deleted = 0 and date_time>=" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
                 For Each r As DataRow In paymentsSQL.Rows
                     Dim paymentNode = xmlDoc.CreateElement("payment")
                     Dim id As Integer = CType(r("id"), Integer)
@@ -611,7 +611,7 @@ Public Class syncXml
 
                 Dim returnsNode As XmlElement = xmlDoc.CreateElement("returns")
 
-                Dim returnDt = SQLSelect("SELECT r.id, r.date_time, r.summ, r.comment, r.user_id FROM  sale_returns as r WHERE r.is_deleted=0  and r.date_time>" & dateSQL(dayStart) & " and r.date_time<" & dateSQL(dayEnd)).Tables(0)
+                Dim returnDt = SQLSelect("SELECT r.id, r.date_time, r.summ, r.comment, r.user_id FROM  sale_returns as r WHERE r.is_deleted=0  and r.date_time>=" & dateSQL(dayStart) & " and r.date_time<" & dateSQL(dayEnd)).Tables(0)
 
                 For Each r2 As DataRow In returnDt.Rows()
                     Dim saleReturnId As Integer = CType(r2("id"), Integer)
@@ -652,7 +652,7 @@ Public Class syncXml
 
                 Dim outMoneyNode As XmlElement = xmlDoc.CreateElement("money_out")
 
-                Dim outMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM OutMoney_log WHERE is_deleted=0  and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
+                Dim outMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM OutMoney_log WHERE is_deleted=0  and date_time>=" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
 
                 For Each r2 As DataRow In outMoneySql.Rows()
                     Dim inOutId As Integer = CType(r2("id"), Integer)
@@ -672,7 +672,7 @@ Public Class syncXml
 
                 Dim inMoneyNode As XmlElement = xmlDoc.CreateElement("money_in")
 
-                Dim inMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM inputMoney_log WHERE is_deleted=0  and date_time>" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
+                Dim inMoneySql = SQLSelect("SELECT id, date_time, summ, user_id, comment FROM inputMoney_log WHERE is_deleted=0  and date_time>=" & dateSQL(dayStart) & " and date_time<" & dateSQL(dayEnd)).Tables(0)
 
                 For Each r2 As DataRow In inMoneySql.Rows()
                     Dim inMoneyId As Integer = CType(r2("id"), Integer)
