@@ -85,6 +85,43 @@ Public Class ExchangeTests
         Assert.Empty(Directory.GetFiles(Path.Combine(exchange, "Delta_v3", shopId)))
     End Sub
 
+    ''' <summary>A sale stamped exactly at midnight goes into the 1C file of the day that it starts.</summary>
+    <Fact>
+    Public Sub SaleAtMidnightGoesIntoThe1cFileOfThatDay()
+        TestData.UseFreshDatabase()
+        Assert.True(Sell(150, {NewGood("Кофе", NewCategory("Напитки"), 150, 10), 1, 150D}) > 0)
+        Assert.True(SQL.SQLInsertUpdateWithParams("UPDATE sales SET date_time=@d", New Data.SQLite.SQLiteParameter("@d", Now.Date.ToString("yyyy-MM-dd HH:mm:ss"))))
+        Dim folder = tempFolder("1c")
+
+        Assert.True(sync1C.uploadSales(folder))
+
+        Dim sales As New Xml.XmlDocument
+        sales.Load(Path.Combine(folder, "sales_" & Now.ToString("yyyy-MM-dd") & ".xml"))
+        Assert.Equal(1, sales.SelectNodes("/document/sales/sale").Count)
+    End Sub
+
+    ''' <summary>A client change written at home that reaches the shop twice is applied once: the copy
+    ''' carries the uid that the first one recorded.</summary>
+    <Fact>
+    Public Sub ClientDeltaThatArrivesTwiceIsAppliedOnce()
+        TestData.UseFreshDatabase()
+        Dim exchange = tempFolder("delta5")
+        CyvaZa.remoteControl.dataPath = exchange
+        Main.selectedPoint.id = KEY.getTellavelID("key.tellavel")
+        Dim delta As New tellavelHome_json.deltaDocument
+        delta.actions.Add(New tellavelHome_json.deltaDocument.action With {
+            .type = tellavelHome_json.deltaDocument.actionTypes.clientAddOrEdit,
+            .data = New tellavel.db.clientsAndGroups.client With {.name = "Сидоров", .groupId = 1}})
+        Assert.True(delta.save())
+        Dim folder = Path.Combine(exchange, "Delta_v5", Main.selectedPoint.id)
+        Dim written = Directory.GetFiles(folder).Single()
+        File.Copy(written, Path.Combine(folder, "copy_" & Path.GetFileName(written)))
+
+        Assert.True(tellavelHome_json.checkDeltas())
+
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM clients WHERE name='Сидоров'")))
+    End Sub
+
     <Fact>
     Public Sub BrokenDeltaFileDoesNotHoldBackTheNextOne()
         Dim exchange = tempFolder("delta")

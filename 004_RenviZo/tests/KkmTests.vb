@@ -131,6 +131,24 @@ Public Class KkmTests
         Assert.Equal(180D, kkmPrinters.getSummInKKM())
     End Sub
 
+    ''' <summary>On the MG-T808 stand-in, with the separate discount slip on: the sale's goods table has no
+    ''' modification column, and bonuses pay part of it.</summary>
+    <Fact>
+    Public Sub MgtSaleWithBonusesPrintsTheChequeAndTheFullSumOnTheDiscountSlip()
+        CyvaZa.devices.receiptPrinter.type = CyvaZa.devices.receiptPrinter.types.mgtKKM
+        CyvaZa.setSetup("ReceiptPrinter", "mgtCheckWithDiscount", "True", "Devices.xml")
+        Dim tea = AddGood("Чай", 100)
+
+        ' 1 x 100 with 10 % off the line is 90: 20 in bonuses and 70 in cash.
+        Answer(Windows.Forms.DialogResult.Cancel,
+               Sub() Assert.True(New printDocs().printShopCheck(Goods({tea, 1, 100, 10, ""}), 7, {0D, 70D, 0D, 0D, 20D, 0D}, 0)))
+
+        Dim j = File.ReadAllText(Path.Combine(devicesDir, "kkm-mgt.journal.txt")).Replace(vbCr, "")
+        Assert.Contains("КАССОВЫЙ ЧЕК. ПРИХОД", j)
+        Assert.Contains("Разом без ЗНИЖКИ: " & 100D.ToString("N2"), j)
+        Assert.Contains("Разом ЗНИЖКА: " & 10D.ToString("N2"), j)
+    End Sub
+
     ''' <summary>Sells one tea for 100 to a customer with an e-mail; each electronic-receipt window that
     ''' opens modal during the sale is handed to answer.</summary>
     Private Sub SellToACustomerWithAnEmail(fromClient As Boolean, answer As Action(Of frm_sendChequeToClient))
