@@ -216,16 +216,16 @@ Public Class Funcs
             File.Copy(filePath, tempPath, True)
             If Not File.Exists(tempPath) Then Return String.Empty
 
-            Dim fs As New FileStream(tempPath, FileMode.Open, FileAccess.Read)
+            Dim wb As NPOI.SS.UserModel.IWorkbook
+            Using fs As New FileStream(tempPath, FileMode.Open, FileAccess.Read)
             If IsNothing(fs) Then Return String.Empty
 
-            Dim wb As NPOI.SS.UserModel.IWorkbook
             If isExcel2007 Then
                 wb = New NPOI.XSSF.UserModel.XSSFWorkbook(fs)
             Else
                 wb = New NPOI.HSSF.UserModel.HSSFWorkbook(fs)
             End If
-            fs.Close()
+            End Using
 
             Dim cntOfSheets As Integer = wb.NumberOfSheets
             cmo.Items.Clear()
