@@ -133,4 +133,29 @@ Public Class SaleTests
         Assert.Equal({Tuple.Create(tea, 5D), Tuple.Create(milk, 3D)}, lines)
     End Sub
 
+    ''' <summary>The credit dialog is asked twice: confirmed, then shut with its window button; the second counts as cancelled, so _salingGoods makes no credit sale.</summary>
+    <Fact>
+    Public Sub CreditDialogShutWithItsWindowButtonIsCancelled()
+        TestData.UseFreshDatabase()
+        Dim group As New tellavel.db.clientsAndGroups.group With {.name = "Группа 1"}
+        group.save()
+        Dim buyer As New tellavel.db.clientsAndGroups.client With {.name = "Петров", .groupId = group.id}
+        buyer.save()
+
+        Using dialog As New frm_AddCredit
+            Dim confirm As EventHandler = Sub() CallPrivate(dialog, "cmd_ok_Click", Nothing, EventArgs.Empty)
+            AddHandler dialog.Shown, confirm
+            dialog._clientId = buyer.id
+            dialog.txt_summ.Text = 250D.ToString("N2")
+            dialog.ShowDialog()
+            RemoveHandler dialog.Shown, confirm
+            Assert.False(dialog._isClosed)
+
+            ' As _salingGoods asks it for the next credit sale; the window's close button ends the dialog.
+            dialog._clientId = buyer.id
+            Assert.Equal(1, Dialogs.Answer(DialogResult.Cancel, Sub() dialog.ShowDialog()))
+            Assert.True(dialog._isClosed)
+        End Using
+    End Sub
+
 End Class
