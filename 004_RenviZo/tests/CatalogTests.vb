@@ -205,4 +205,50 @@ Public Class CatalogTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RemovingAGoodFromASetRecountsTheSetPrice()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+        Dim tea = NewGood("Чай", cat, 100, 10), milk = NewGood("Молоко", cat, 50, 10)
+
+        Using card As New frm_goodCard
+            ' A new good of an ordinary category whose price follows its set ("sell and write off the set's goods").
+            card._goodId = -1
+            SetPrivate(card, "selectedGoodType", 0)
+            card.cmo_setStatus.SelectedIndex = 2
+            ' As the add button does: the search puts the goods into the grid, then the totals are counted.
+            Funcs.addFilledRow(card.dg_goodsInSet, tea)
+            Funcs.addFilledRow(card.dg_goodsInSet, milk)
+            CallPrivate(card, "reCalcGoodsInSet")
+            Assert.Equal(150D.ToString("N2"), card.txt_price.Text)
+
+            card.dg_goodsInSet.ClearSelection()
+            card.dg_goodsInSet.Rows(1).Selected = True
+            Assert.Equal(1, Dialogs.Answer(DialogResult.Yes, Sub() CallPrivate(card, "cmd_deleteFromSet_Click", Nothing, EventArgs.Empty)))
+
+            Assert.Equal(100D.ToString("N2"), card.txt_price.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GoodThatIsPartOfASetKeepsItsSetStatus()
+        TestData.UseFreshDatabase()
+        Dim cat = NewCategory("Напитки")
+        Dim tea = NewGood("Чай", cat, 100, 0)
+        Dim gift As Integer
+        Using card As New frm_goodCard
+            gift = card.createNewGood("Набор", "", cat, 300, 0, 0, 0, 0, "", "", "", "", "", 0, 0, "", 2)
+        End Using
+        SQL.SQLInsertUpdateWithParams("INSERT INTO good_sets (parent_id, good_id, count, discount, is_deleted) VALUES (@set, @good, 3, 0, 0)",
+                                      New SQLiteParameter("@set", gift), New SQLiteParameter("@good", tea))
+
+        Using card As New frm_goodCard
+            ' The stored tea, of an ordinary category, is turned into a set: the card refuses with its message.
+            card._goodId = tea
+            SetPrivate(card, "selectedGoodType", 0)
+            Assert.Equal(1, Dialogs.Answer(DialogResult.OK, Sub() card.cmo_setStatus.SelectedIndex = 2))
+            Assert.Equal(0, card.cmo_setStatus.SelectedIndex)
+        End Using
+    End Sub
+
 End Class
