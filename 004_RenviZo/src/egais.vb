@@ -1546,9 +1546,9 @@ Public Class egais
                                "swr.id=si.id and " & _
                                 "si.good_id=g.id and g.id=ag.good_id and si.sale_id=s.id and s.is_deleted=0 and si.is_deleted=0 and " & _
                                 "g.group_id=gc.id and (gc.goods_type=4 OR gc.goods_type=6) and " & _
-                                "s.date_time>" & dateSQL(dateFrom) & " and s.date_time<" & dateSQL(dateTo) & " and (si.count-swr.returnCount)>0 " & _
+                                "s.date_time>=" & dateSQL(dateFrom) & " and s.date_time<" & dateSQL(dateTo.AddSeconds(1)) & " and (si.count-swr.returnCount)>0 " & _
                            "UNION all " & _
-                           "SELECT strftime('%d.%m.%Y', op.date_time) as 'dateTime', opi.good_id as id, opi.alcBarcode as barcode, g.name, ag.code, ag.size, (1) as count FROM egais_openPack as op, egais_openPack_items as opi, goods as g, alcohol_goods as ag WHERE opi.good_id=g.id and g.id=ag.good_id and op.id=opi.open_id and op.date_time>" & dateSQL(dateFrom) & " and op.date_time<" & dateSQL(dateTo) & ")"
+                           "SELECT strftime('%d.%m.%Y', op.date_time) as 'dateTime', opi.good_id as id, opi.alcBarcode as barcode, g.name, ag.code, ag.size, (1) as count FROM egais_openPack as op, egais_openPack_items as opi, goods as g, alcohol_goods as ag WHERE opi.good_id=g.id and g.id=ag.good_id and op.id=opi.open_id and op.date_time>=" & dateSQL(dateFrom) & " and op.date_time<" & dateSQL(dateTo.AddSeconds(1)) & ")"
 
             ' The subquery ends with a closing parenthesis, so "group by" can follow it directly.
             ' SQLite total() returns 0.0 instead of NULL for empty groups.

@@ -13,12 +13,12 @@ Public Class frm_OutMoneyLog
             Dim startWortTime As Date = CyvaZa.main.startWortTime
 
             ' The period is shifted to the working-day start. With a start of 08:30 and both
-            ' pickers on the same day, it runs from 08:30 that day to 08:30 the next, and both
-            ' ends are excluded.
+            ' pickers on the same day, it runs from 08:30 that day to 08:30 the next; the start is
+            ' included and the end excluded.
             Dim start_date As Date = date_1.Value.Date.AddHours(startWortTime.Hour).AddMinutes(startWortTime.Minute)
             Dim end_date As Date = date_2.Value.Date.AddDays(1).AddHours(startWortTime.Hour).AddMinutes(startWortTime.Minute)
 
-            Dim fltr_query As String = " (o.date_time>" & dateSQL(start_date) & ") and (o.date_time<" & dateSQL(end_date) & ")"
+            Dim fltr_query As String = " (o.date_time>=" & dateSQL(start_date) & ") and (o.date_time<" & dateSQL(end_date) & ")"
 
             Dim idx As Integer = cmo_cat.SelectedIndex - 1
             If cmo_cat.SelectedIndex > 0 Then

@@ -12,12 +12,12 @@ Public Class frm_checkMoneyLog
 
             d1 = date_1.Value.Date.AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)
             ' Both bounds use the opening time with seconds dropped, and d2 falls on the day after
-            ' date_2. With opening 09:30 over 5–6 Mar this gives 5 Mar 09:30 to 7 Mar 09:30, both
-            ' bounds exclusive.
+            ' date_2. With opening 09:30 over 5–6 Mar this gives 5 Mar 09:30 to 7 Mar 09:30, the
+            ' start included and the end excluded.
             d2 = date_2.Value.Date.AddDays(1).AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)
 
             Dim sWhere As String
-            sWhere = " (date_time>" & Funcs.dateSQL(d1) & ") and (date_time<" + Funcs.dateSQL(d2) + ")"
+            sWhere = " (date_time>=" & Funcs.dateSQL(d1) & ") and (date_time<" + Funcs.dateSQL(d2) + ")"
             ' Index 0 applies no section filter.
             If CyvaZa.netWork.state = CyvaZa.netWorkState.server And cmo_section.SelectedIndex > 0 Then
                 sWhere = sWhere & " and section_id=" & frm_sections.getSectionIdFromCmo(cmo_section)

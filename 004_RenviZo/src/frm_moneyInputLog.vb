@@ -41,13 +41,13 @@ Public Class frm_moneyInputLog
             Dim d1, d2 As DateTime
             ' The period starts at the work-day start time on date_1 and ends at the same time on
             ' the day after date_2. For example, with a start time of 08:30 and dates 1st to 3rd,
-            ' it runs from 1st 08:30 to 4th 08:30, and both bounds are exclusive.
+            ' it runs from 1st 08:30 to 4th 08:30, the start included and the end excluded.
             d1 = date_1.Value.Date.AddHours(s.Hour).AddMinutes(s.Minute)
             d2 = date_2.Value.Date.AddDays(1).AddHours(s.Hour).AddMinutes(s.Minute)
 
             Dim str_filter As String = ""
 
-            str_filter &= " (im.date_time>" & dateSQL(d1) & ") and (im.date_time<" & dateSQL(d2) & ")"
+            str_filter &= " (im.date_time>=" & dateSQL(d1) & ") and (im.date_time<" & dateSQL(d2) & ")"
 
             If str_filter.Length > 0 Then
                 str_filter &= " and "

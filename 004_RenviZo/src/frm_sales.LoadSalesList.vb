@@ -55,7 +55,7 @@ Partial Public Class frm_sales
             Dim startWorkTime As Date = CyvaZa.main.startWortTime
 
             ' Periods follow working days, not calendar days. With a start time of 06:30 and dates
-            ' 5 to 7, the range is the 5th 06:30 to the 8th 06:30, both bounds strict. Zero dates
+            ' 5 to 7, the range is the 5th 06:30 to the 8th 06:30, the start included. Zero dates
             ' mean the pickers are used instead.
             Dim d1 As Date = If(iStartDate <> #00:00:00#, iStartDate.Date, Me.date_1.Value.Date)
             d1 = d1.AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)
@@ -65,7 +65,7 @@ Partial Public Class frm_sales
             date_2.Value = d2.Date.AddDays(-1)
 
             Dim sqlSearch As String = String.Empty
-            sqlSearch &= " and s.date_time > " & dateSQL(d1) & " and s.date_time <  " & dateSQL(d2)
+            sqlSearch &= " and s.date_time >= " & dateSQL(d1) & " and s.date_time <  " & dateSQL(d2)
 
             If Me.txt_name_filter.TextLength > 0 Then
                 ' Product text matches the lower-cased name or barcode as a substring, or the sale

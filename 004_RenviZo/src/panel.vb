@@ -187,10 +187,10 @@ Public Class panel
             End With
 
             'get summ for all payments
-            Dim summ As Decimal = SQL.SQLSelect("SELECT TOTAL(summ) FROM sales_payments WHERE date_time>" & dateSQL(startDateTime.Date.AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)) &
+            Dim summ As Decimal = SQL.SQLSelect("SELECT TOTAL(summ) FROM sales_payments WHERE date_time>=" & dateSQL(startDateTime.Date.AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)) &
                                     " and date_time<" & dateSQL(endDateTime.Date.AddDays(1).AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)) & " and is_deleted=0").Tables(0).Rows(0).Item(0)
             ' The payment window runs from the work start time on the first day to the same time
-            ' after the last day, and both bounds are exclusive. For example, with a start time of
+            ' after the last day, the start included and the end excluded. For example, with a start time of
             ' 08:30, a single day D covers D 08:30 to D+1 08:30. TOTAL returns 0.0 rather than
             ' NULL when nothing matches, so an empty period still converts.
             lbl_payedSumm.Text = summ.ToString("N2")
@@ -198,7 +198,7 @@ Public Class panel
             'находим сумму по задолженностям, которые оплачены за установленный временной интервал
             Dim _SQL As String = "SELECT TOTAL(sp.summ) as summ FROM sales as s, sales_payments as sp WHERE s.id=sp.sale_id " &
                     "and julianday(sp.date_time)- julianday(s.date_time)>  0.01 and sp.summ>0 " &
-                    "and sp.date_time>" & dateSQL(startDateTime.Date.AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)) &
+                    "and sp.date_time>=" & dateSQL(startDateTime.Date.AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)) &
             " and sp.date_time<" & dateSQL(endDateTime.Date.AddDays(1).AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)) &
             " and s.is_deleted=0 and sp.is_deleted=0"
             ' A payment counts as repaying a debt when it is positive and was made more than 0.01
@@ -330,14 +330,14 @@ Public Class panel
     ''' </summary>
     Public Function getPeyMethodSumm(ByVal startDate As Date, ByVal endDate As Date, Optional ByVal sectionId As Integer = -2) As List(Of entity.payment)
         ' Each business day runs from the work start time to the same time the next day. One
-        ' millisecond is taken off the end, and both comparisons are strict, so a payment exactly
-        ' on either boundary is never counted.
+        ' millisecond is taken off the end, and the start is included, so a payment exactly at
+        ' the work start time counts in the day that it opens.
         Try
             Dim startWorkTime As Date = CyvaZa.main.startWortTime
             startDate = startDate.Date.AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)
             endDate = endDate.Date.AddDays(1).AddHours(startWorkTime.Hour).AddMinutes(startWorkTime.Minute)
             endDate = endDate.AddMilliseconds(-1)
-            Dim _SQL As String = "SELECT TOTAL(summ) as summ FROM sales_payments WHERE date_time>" & dateSQL(startDate) & " and date_time<" & dateSQL(endDate) &
+            Dim _SQL As String = "SELECT TOTAL(summ) as summ FROM sales_payments WHERE date_time>=" & dateSQL(startDate) & " and date_time<" & dateSQL(endDate) &
                                     If(sectionId <> -2, " and section_id=" & sectionId, "") & "  and is_deleted=0 and method="
             Dim list As New List(Of entity.payment)
             ' One query runs per method code, 0 to 4, so the list always has five entries on
