@@ -154,13 +154,9 @@ Public Class CyvaZa
                 If Not IO.File.Exists(path) Then
                     Continue For
                 Else
-                    Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                    Try
+                    Using fl As New FileStream(path, FileMode.Open, FileAccess.Read)
                         xd.Load(fl)
-                    Finally
-                        fl.Close()
-                        fl.Dispose()
-                    End Try
+                    End Using
 
                     Select Case file
                         Case localConfig
@@ -204,13 +200,9 @@ Public Class CyvaZa
                         ' Read access with the default share mode fails while another stream has
                         ' the file open for writing, as setSetup does. The exception is caught
                         ' below and the caller gets errValue.
-                        Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        Try
+                        Using fl As New FileStream(path, FileMode.Open, FileAccess.Read)
                             xd.Load(fl)
-                        Finally
-                            fl.Close()
-                            fl.Dispose()
-                        End Try
+                        End Using
                         zLocalConfigXml = xd
                     Else
                         xd = zLocalConfigXml
@@ -219,13 +211,9 @@ Public Class CyvaZa
                     If IsNothing(zDevicesXml) Then
                         If Not IO.File.Exists(path) Then Return errValue
 
-                        Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        Try
+                        Using fl As New FileStream(path, FileMode.Open, FileAccess.Read)
                             xd.Load(fl)
-                        Finally
-                            fl.Close()
-                            fl.Dispose()
-                        End Try
+                        End Using
                         zDevicesXml = xd
                     Else
                         xd = zDevicesXml
@@ -234,13 +222,9 @@ Public Class CyvaZa
                     If IsNothing(zDesignXml) Then
                         If Not IO.File.Exists(path) Then Return errValue
 
-                        Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        Try
+                        Using fl As New FileStream(path, FileMode.Open, FileAccess.Read)
                             xd.Load(fl)
-                        Finally
-                            fl.Close()
-                            fl.Dispose()
-                        End Try
+                        End Using
                         zDesignXml = xd
                     Else
                         xd = zDesignXml
@@ -249,13 +233,9 @@ Public Class CyvaZa
                     If IsNothing(zConfigXml) Then
                         If Not IO.File.Exists(path) Then Return errValue
 
-                        Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        Try
+                        Using fl As New FileStream(path, FileMode.Open, FileAccess.Read)
                             xd.Load(fl)
-                        Finally
-                            fl.Close()
-                            fl.Dispose()
-                        End Try
+                        End Using
                         zConfigXml = xd
                     Else
                         xd = zConfigXml
@@ -264,13 +244,9 @@ Public Class CyvaZa
                     If IsNothing(zNetWorkXml) Then
                         If Not IO.File.Exists(path) Then Return errValue
 
-                        Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                        Try
+                        Using fl As New FileStream(path, FileMode.Open, FileAccess.Read)
                             xd.Load(fl)
-                        Finally
-                            fl.Close()
-                            fl.Dispose()
-                        End Try
+                        End Using
                         zNetWorkXml = xd
                     Else
                         xd = zNetWorkXml
@@ -280,13 +256,9 @@ Public Class CyvaZa
                 Case Else
                     If Not IO.File.Exists(path) Then Return errValue
 
-                    Dim fl As New FileStream(path, FileMode.Open, FileAccess.Read)
-                    Try
+                    Using fl As New FileStream(path, FileMode.Open, FileAccess.Read)
                         xd.Load(fl)
-                    Finally
-                        fl.Close()
-                        fl.Dispose()
-                    End Try
+                    End Using
             End Select
 
             Dim razdNode As XmlNode
