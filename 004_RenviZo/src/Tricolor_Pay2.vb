@@ -275,19 +275,10 @@ Public Class Tricolor_Pay2
     End Sub
 
     Private Sub Tricolor_Pay2_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
-        If Me.Visible Then
-            timer1.Start()
-        Else
-            timer1.Stop()
-        End If
-    End Sub
-
-    Private Sub Tricolor_Pay2_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        timer1.Stop()
+        timer1.Enabled = Visible
     End Sub
 
     Private Sub Tricolor_Pay2_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        timer1.Stop()
         timer1.Dispose()
     End Sub
 
