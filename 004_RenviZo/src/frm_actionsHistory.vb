@@ -11,7 +11,6 @@ Namespace RenviZo
 ''' </summary>
 Public Class frm_actionsHistory
     Public currentAction As frm_goodsListForActions.actionsWithGoods
-    Private _rollbackFailed As Boolean
     ''' <summary>
     ''' Resets every per-journal control first, because the same instance can be reused for a
     ''' different action. An access check that returns -1 exits before Show(), so the form is never
@@ -337,7 +336,6 @@ Public Class frm_actionsHistory
                 .SetParameterValue("CompanyName", CyvaZa.company.name)
                 .SetParameterValue("CompanyInfo", CyvaZa.company.Info)
                 .Show()
-                rep.Dispose()
             End With
             End Using
         Catch ex As Exception
@@ -752,8 +750,7 @@ Public Class frm_actionsHistory
             Dim inventoryDetail As DataTable = SQLSelect("SELECT is_complete FROM inventories WHERE id=" & invId).Tables(0)
             Dim isComplete As Boolean = CInt(inventoryDetail.Rows(0)(0)) = 1
             If isComplete Then
-                rollbackInventory(invId)
-                If _rollbackFailed Then Exit Sub
+                If Not rollbackInventory(invId) Then Exit Sub
             End If
             SQLInsertUpdate("UPDATE inventories SET is_deleted=1 WHERE id=" & invId, True)
         Catch ex As Exception
@@ -764,8 +761,7 @@ Public Class frm_actionsHistory
     ''' Undoes a completed inventory by moving each good's stock back by the correction it applied,
     ''' inside one transaction. A splash screen runs on a background thread meanwhile.
     ''' </summary>
-    Private Sub rollbackInventory(ByVal invId As Integer)
-        _rollbackFailed = False
+    Private Function rollbackInventory(ByVal invId As Integer) As Boolean
         Try
             Dim thr As New Thread(AddressOf wait.ShowSplashScreen)
             thr.IsBackground = True
@@ -784,15 +780,16 @@ Public Class frm_actionsHistory
             Next
             SQlcommit()
             wait.CloseSplashScreen()
+            Return True
         Catch ex As Exception
-            _rollbackFailed = True
             ' The splash screen is closed before the rollback and the error message, so it does
             ' not stay over the dialog.
             wait.CloseSplashScreen()
             SQLrollback()
             frm_errorMsg.error("Ошибка при удалении инвентаризации", ex, True)
+            Return False
         End Try
-    End Sub
+    End Function
 #End Region
 #Region "writeOffs"
     ''' <summary>

@@ -489,7 +489,6 @@ Public Class panel
                 .SetParameterValue("moneyIncomeSumm", CDec(lbl_inputSumm.Text))
 
                 .Show()
-                .Dispose()
             End With
             End Using
         Catch ex As Exception
