@@ -221,7 +221,7 @@ Partial Public Class frm_sales
                 "c.id as id, " &
                 "c.name as name, " &
                 "cg.name as cg_name " &
-                "FROM clients as c, clients_groups as cg").Tables(0)
+                "FROM clients as c LEFT JOIN clients_groups as cg ON cg.id=c.group_id").Tables(0)
             End If
 
             'Табличка для поиска номеров заказов на основной кух

@@ -158,4 +158,25 @@ Public Class SaleTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SalesJournalShowsTheGroupOfTheSalesClient()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 100, 10)
+        Dim retail As New tellavel.db.clientsAndGroups.group With {.name = "Розница"}
+        retail.save()
+        Dim wholesale As New tellavel.db.clientsAndGroups.group With {.name = "Опт"}
+        wholesale.save()
+        Dim buyer As New tellavel.db.clientsAndGroups.client With {.name = "Иванов Иван", .groupId = wholesale.id}
+        buyer.save()
+        Dim saleId = Sell(100, {tea, 1, 100})
+        SQL.SQLInsertUpdateWithParams("UPDATE sales SET client_id=@c WHERE id=@s", New SQLiteParameter("@c", buyer.id), New SQLiteParameter("@s", saleId))
+
+        Using journal As New frm_sales
+            journal.cClientGroup.Visible = True
+            journal._loadSalesList(Now.AddDays(-1), Now)
+            Dim row = journal.dg_Sales.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells(journal.cNum.Index).Value) = saleId)
+            Assert.Equal("Опт", row.Cells(journal.cClientGroup.Index).Value)
+        End Using
+    End Sub
+
 End Class
