@@ -139,10 +139,10 @@ start:
 
                     'определяем тип значения в ячейке "скидка"
                     Dim discountSource As String = row.Cells(cGoodDiscount.Index).Tag
-                    ' A cheque discount is recomputed on every pass. Resetting it to zero first
-                    ' means a lowered cheque discount replaces the old one instead of keeping the
-                    ' higher value.
-                    If discountSource = "cheque" Then
+                    ' A cheque or client discount is recomputed on every pass. Resetting it to zero
+                    ' first means a lowered or cleared one replaces the old one instead of keeping
+                    ' the higher value.
+                    If discountSource = "cheque" Or discountSource = "client" Then
                         row.Cells(cGoodDiscount.Index).Value = 0
                         goodDiscount = 0
                     End If
@@ -155,11 +155,8 @@ start:
                             row.Cells(cGoodDiscount.Index).Tag = "cheque"
                             goodDiscount = chequeDiscount
                         End If
-                        ' Checks the tag as it was before this pass. A row already marked "client"
-                        ' always takes the current client discount, even a lower one or zero, so
-                        ' clearing the client also clears its discount. Otherwise the client
-                        ' discount wins only when it is larger.
-                        If _clientDiscount > goodDiscount Or discountSource = "client" Then
+                        ' The client discount wins only when it is larger than the cheque discount.
+                        If _clientDiscount > goodDiscount Then
                             row.Cells(cGoodDiscount.Index).Value = _clientDiscount
                             row.Cells(cGoodDiscount.Index).Tag = "client"
                             goodDiscount = _clientDiscount

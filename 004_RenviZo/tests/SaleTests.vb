@@ -179,4 +179,35 @@ Public Class SaleTests
         End Using
     End Sub
 
+    ''' <summary>In the cafe window: the cheque discount (10% from 200) reached after the client's smaller
+    ''' group discount (5%) was given to the row.</summary>
+    <Fact>
+    Public Sub CafeChequeDiscountReachedLaterBeatsTheSmallerClientDiscount()
+        TestData.UseFreshDatabase()
+        NewGood("Маргарита", NewCategory("Пицца"), 150, 100)
+        SQL.SQLInsertUpdate("INSERT INTO config_discountrules (startSumm, discount, type) VALUES (200, 10, 1)")
+        Dim vip As New tellavel.db.clientsAndGroups.group With {.name = "VIP", .discount = 5}
+        vip.save()
+        Dim guest As New tellavel.db.clientsAndGroups.client With {.name = "Петров Петр", .groupId = vip.id}
+        guest.save()
+
+        Using cafe As New Sens_main
+            cafe.reset_menu()
+            ' The category, then the good in it. The list keeps a selection only once it has a window.
+            Assert.NotEqual(IntPtr.Zero, cafe.menu_list.Handle)
+            For i = 1 To 2
+                cafe.menu_list.Items(0).Selected = True
+                CallPrivate(cafe, "menu_list_MouseClick", cafe.menu_list, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0), -1D, True)
+            Next
+            cafe._clientId = guest.id
+            cafe.loadClientInfo()
+            cafe.Order_recalc(False)
+            Assert.Equal(5D, CDec(cafe.dg_basket.Rows(0).Cells(cafe.cGoodDiscount.Index).Value))
+
+            cafe.dg_basket.Rows(0).Cells(cafe.cGoodCount.Index).Value = 2D
+            cafe.Order_recalc(False)
+            Assert.Equal(10D, CDec(cafe.dg_basket.Rows(0).Cells(cafe.cGoodDiscount.Index).Value))
+        End Using
+    End Sub
+
 End Class
