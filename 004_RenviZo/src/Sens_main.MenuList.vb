@@ -546,7 +546,7 @@ Partial Public Class Sens_main
     End Sub
 
 
-    Private Sub cmd_count_click() Handles cmd_count.MouseUp, cmd_count.Click
+    Private Sub cmd_count_click() Handles cmd_count.Click
         Try
 
             Dim cntRec As Integer = dg_basket.SelectedRows.Count

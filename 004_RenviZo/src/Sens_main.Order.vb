@@ -7,7 +7,7 @@ Namespace RenviZo
 Partial Public Class Sens_main
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmd_ok_click() Handles cmd_OK.MouseUp, cmd_OK.Click
+    Private Sub cmd_ok_click() Handles cmd_OK.Click
         Try
             If TellavelClient.sendPingToServer(False, 3) = False Then
                 MessageBox.Show("Действие невозможно выполнить. т.к. нет связи с сервером.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
