@@ -65,7 +65,7 @@ Partial Public Class frm_sales
                                 From item In sale.ItemsList
                                 Join good In allGoods On item.goodId Equals good.id
                                 Select sale, item, good
-                filteredSales = filtered1.Where(AddressOf _getSearchFilter).Select(Function(s) s.sale)
+                filteredSales = filtered1.Where(AddressOf _getSearchFilter).Select(Function(s) s.sale).Distinct()
             End If
             ' A sale passes if any of its items is in a checked category. Its grid rows still list
             ' every item of the sale.
@@ -74,7 +74,7 @@ Partial Public Class frm_sales
                       From items In sale.ItemsList
                       Join good In allGoods On items.goodId Equals good.id
                       Join group In checkedCategories On good.groupId Equals group
-                      Select sale
+                      Select sale Distinct
             End If
 
             If _clientId > -1 Then filteredSales = filteredSales.Where(Function(s) s.clientId = _clientId)
