@@ -145,12 +145,14 @@ Public Class syncXml
                 Catch ex As Exception
 
                 End Try
-                ' Unlike the other optional columns, an empty value is kept as read. Anything that
-                ' is not Nothing goes through SqlNumber, where an unparsable value throws and
-                ' rolls back the whole load.
+                ' Anything that is not Nothing goes through SqlNumber, where an unparsable value
+                ' throws and rolls back the whole load.
                 Dim gr_is_ukr_excise As String = Nothing
                 Try
-                    gr_is_ukr_excise = catalog.Tables(0).Select(gr_filter)(0)("is_ukr_excise").ToString
+                    Dim s As String = catalog.Tables(0).Select(gr_filter)(0)("is_ukr_excise").ToString
+                    If Trim(s).Length > 0 Then
+                        gr_is_ukr_excise = s
+                    End If
                 Catch ex As Exception
 
                 End Try
@@ -398,7 +400,7 @@ Public Class syncXml
             ' Existing clients and groups are read once, before the loop. The lookups below search
             ' these lists, not the database.
             Dim clientsSQL = tellavel.db.clientsAndGroups.client.getClientsList(False, -1)
-            Dim GroupsSQL = tellavel.db.clientsAndGroups.group.getGroupsList(True, -1)
+            Dim GroupsSQL = tellavel.db.clientsAndGroups.group.getGroupsList(True, -1).ToList
 
             ' An empty or Nothing uid skips the client, because VB string comparison treats
             ' Nothing as equal to "".
@@ -419,6 +421,7 @@ Public Class syncXml
                     ' the current culture.
                     gr2save.name = "Группа (скидка: " & gr2save.discount & "%, цена: " & gr2save.priceColumn & ")"
                     gr2save.save()
+                    GroupsSQL.Add(gr2save)
                 End If
 
                 ' The uid links a file client to a stored one, whose id is reused below. New

@@ -260,4 +260,33 @@ Public Class ExchangeTests
         Assert.Contains("7z" & ChrW(1) & ChrW(2) & ChrW(3), body)
     End Sub
 
+    <Fact>
+    Public Sub ClientsFromXmlWithTheSameDiscountAndPriceShareOneNewGroup()
+        TestData.UseFreshDatabase()
+        Dim file = tempFolder("clients") & ".xml"
+        IO.File.WriteAllText(file, "<clients><client><uid>u-1</uid><name>Петров</name><discount>5</discount><price_id>2</price_id></client>" &
+                                   "<client><uid>u-2</uid><name>Сидоров</name><discount>5</discount><price_id>2</price_id></client></clients>")
+
+        Assert.True(syncXml.loadClients(file, False))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM clients_groups WHERE discount=5 AND priceColumn=2")))
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM clients c, clients_groups g WHERE c.group_id=g.id AND g.discount=5 AND c.is_deleted=0")))
+    End Sub
+
+    <Fact>
+    Public Sub CatalogGroupWithoutTheExciseFieldLoadsBesideOneWithIt()
+        TestData.UseFreshDatabase()
+        Dim file = tempFolder("catalog") & ".xml"
+        IO.File.WriteAllText(file,
+            "<goods><good><uid>g-1</uid><name>Кофе</name><barcode>4600000000017</barcode><group_uid>c-1</group_uid><group_name>Напитки</group_name>" &
+            "<price>150</price><stock>10</stock></good><good><uid>g-2</uid><name>Водка</name><barcode>4600000000024</barcode><group_uid>c-2</group_uid>" &
+            "<group_name>Алкоголь</group_name><price>400</price><stock>5</stock><is_ukr_excise>1</is_ukr_excise></good></goods>")
+
+        ' A failed load shows its error box; it is answered No (send no report).
+        Dim loaded As Boolean
+        Dialogs.Answer(System.Windows.Forms.DialogResult.No, Sub() loaded = syncXml.loadCatalog(file, False))
+        Assert.True(loaded)
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM goods WHERE uid IN ('g-1', 'g-2') AND is_deleted=0")))
+        Assert.Equal(1L, CLng(Scalar("SELECT is_ukr_excise FROM goodsCategories WHERE uid='c-2'")))
+    End Sub
+
 End Class
