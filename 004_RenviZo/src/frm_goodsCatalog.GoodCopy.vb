@@ -86,6 +86,7 @@ Partial Public Class frm_goodsCatalog
             Return copyIds
 
         Catch ex As Exception
+            SQL.SQLrollback()
             frm_errorMsg.error("Ошибка при создании копии товара", ex, True)
             Return Nothing
         End Try
