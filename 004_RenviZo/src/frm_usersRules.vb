@@ -731,8 +731,8 @@ Public Class frm_usersRules
             Dim cAdmin = locate.getStr(locate.strs.администратор)
             Dim cSuperadmin = locate.getStr(locate.strs.суперадминистратор)
 
-            ' All inserts and updates run between SQLbegin and SQlcommit. An exception skips the
-            ' commit, and False is returned.
+            ' All inserts and updates run between SQLbegin and SQlcommit. An exception rolls them
+            ' back, and False is returned.
             SQL.SQLbegin()
 
             ' Group header rows hold an empty string in the hidden id column, and this length
@@ -778,6 +778,7 @@ Public Class frm_usersRules
             SQL.SQlcommit()
             Return True
         Catch ex As Exception
+            SQL.SQLrollback()
             PublicSub.Nlogger.Error(ex)
             Return False
         End Try
