@@ -174,19 +174,21 @@ Public Class Atol10
     End Function
 
     Public Function cashOut(summ As Decimal, Optional userName As String = "Кассир") As tellavel.devices.kkm.actionResult Implements tellavel.devices.kkm.IKkm.cashOut
-        ' The Decimal sum is passed to the driver as Double. The method returns done whatever the
-        ' driver reports.
+        ' The Decimal sum is passed to the driver as Double. The method returns done only when the
+        ' driver reports no error.
         tellavel.devices.kkm.mainKkmDriver.setParam(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_SUM, CDbl(summ))
         tellavel.devices.kkm.mainKkmDriver.cashOutcome()
-        Return New tellavel.devices.kkm.actionResult With {.result = tellavel.devices.kkm.actionResult.results.done}
+        Dim res = tellavel.devices.kkm.mainKkmDriver.errorCode = 0
+        Return New tellavel.devices.kkm.actionResult With {.result = If(res, tellavel.devices.kkm.actionResult.results.done, tellavel.devices.kkm.actionResult.results.unknown)}
     End Function
 
     Public Function cashInput(summ As Decimal, Optional userName As String = "Кассир") As tellavel.devices.kkm.actionResult Implements tellavel.devices.kkm.IKkm.cashInput
-        ' As in cashOut, the sum is passed as Double and done is returned regardless of the driver
-        ' result.
+        ' As in cashOut, the sum is passed as Double and done is returned only when the driver
+        ' reports no error.
         tellavel.devices.kkm.mainKkmDriver.setParam(tellavel.devices.kkm.mainKkmDriver.LIBFPTR_PARAM_SUM, CDbl(summ))
         tellavel.devices.kkm.mainKkmDriver.cashIncome()
-        Return New tellavel.devices.kkm.actionResult With {.result = tellavel.devices.kkm.actionResult.results.done}
+        Dim res = tellavel.devices.kkm.mainKkmDriver.errorCode = 0
+        Return New tellavel.devices.kkm.actionResult With {.result = If(res, tellavel.devices.kkm.actionResult.results.done, tellavel.devices.kkm.actionResult.results.unknown)}
     End Function
 
     ''' <summary>

@@ -120,6 +120,8 @@ Public Class KkmTests
         Assert.Equal(500D, kkmPrinters.getSummInKKM())
         Assert.True(kkmPrinters.outMoneyFromKKM(120))
         Assert.Equal(380D, kkmPrinters.getSummInKKM())
+        ' The register refuses to pay out more than it holds.
+        Assert.False(kkmPrinters.outMoneyFromKKM(1000))
 
         Call New printDocs().returnGoodsOnKKM(Goods({tea, 2, 100, 0, ""}), {0D, 200D, 0D, 0D, 0D, 0D}, 0)
 
