@@ -138,8 +138,8 @@ Partial Public Class Main
                 If Renting = 0 And CDec(txt_nal_summ.Text) = 0 Then cashRemainder = totalSummReal Else cashRemainder = CDec(txt_nal_summ.Text)
 
                 PublicSub.Nlogger.Debug("Продаю товары")
-                ' The fifth argument is the net-of-VAT sum minus the displayed total. Example: net
-                ' 240 and displayed 300 pass -60.
+                ' The fifth argument is the sum after the line discounts minus the displayed total.
+                ' Example: 240 after line discounts and displayed 300 pass -60.
                 resSale = _salingGoods(salesGoods, _clientId, chk_print.Checked, cashRemainder, totalSumm - totalSummReal, Nothing, certificatesInBasket)
 
                 ' -1 marks a failed sale. Without KazanRepay the handler stops here; otherwise the

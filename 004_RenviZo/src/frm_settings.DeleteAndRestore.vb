@@ -461,8 +461,8 @@ Partial Public Class frm_settings
         Try
             PublicSub.Nlogger.Debug("Начинаю проверка апи ключа в TELLAVEL.Online")
 
-            ' Without internet access this returns True, so the connection test shows no message
-            ' at all, neither success nor failure.
+            ' Without internet access this returns True, so settings still save offline; the
+            ' connection test then reports success although no request was sent.
             If (Not IsInternet()) Then
                 PublicSub.Nlogger.Error("Нет подклчюения к интернет")
                 Return True
