@@ -52,9 +52,12 @@ Partial Public Class Sens_main
                     End If
                 End If
 
-                saveOrder()
-
-                ' saveOrder catches its own exceptions, so this runs even when saving failed.
+                ' A failed save keeps the basket and the order as they were, with nothing printed
+                ' or paid.
+                If Not saveOrder() Then
+                    Main.blockForms(True)
+                    Exit Sub
+                End If
                 _isNewOrder = False
 
                 ' With the "saling" tag, OK also takes payment. A new order starts only if payment
@@ -133,16 +136,17 @@ Partial Public Class Sens_main
 
                 Dim now1 As DateTime = Now
 
+                Dim written As Boolean
                 If d.Tables(0).Rows.Count = 0 Then
-                    SQL.SQLInsertUpdate("INSERT INTO cafe_orders (id, date_time_in, [Table], Summ_in, [close], client_id ,peoples) VALUES ('" & orderId & "'," & dateSQL(now1) & ", '" & tableNum & "','0', '0','" & clientId & "','" & peopleCount & "') ", True)
+                    written = SQL.SQLInsertUpdate("INSERT INTO cafe_orders (id, date_time_in, [Table], Summ_in, [close], client_id ,peoples) VALUES ('" & orderId & "'," & dateSQL(now1) & ", '" & tableNum & "','0', '0','" & clientId & "','" & peopleCount & "') ", True)
                 Else
                     ' An existing order only gets table, people and client updated. Its start
                     ' time, paid sum and close flag are left as they were.
-                    SQL.SQLInsertUpdate("UPDATE cafe_orders SET [table]='" & tableNum & "', peoples='" & peopleCount & "', client_id='" & clientId & "'  WHERE id='" & orderId & "'", True)
+                    written = SQL.SQLInsertUpdate("UPDATE cafe_orders SET [table]='" & tableNum & "', peoples='" & peopleCount & "', client_id='" & clientId & "'  WHERE id='" & orderId & "'", True)
                 End If
 
                 'и его позиции
-                SQL.SQLInsertUpdate("DELETE FROM cafe_order_items WHERE order_id='" & orderId & "'", True)
+                written = written AndAlso SQL.SQLInsertUpdate("DELETE FROM cafe_order_items WHERE order_id='" & orderId & "'", True)
 
                 ' Items are rewritten in full on every save: all earlier rows of the order are
                 ' deleted, then each basket row is inserted with the same timestamp. A changed
@@ -154,11 +158,12 @@ Partial Public Class Sens_main
                     Dim goodPrice As Decimal = r.Item("price")
                     Dim goodComment As String = r.Item("comment")?.ToString
 
-                    SQL.SQLInsertUpdate("INSERT INTO cafe_order_items  (order_id, date_time, Good_id, Good_count, Discount, good_price, comment) VALUES ('" & orderId & "'," & dateSQL(now1) & ",'" & goodId & "', '" & SummSQL(goodCount) & "','" & SummSQL(goodDiscount) & "', " & SummSQL(goodPrice) & ", '" & TextSQL(goodComment) & "') ", True)
+                    written = written AndAlso SQL.SQLInsertUpdate("INSERT INTO cafe_order_items  (order_id, date_time, Good_id, Good_count, Discount, good_price, comment) VALUES ('" & orderId & "'," & dateSQL(now1) & ",'" & goodId & "', '" & SummSQL(goodCount) & "','" & SummSQL(goodDiscount) & "', " & SummSQL(goodPrice) & ", '" & TextSQL(goodComment) & "') ", True)
                 Next
 
-                ' Commit happens only after the header and every item are written. Any exception
-                ' rolls back and returns -1, which callers treat as not saved.
+                ' Commit happens only after the header and every item are written. A failed write or
+                ' any exception rolls back and returns -1, which callers treat as not saved.
+                If Not written Then Throw New DataException("Заказ не записан в базу данных")
                 SQL.SQlcommit()
 
                 Return orderId
@@ -170,7 +175,7 @@ Partial Public Class Sens_main
         End Try
     End Function
 
-    Public Sub saveOrder()
+    Public Function saveOrder() As Boolean
         Try
             'current order
             Dim orderId As Integer = CInt(lbl_order.Text)
@@ -227,6 +232,9 @@ Partial Public Class Sens_main
 
                     Funcs.showNotification("Действие выполнено", "Заказ успешно сохранен на сервере под номером " & oId, 10, False)
 
+                Else
+                    MessageBox.Show("Не удалось сохранить заказ на сервере.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return False
                 End If
             Else
                 Dim orderId_ As Integer = writeOrderToBase(orderId, tableNum, peoplesCount, newOrder, _clientId)
@@ -234,18 +242,20 @@ Partial Public Class Sens_main
                 If orderId_ > 0 Then
                     orderId = orderId_
                     lbl_order.Text = orderId_.ToString
+                Else
+                    Return False
                 End If
             End If
 
-            ' This runs even when the save above did not succeed.
             printCheckToKitchen(savedOrderItems, _isNewOrder)
-
+            Return True
         Catch ex As Exception
             SQL.SQLrollback()
             Dim msg As String = "Ошибка при сохранении заказа"
             frm_errorMsg.error(msg, ex, True)
+            Return False
         End Try
-    End Sub
+    End Function
 
     Private Sub sendToPrint()
         Try

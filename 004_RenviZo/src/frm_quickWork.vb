@@ -62,7 +62,7 @@ Public Class frm_quickWork
         Try
             Dim f As Sens_main = cafeForm()
             If Not applyToOrder(f) Then Exit Sub
-            f.saveOrder()
+            If Not f.saveOrder() Then Exit Sub
             f._isNewOrder = False
             f.NewOrder()
             Me.Close()
@@ -80,7 +80,7 @@ Public Class frm_quickWork
             If Not applyToOrder(f) Then Exit Sub
             ' The order is written first, so the sale closes an order that exists (closeOrder
             ' updates cafe_orders by the number saveOrder put into lbl_order).
-            f.saveOrder()
+            If Not f.saveOrder() Then Exit Sub
             f._isNewOrder = False
             ' A failed payment keeps the saved order in the basket, as Sens_main does.
             If f.Saling(True) Then
