@@ -727,7 +727,7 @@ Public Class frm_revision
                             MessageBox.Show("Информация об инвентаризации не была сохранена в базе данных.", "TELLAVEL.Market - " & Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
                         End If
-                        correctBase() 'если прошли проверки и сохранение и фиксация инвентаризации в базе, корректируем базу
+                        If Not correctBase() Then Exit Sub 'если прошли проверки и сохранение и фиксация инвентаризации в базе, корректируем базу
                         baseCorrected = True
                         Me.Close()
                 End Select
@@ -826,7 +826,7 @@ Public Class frm_revision
     ''' Sets stock to the fact count for every grid row in one transaction, on goods for plain rows
     ''' and on goods_modifications for modification rows. Any error rolls all of them back.
     ''' </summary>
-    Private Sub correctBase()
+    Private Function correctBase() As Boolean
         ' The wait splash runs on its own background thread so it can show while this thread is
         ' busy with the updates.
         Dim thread As Thread = New Thread(AddressOf wait.ShowSplashScreen)
@@ -850,18 +850,20 @@ Public Class frm_revision
                 Else
                     ss = "UPDATE goods_modifications SET stock='" & Funcs.SummSQL(countInFact) & "' WHERE id=" & modId
                 End If
-                SQL.SQLInsertUpdate(ss, True)
+                If Not SQL.SQLInsertUpdate(ss, True) Then Throw New DataException("Остаток не записан в базу данных: " & ss)
             Next
 
 
             SQL.SQlcommit()
             wait.CloseSplashScreen()
+            Return True
         Catch ex As Exception
             wait.CloseSplashScreen()
             SQL.SQLrollback()
             frm_errorMsg.error("Ошибка при корректировке данных при инвентаризации", ex, True)
+            Return False
         End Try
-    End Sub
+    End Function
     Private Function saveInventoryToBase(complete As Boolean) As Boolean
         Try
             Nlogger.Debug("Сохранение инвентаризации в БД")
@@ -900,7 +902,10 @@ Public Class frm_revision
             Next
 
 
-            Return inventory.save
+            If Not inventory.save Then Return False
+            ' A later save from this form, after a failed stock update, rewrites the same count.
+            inventoryId = inventory.data.inventoryId
+            Return True
         Catch ex As Exception
             SQL.SQLrollback()
             frm_errorMsg.error("Ошибка при сохранении результатов инвентаризации", ex, True)
