@@ -99,7 +99,7 @@ Partial Public Class frm_sales
                 Case 0, 1, 2
                     filteredSales = From s In filteredSales
                           From p In s.PaymentsList.Where(Function(x) Not x.isDeleted)
-                          Where p.saleId = s.id And p.Method = _payMethod And s.PaymentsList.Distinct.Count = 1
+                          Where p.saleId = s.id And p.Method = _payMethod And s.PaymentsList.Where(Function(x) Not x.isDeleted).Distinct.Count = 1
                           Select s
                 Case 3
                     filteredSales = filteredSales.Where(Function(s) s.PaymentsList.Where(Function(x) Not x.isDeleted).Distinct.Count > 1)

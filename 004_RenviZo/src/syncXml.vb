@@ -819,7 +819,7 @@ Public Class syncXml
             createChild(xmlDoc, rootNode, "id", id.ToString)
             createChild(xmlDoc, rootNode, "date_time", dateT.ToString("yyyy-MM-dd HH-mm-ss"))
             createChild(xmlDoc, rootNode, "user_id", userId.ToString)
-            createChild(xmlDoc, rootNode, "comment", CStr(comment))
+            createChild(xmlDoc, rootNode, "comment", comment.ToString)
             Dim rItemsGroup = xmlDoc.CreateElement("items")
 
             Dim writeOffItems = SQLSelect("SELECT wi.good_id as good_id, g.uid as good_uid, wi.count as count, g.name as good_name FROM write_offs_items as wi, goods as g WHERE wi.good_id=g.id and wi.is_deleted=0 and wi.write_off_id=" & id).Tables(0)
