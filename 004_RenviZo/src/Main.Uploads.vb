@@ -14,6 +14,11 @@ Partial Public Class Main
 
 #Region "Var"
     'pub var
+    ''' <summary>
+    ''' Taken while nc.db is written or copied, so the per-minute copy and the TELLAVEL.Online
+    ''' upload don't work on the file at the same time.
+    ''' </summary>
+    Private Shared nonCryptDbLock As New Object
 #End Region
 
     ''' <summary>
@@ -61,20 +66,22 @@ Partial Public Class Main
             Funcs.fileSystem.exitsOrCreateDirectory(nonPassDBpath)
             'копируем файл общей базы данных
             If Not Directory.Exists(Paths.AppDataPath & "\tellavel.online") Then Directory.CreateDirectory(Paths.AppDataPath & "\tellavel.online")
-            ' Committed transactions go from main.db-wal into main.db first, so the copy holds them.
-            SQLInsertUpdate("pragma wal_checkpoint(full);", True)
-            File.Copy(Paths.AppDataPath & "\main.db", nonPassDBpath & "\nc.db", True)
-            'создаем подключение с паролем к копии основной бд
-            Dim con As SQLite.SQLiteConnection
-            con = ConnectSQL(nonPassDBpath & "\nc.db", True)
-            'объявляем команду
-            Dim cmd As SQLite.SQLiteCommand
-            cmd = con.CreateCommand
+            SyncLock nonCryptDbLock
+                ' Committed transactions go from main.db-wal into main.db first, so the copy holds them.
+                SQLInsertUpdate("pragma wal_checkpoint(full);", True)
+                File.Copy(Paths.AppDataPath & "\main.db", nonPassDBpath & "\nc.db", True)
+                'создаем подключение с паролем к копии основной бд
+                Dim con As SQLite.SQLiteConnection
+                con = ConnectSQL(nonPassDBpath & "\nc.db", True)
+                'объявляем команду
+                Dim cmd As SQLite.SQLiteCommand
+                cmd = con.CreateCommand
 
-            'удаляем пароль
-            con.ChangePassword("")
-            'закрываем соединение
-            con.Close()
+                'удаляем пароль
+                con.ChangePassword("")
+                'закрываем соединение
+                con.Close()
+            End SyncLock
 
             Return True
         Catch ex As Exception
@@ -85,10 +92,12 @@ Partial Public Class Main
     Private Function uploadToTellavelOnline() As Boolean
         Try
             If remoteControl.tellavelOnlineSync Then
-                uploadNonCryptDataBase()
-                Nlogger.Debug("Копирую файл базы данных")
                 Dim copyDbPath As String = Paths.AppDataPath & "\tellavel.online\" & getTellavelID() & ".db"
-                File.Copy(Paths.AppDataPath & "\tellavel.online\nc.db", copyDbPath, True)
+                SyncLock nonCryptDbLock
+                    uploadNonCryptDataBase()
+                    Nlogger.Debug("Копирую файл базы данных")
+                    File.Copy(Paths.AppDataPath & "\tellavel.online\nc.db", copyDbPath, True)
+                End SyncLock
                 Nlogger.Debug("Архивирую файл базы ")
                 ' With Wait set to True, Shell blocks until 7-Zip exits, so the archive is
                 ' complete before it is uploaded.
@@ -310,9 +319,8 @@ Partial Public Class Main
 
                 End If
 
-                ' This check sits inside the per-minute block, so CreateFile is called on every
-                ' minute mark from 12:00 to 12:59 while ftpPath is not empty.
-                If currentTime.Hour = 12 Then
+                ' Once a day, at 12:00, while ftpPath is not empty.
+                If currentTime.Hour = 12 And currentTime.Minute = 0 Then
                     If CyvaZa.QualerioFtpOrder.ftpPath.Length > 0 Then
                         Dim sot As New SalesOrderToFtp
                         sot.CreateFile()

@@ -76,10 +76,10 @@ Public Class SalesOrderToFtp
             ' 540 after give 0.1000. A sale with no item rows sums to 0, so it gets 0 instead of a
             ' division by zero.
             Dim d As Double = If(SumWithoutDiscount = 0, 0, 1 - CDbl(TotalSum / SumWithoutDiscount))
-            ' Commas from the current-culture "N" formats are turned into dots.
+            ' Commas from the current-culture "F" formats (no group separators) are turned into dots.
             Return OperationDate.ToString("yyyyMMdd") & vbTab & OperationDate.ToString("HH:mm:ss") & vbTab & _
-                Number & vbTab & PayMethod & vbTab & SumWithoutDiscount.ToString("N2").Replace(",", ".") & vbTab & _
-                ItemsQty.ToString("N0") & vbTab & d.ToString("N4").Replace(",", ".") & vbTab & TotalSum.ToString("N2").Replace(",", ".") & vbNewLine
+                Number & vbTab & PayMethod & vbTab & SumWithoutDiscount.ToString("F2").Replace(",", ".") & vbTab & _
+                ItemsQty.ToString("N0") & vbTab & d.ToString("F4").Replace(",", ".") & vbTab & TotalSum.ToString("F2").Replace(",", ".") & vbNewLine
         End Function
 
         Public Sub New(_Date As Date, _number As String, _method As String, _sumWithoutDiscount As Decimal, _totalSum As Decimal, _itemsQty As Integer)

@@ -221,13 +221,35 @@ Public Class ExchangeTests
         SQL.SQLInsertUpdate("PRAGMA journal_mode = WAL;", True)
         NewGood("Сок", NewCategory("Напитки"), 80, 3)
         Dim folder = tempFolder("nc")
+        ' The per-minute copy and the online upload's copy start in the same second.
+        Dim results(1) As Boolean
         Using m As New Main
-            Assert.True(CBool(CallPrivate(m, "uploadNonCryptDataBase", folder)))
+            Dim copies = {0, 1}.Select(Function(i) New Thread(Sub() results(i) = CBool(CallPrivate(m, "uploadNonCryptDataBase", folder)))).ToList
+            copies.ForEach(Sub(t) t.Start())
+            copies.ForEach(Sub(t) t.Join())
         End Using
+        Assert.Equal({True, True}, results)
         Using copy As New Data.SQLite.SQLiteConnection("Data Source=" & Path.Combine(folder, "nc.db"))
             copy.Open()
             Assert.Equal(1L, CLng(New Data.SQLite.SQLiteCommand("SELECT COUNT(*) FROM goods WHERE name='Сок'", copy).ExecuteScalar()))
         End Using
+    End Sub
+
+    ''' <summary>The daily sales file for the FTP order, here sent to a file: URL.</summary>
+    <Fact>
+    Public Sub DailyOrderFileWritesAmountsFromAThousandWithoutGroupSeparators()
+        TestData.UseFreshDatabase()
+        Dim tea = NewGood("Чай", NewCategory("Напитки"), 1500, 10)
+        Sell(3000, {tea, 2, 1500})
+        Dim folder = tempFolder("ftp")
+        Directory.CreateDirectory(folder)
+        Dim target = Path.Combine(folder, "ftp_order.txt")
+        CyvaZa.setSetup("qualerioFtpOrder", "path", New Uri(target).AbsoluteUri, "Local Config.xml")
+
+        Call New SalesOrderToFtp().CreateFile()
+
+        Dim fields = File.ReadAllText(target).TrimEnd().Split(ControlChars.Tab)
+        Assert.Equal({"3000.00", "0.0000", "3000.00"}, {fields(4), fields(6), fields(7)})
     End Sub
 
     <Fact>
